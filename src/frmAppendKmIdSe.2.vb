@@ -150,7 +150,7 @@ Partial Friend Class frmAppendKmIdSe
             ' Right keeps at most the last 8 characters of each converted cell text. A longer
             ' value loses its leading characters, so each cell gives a field of no more than 8
             ' characters.
-            wkData = wkData & Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
+            wkData = wkData & Microsoft.VisualBasic.Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
 
         Next lngColCnt
 
@@ -158,7 +158,7 @@ Partial Friend Class frmAppendKmIdSe
         For lngColCnt = 1 To lngColTtlCnt
             wkLine = ssList_2.ActiveSheet.GetText(0, lngColCnt - 1)
 
-            wkData = wkData & Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
+            wkData = wkData & Microsoft.VisualBasic.Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
 
         Next lngColCnt
 
@@ -172,7 +172,7 @@ Partial Friend Class frmAppendKmIdSe
 
                 wkLine = ssList_3.ActiveSheet.GetText(lngRowCnt - 1, lngColCnt - 1)
 
-                wkData = wkData & Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
+                wkData = wkData & Microsoft.VisualBasic.Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
 
             Next lngColCnt
 
@@ -186,7 +186,7 @@ Partial Friend Class frmAppendKmIdSe
 
                 wkLine = ssList_4.ActiveSheet.GetText(lngRowCnt - 1, lngColCnt - 1)
 
-                wkData = wkData & Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
+                wkData = wkData & Microsoft.VisualBasic.Right(kj_GetNoKanma(CType(wkLine, String), 8), 8)
 
             Next lngColCnt
 

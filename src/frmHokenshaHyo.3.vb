@@ -92,31 +92,31 @@ Partial Friend Class frmHokenshaHyo
                 For i = 0 To (kj_errmsg_info_hs.Err_num) - 1
                     '↑20170626↑
                     '↓20170705
-                    If ((Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Flg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Flg), Chr(0)) - 1)) <> "0") _
-                        And (Mid(Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Lbl), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Lbl), Chr(0)) - 1)), CInt(kj_strIniUserType), 1) = "1") _
-                        And (IsNumeric(Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), Chr(0)) - 1))))) Then
+                    If ((Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Flg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Flg), Chr(0)) - 1)) <> "0") _
+                        And (Mid(Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Lbl), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Lbl), Chr(0)) - 1)), CInt(kj_strIniUserType), 1) = "1") _
+                        And (IsNumeric(Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), Chr(0)) - 1))))) Then
                         '↑20170705
 
                         '↑20150727
                         lngRowps = lngRowps + 1
                         'ストラクチャ内容を行にセット
                         '更新No
-                        strCode = Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_No), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_No), Chr(0)) - 1))
+                        strCode = Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_No), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_No), Chr(0)) - 1))
                         .ActiveSheet.SetText(lngRowps - 1, 1, strCode)
                         '区分
-                        strCode = Mid(Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), Chr(0)) - 1)), CInt(kj_strIniUserType), 1)
+                        strCode = Mid(Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Knd), Chr(0)) - 1)), CInt(kj_strIniUserType), 1)
                         If strCode = "1" Then ' エラー
                             lngOkCnt = lngOkCnt + 1
-                            strCode = Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'エラーメッセージ
+                            strCode = Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'エラーメッセージ
 
                             .ActiveSheet.SetText(lngRowps - 1, 3, "1")
                             ' Only error rows get the "!" mark, which column 0 shows in red.
                             .ActiveSheet.SetText(lngRowps - 1, 0, "!")
                         ElseIf strCode = "2" Then
-                            strCode = Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'Ｗアラームメッセージ
+                            strCode = Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'Ｗアラームメッセージ
                             .ActiveSheet.SetText(lngRowps - 1, 3, "2")
                         Else
-                            strCode = Trim(Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'メッセージ
+                            strCode = Trim(Microsoft.VisualBasic.Left(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), InStr(System.Text.Encoding.GetEncoding(932).GetString(kj_errmsg_info_hs.Err_Renamed(i).Err_Msg), Chr(0)) - 1)) 'メッセージ
                             .ActiveSheet.SetText(lngRowps - 1, 3, "0")
                         End If
 

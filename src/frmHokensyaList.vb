@@ -419,10 +419,10 @@ InitDispErr:
                     ' hoken_cod and hoken_nam are NUL-terminated and must contain a NUL, because
                     ' Left cannot take a negative length. The displayed number drops the first two
                     ' characters, so "01234567" shows as "234567".
-                    ssList_Sheet1.SetText(lngGEINo - 1, 1, Mid(Trim(Left(.hoken_cod, InStr(.hoken_cod, vbNullChar) - 1)), 3))
-                    stTemp = Trim(Left(.hoken_nam, InStr(.hoken_nam, vbNullChar) - 1))
+                    ssList_Sheet1.SetText(lngGEINo - 1, 1, Mid(Trim(Microsoft.VisualBasic.Left(.hoken_cod, InStr(.hoken_cod, vbNullChar) - 1)), 3))
+                    stTemp = Trim(Microsoft.VisualBasic.Left(.hoken_nam, InStr(.hoken_nam, vbNullChar) - 1))
                     ssList_Sheet1.SetText(lngGEINo - 1, 2, stTemp)
-                    stTemp = Trim(Left(.hoken_cod, InStr(.hoken_cod, vbNullChar) - 1))
+                    stTemp = Trim(Microsoft.VisualBasic.Left(.hoken_cod, InStr(.hoken_cod, vbNullChar) - 1))
                     ' A negative offset means no entry in kj_hoken_tbl_rec. The scale stays blank
                     ' and the type column gets the asterisk placeholder.
                     If .hoken_no_tbl_oft < 0 Then

@@ -65,7 +65,7 @@ Partial Friend Class frmKumiHyo
                         strNengo = Mid(kj_HFVariable_v08.kj_strIniValUsedYear, 5, 2)
                         ' The birth date keeps the first five characters of K_53 and fixes the day
                         ' at 01, e.g. K_53 "30512" gives "3051201".
-                        strBirthday = Left(kj_HFVariable_v08.kj_ki_private_rec.K_53, 1) & Mid(kj_HFVariable_v08.kj_ki_private_rec.K_53, 2, 2) & Mid(kj_HFVariable_v08.kj_ki_private_rec.K_53, 4, 2) & "01"  '---2012/07/20 "(00歳)" 和暦 契約者
+                        strBirthday = VB.Left(kj_HFVariable_v08.kj_ki_private_rec.K_53, 1) & Mid(kj_HFVariable_v08.kj_ki_private_rec.K_53, 2, 2) & Mid(kj_HFVariable_v08.kj_ki_private_rec.K_53, 4, 2) & "01"  '---2012/07/20 "(00歳)" 和暦 契約者
                         ' The reference date is kj_strIniValNengo, then the year padded to two
                         ' digits, then characters 5-6 of kj_strIniValUsedYear padded to two
                         ' digits, then day 30.
@@ -83,13 +83,13 @@ Partial Friend Class frmKumiHyo
                     If Trim(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53) <> "" Then     '---2012/09/06
                         ' Only a leading 3 or 4 in K_53 is passed to kj_GetAge; any other leading
                         ' character gives "?" without calling it.
-                        If Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) >= "3" And _
-                        Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) <= "4" Then
+                        If VB.Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) >= "3" And _
+                        VB.Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) <= "4" Then
                             strNengo = Mid(kj_HFVariable_v08.kj_strIniValUsedYear, 5, 2)
                             ' For members the names are swapped: strAgeCalDate holds the birth
                             ' date and strBirthday the reference date, so the call below still
                             ' passes the birth date first, as for the holder.
-                            strAgeCalDate = Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) &
+                            strAgeCalDate = VB.Left(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 1) &
                                             Mid(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 2, 2) &
                                             Mid(kj_HFVariable_v08.kj_ki_private_rec2(i).K_53, 4, 2) & "01"                                     '---2012/07/20 "(00歳)" 和暦 契約者
                             strBirthday = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(strNengo, "00") & "30"    '---2012/07/20 "(00歳)" 和暦 契約者
@@ -287,7 +287,7 @@ LoadErr:
         With kj_print_rec(kj_lngRow)
             ' rec_no is cut at its first Chr(0). It must contain one: with none, InStr returns 0
             ' and Left gets -1, which raises an error.
-            kj_strRec_No = Trim(Left(.rec_no, InStr(.rec_no, Chr(0)) - 1))
+            kj_strRec_No = Trim(VB.Left(.rec_no, InStr(.rec_no, Chr(0)) - 1))
         End With
 
         If kj_KJLH_CyosaDataGet(kj_strCyousa_Cd, kj_strTargetCyosaDat, kj_strRec_No, kj_lngDllRTN) = False Then

@@ -75,7 +75,7 @@ Partial Friend Class frmKumiHyo
 
                 ' Err_Txt is a code page 932 byte buffer and must contain a NUL. The text
                 ' before the first NUL is the detail file name under kj_strIniErrMsgDir.
-                ErrMsgDesc = Trim(Left(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Txt), InStr(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Txt), vbNullChar) - 1))
+                ErrMsgDesc = Trim(Microsoft.VisualBasic.Left(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Txt), InStr(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Txt), vbNullChar) - 1))
 
                 If Not gl_Com.GetTextFileVB6(kj_strIniErrMsgDir & "\" & ErrMsgDesc, TxtStr) Then
                     ' 詳細内容の取得ができませんでした、項目 = %s
@@ -121,7 +121,7 @@ Partial Friend Class frmKumiHyo
 
                     ' Err_Flg is decoded and cut at the NUL like Err_Txt. Only "1" gives the
                     ' red count.
-                    If Trim(Left(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Flg), InStr(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Flg), vbNullChar) - 1)) = "1" Then
+                    If Trim(Microsoft.VisualBasic.Left(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Flg), InStr(Encoding.GetEncoding(932).GetString(kj_errmsg_info_ki.Err_Renamed(KeyRelNo).Err_Flg), vbNullChar) - 1)) = "1" Then
                         lblErrCnt(CShort(1)).BackColor = System.Drawing.Color.Red
                         lblErrCnt(CShort(1)).ForeColor = System.Drawing.Color.White
                     Else

@@ -129,22 +129,22 @@ Friend Class frmList
 				With kj_HFVariable_v08.kj_list_rec(CInt(varSeq))
 					
 					'抽出番号、一次一連ナンバーの取得
-					strWork1 = Trim(Left(.rec_no, InStr(.rec_no, vbNullChar) - 1))
+					strWork1 = Trim(Microsoft.VisualBasic.Left(.rec_no, InStr(.rec_no, vbNullChar) - 1))
                     strSeq = kj_HFCommon_v08.kj_GetNoKanma(strWork1, 10)
 					
 					Select Case kj_HFVariable_v08.kj_strCyousa_Cd
 						Case "1"
 						Case "2"
-							strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1)), 6)
+							strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Microsoft.VisualBasic.Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1)), 6)
 						Case "3"
-							strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1)), 5)
+							strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Microsoft.VisualBasic.Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1)), 5)
 					End Select
 					
 					'エラー区分の取得
-					strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Left(.err_kbn, InStr(.err_kbn, vbNullChar) - 1)), 1)
+					strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(Trim(Microsoft.VisualBasic.Left(.err_kbn, InStr(.err_kbn, vbNullChar) - 1)), 1)
 					
 					'更新日時の取得
-					strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(VB6.Format(Trim(Left(.date_time, InStr(.date_time, vbNullChar) - 1)), "yyyymmddhhmmss"), 14)
+					strSeq = strSeq & kj_HFCommon_v08.kj_GetNoKanma(VB6.Format(Trim(Microsoft.VisualBasic.Left(.date_time, InStr(.date_time, vbNullChar) - 1)), "yyyymmddhhmmss"), 14)
 					
 					'都道府県名の取得
 					strSeq = strSeq & kj_HFVariable_v08.kj_strIniValTodoufukenNo
@@ -155,12 +155,12 @@ Friend Class frmList
 					'保険者番号の取得
 					If kj_HFVariable_v08.kj_strIniValUserKbn = "1" Then
 						strSeq = strSeq & kj_HFVariable_v08.kj_strIniValHokensyaNo
-						strWokName = Left(kj_HFVariable_v08.kj_strIniValHokensyaName, 15)
+						strWokName = Microsoft.VisualBasic.Left(kj_HFVariable_v08.kj_strIniValHokensyaName, 15)
 						kj_HFVariable_v08.gl_Com.FillStringVB6(strWokName, " ", 30, "2")
 						strSeq = strSeq & strWokName
 					Else
 						strSeq = strSeq & kj_HFVariable_v08.kj_strKeyHokensyaNo
-						strWokName = Left(kj_HFVariable_v08.kj_strKeyHokensyaName, 15)
+						strWokName = Microsoft.VisualBasic.Left(kj_HFVariable_v08.kj_strKeyHokensyaName, 15)
 						kj_HFVariable_v08.gl_Com.FillStringVB6(strWokName, " ", 30, "2")
 						strSeq = strSeq & strWokName
 					End If
@@ -411,7 +411,7 @@ ErrHandle:
 					' column 4.
 					i = cnt + 1
 					
-					strWork1 = Trim(Left(.rec_no, InStr(.rec_no, vbNullChar) - 1))
+					strWork1 = Trim(Microsoft.VisualBasic.Left(.rec_no, InStr(.rec_no, vbNullChar) - 1))
 					ssList.ActiveSheet.SetText(i - 1, 0, strWork1)
 					
 					Select Case kj_HFVariable_v08.kj_strCyousa_Cd
@@ -419,7 +419,7 @@ ErrHandle:
 						Case "2"
 							
 							'対象者の抽出番号にて画面表示するケース
-							strWork1 = Trim(Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1))
+							strWork1 = Trim(Microsoft.VisualBasic.Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1))
                             strName = kj_HFCommon_v08.kj_GetNoKanma(strWork1, 6)
 							
 							ssList.ActiveSheet.SetText(i - 1, 1, strName)
@@ -436,7 +436,7 @@ ErrHandle:
 							End If
 						Case "3"
 							
-							strWork1 = Trim(Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1))
+							strWork1 = Trim(Microsoft.VisualBasic.Left(.cyu_no, InStr(.cyu_no, vbNullChar) - 1))
                             strName = kj_HFCommon_v08.kj_GetNoKanma(strWork1, 5)
 							
 							ssList.ActiveSheet.SetText(i - 1, 1, strName)
@@ -453,7 +453,7 @@ ErrHandle:
 							
 					End Select
 					
-					strName = Trim(Left(.err_kbn, InStr(.err_kbn, vbNullChar) - 1))
+					strName = Trim(Microsoft.VisualBasic.Left(.err_kbn, InStr(.err_kbn, vbNullChar) - 1))
 					' If the code-name lookup fails, the raw code is shown instead.
 					If kj_HFCommon_v08.kj_GetCodeName("s_gl_mas_code_info_tbl", "err_kbn", strName, 1, strWork1, "", kj_HFVariable_v08.kj_lngDllRtn) = False Then
 						ssList.ActiveSheet.SetText(i - 1, 2, strName)
@@ -474,7 +474,7 @@ ErrHandle:
 						ssList.ActiveSheet.Cells(i - 1, 2).ForeColor = System.Drawing.Color.Black
 					End If
 					
-					strName = Trim(Left(.date_time, InStr(.date_time, vbNullChar) - 1))
+					strName = Trim(Microsoft.VisualBasic.Left(.date_time, InStr(.date_time, vbNullChar) - 1))
 					ssList.ActiveSheet.SetText(i - 1, 3, strName)
 					
 					ssList.ActiveSheet.SetText(i - 1, 4, CStr(cnt))

@@ -1,16 +1,4 @@
 Module kj_ApiCommon
-    Public Declare Function GetFileVersionInfoSize Lib "Version.dll" Alias "GetFileVersionInfoSizeA" _
-      (ByVal lptstrFilename As String, ByRef lpdwHandle As Integer) As Integer
-    Public Declare Function GetFileVersionInfo Lib "Version.dll" Alias "GetFileVersionInfoA" _
-      (ByVal lptstrFilename As String, _
-       ByVal dwHandle As Integer, _
-       ByVal dwLen As Integer, _
-       ByRef lpData As Byte) As Integer
-    Public Declare Function VerQueryValue Lib "Version.dll" Alias "VerQueryValueA" _
-      (ByRef pBlock As Byte, _
-       ByVal lpSubBlock As String, _
-       ByRef lplpBuffer As Integer, _
-       ByRef puLen As Integer) As Integer
     Public Declare Sub MoveMemory Lib "kernel32.dll" Alias "RtlMoveMemory" _
        (ByRef Destination As tagVS_FIXEDFILEINFO, _
        ByVal Source As Integer, _
@@ -34,13 +22,6 @@ Module kj_ApiCommon
         Dim dwFileDateLS As Integer
     End Structure
 
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" _
-    (ByVal hWnd As Integer, _
-     ByVal lpOperation As String, _
-     ByVal lpFile As String, _
-     ByVal lpParameters As String, _
-     ByVal lpDirectory As String, _
-     ByVal nShowCmd As Integer) As Integer
     Public Const SW_SHOWNORMAL As Short = 1
 
     Function kj_GetVersionName(ByVal i_FileName As String, ByRef o_Version As String) As Boolean

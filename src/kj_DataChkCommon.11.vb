@@ -69,9 +69,9 @@ Partial Module kj_DataChkCommon
 			
 			' Only the first character of A_04 is compared with the group number.
 			If VB.Left(.A_04, 1) = wkHokenGunNo Then '点検対象レセプトの保険者番号に含む保険者と診断実施機関の認可保険者とが一致する場合
-				err_no_243 = "0"
+				datacheck_se_errors.err_no_243 = "0"
 			Else
-				err_no_243 = "1"
+				datacheck_se_errors.err_no_243 = "1"
 				' Labels are encoded as code page 932 and padded with nulls to 8 bytes. The
 				' longest label used here, "D16-10", fits.
 				kj_errmsg_item_info_se.Item(571, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A04").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
@@ -86,7 +86,7 @@ Partial Module kj_DataChkCommon
 			hjudan = 0
 			krtn = 0
 			' Set before the A_08 range test, so any A_08 outside "2" to "8" passes this check.
-			err_no_244 = "0"
+			datacheck_se_errors.err_no_244 = "0"
 			' This compares strings, not numbers, so it follows character order rather than
 			' numeric value.
 			If .A_08 >= "2" And .A_08 <= "8" Then
@@ -131,9 +131,9 @@ Partial Module kj_DataChkCommon
 				' Each of the three differences must lie strictly between -100 and 100. A group
 				' whose copayment field is not numeric keeps 0 and passes.
 				If -100 < sjudan And sjudan < 100 And -100 < hjudan And hjudan < 100 And -100 < krtn And krtn < 100 Then
-					err_no_244 = "0"
+					datacheck_se_errors.err_no_244 = "0"
 				Else
-					err_no_244 = "1"
+					datacheck_se_errors.err_no_244 = "1"
 					kj_errmsg_item_info_se.Item(572, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_item_info_se.Item(572, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B43").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_item_info_se.Item(572, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
@@ -149,21 +149,21 @@ Partial Module kj_DataChkCommon
 				End If
 			End If
 			
-			err_no_245 = "0"
+			datacheck_se_errors.err_no_245 = "0"
 			If IsNumeric(Trim(.A_21)) = True Then            '「当月中の死亡者」
 				' Only the exact value 8 is an error. A non-numeric A_21 is not checked.
 				If CDec(Trim(.A_21)) = 8 Then
-					err_no_245 = "1"
+					datacheck_se_errors.err_no_245 = "1"
 					kj_errmsg_item_info_se.Item(573, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_info_se.Err_Renamed(573).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
 					SE_chkSetaiSeventh = False
 				End If
 			End If
-			err_no_246 = "0"
+			datacheck_se_errors.err_no_246 = "0"
 			If IsNumeric(Trim(kj_header_rec.A_22)) = True Then        '「公費単価」
 				' A numeric unit price must not be zero.
 				If CDec(Trim(kj_header_rec.A_22)) = 0 Then
-					err_no_246 = "1"
+					datacheck_se_errors.err_no_246 = "1"
 					kj_errmsg_item_info_se.Item(574, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_item_info_se.Item(574, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A22").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_info_se.Err_Renamed(574).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -173,21 +173,21 @@ Partial Module kj_DataChkCommon
 				' A blank unit price is an error unless A_08 is "1". A non-numeric value that is
 				' not blank passes.
 				If .A_08 <> "1" And VB.Trim(kj_header_rec.A_22) = "" Then
-					err_no_246 = "1"
+					datacheck_se_errors.err_no_246 = "1"
 					kj_errmsg_item_info_se.Item(574, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_item_info_se.Item(574, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A22").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 					kj_errmsg_info_se.Err_Renamed(574).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
 					SE_chkSetaiSeventh = False
 				End If
 			End If
-			err_no_247 = "0"
+			datacheck_se_errors.err_no_247 = "0"
 			If IsNumeric(Trim(kj_header_rec.A_23)) = True Then        '「公費請求点数」
 				' A_23 of 330000 or less is accepted only when A_08 is "6", "7" or "8". Larger
 				' values and non-numeric values always pass.
 				If CDec(Trim(kj_header_rec.A_23)) <= 330000 Then     '「公費請求点数」
 					If .A_08 = "6" Or .A_08 = "7" Or .A_08 = "8" Then
 					Else
-						err_no_247 = "1"
+						datacheck_se_errors.err_no_247 = "1"
 						kj_errmsg_item_info_se.Item(575, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(575, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A23").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_info_se.Err_Renamed(575).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -196,7 +196,7 @@ Partial Module kj_DataChkCommon
 				End If
 			End If
 			
-			err_no_248 = "0"
+			datacheck_se_errors.err_no_248 = "0"
 			' no and sum are reused, so they are reset for each check.
 			no = 0
 			sum = 0
@@ -225,7 +225,7 @@ Partial Module kj_DataChkCommon
 						' of 1000 gives 30, which is flagged. A non-numeric B_41 leaves sum 0 and
 						' passes.
 						If sum / no * 100 >= 30 Then
-							err_no_248 = "1"
+							datacheck_se_errors.err_no_248 = "1"
 							kj_errmsg_item_info_se.Item(576, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 							kj_errmsg_item_info_se.Item(576, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 							kj_errmsg_item_info_se.Item(576, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D16-0").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
@@ -248,7 +248,7 @@ Partial Module kj_DataChkCommon
 				End If
 			End If
 			
-			err_no_249 = "0"
+			datacheck_se_errors.err_no_249 = "0"
 			no = 0
 			sum = 0
 			sum_ = 0
@@ -269,7 +269,7 @@ Partial Module kj_DataChkCommon
 					' differ by 20,000,000 or more in either direction. Example: 25,000,000 −
 					' 3,000,000 − 1,000,000 = 21,000,000, which is flagged.
 					If sum_ - no - sum <= -20000000 Or sum_ - no - sum >= 20000000 Then    '「公費請求点数」
-						err_no_249 = "1"
+						datacheck_se_errors.err_no_249 = "1"
 						kj_errmsg_item_info_se.Item(577, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A23").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(577, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-0").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(577, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-1").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
@@ -303,7 +303,7 @@ Partial Module kj_DataChkCommon
 				End If
 			End If
 			
-			err_no_250 = "0"
+			datacheck_se_errors.err_no_250 = "0"
 			no = 0
 			If IsNumeric(Trim(.D_00)) = True Then              '「種別数」
 				If CDec(Trim(.D_00)) >= 1 Then
@@ -330,7 +330,7 @@ Partial Module kj_DataChkCommon
 						End If
 					Next k
 					If no = 1 Then
-						err_no_250 = "1"
+						datacheck_se_errors.err_no_250 = "1"
 						kj_errmsg_item_info_se.Item(578, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-0").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(578, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-1").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(578, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-2").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
@@ -375,7 +375,7 @@ Partial Module kj_DataChkCommon
 ' "1", which sets it apart from the "2" written by failed checks.
 ErrorHandler:
 		'エラー時の処理
-		err_no_000 = "1" '補正
+		datacheck_se_errors.err_no_000 = "1" '補正
 		kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar) 'エラーフラグ（GAV)
 		SE_chkSetaiSeventh = False
 		

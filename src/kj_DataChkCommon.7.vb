@@ -33,14 +33,14 @@ Partial Module kj_DataChkCommon
 
         Dim SeRec As se_details_format = kj_se_details_rec
 
-        err_no_122 = "0"
+        datacheck_se_errors.err_no_122 = "0"
         ' A count of exactly "00" fails at once. Any other count requires the head record's
         ' SETAI_REC_NO, D_02 and D_03 to be non-blank.
         If SeRec.D_00 <> "00" Then
             If Trim(kj_se_private_rec(0).SETAI_REC_NO) <> "" And Trim(kj_se_private_rec(0).D_02) <> "" And Trim(kj_se_private_rec(0).D_03) <> "" Then
                 'OK
             Else
-                err_no_122 = "1"
+                datacheck_se_errors.err_no_122 = "1"
                 ' The item code is "D01-0" plus a NUL, padded with NULs to 8 characters. In code
                 ' page 932 these ASCII characters take one byte each, giving 8 bytes. For members
                 ' the index is appended: "D02-12" plus a NUL plus one pad NUL is 8 bytes, and an
@@ -52,7 +52,7 @@ Partial Module kj_DataChkCommon
                 SE_chkSetaiThird = False
             End If
         Else
-            err_no_122 = "1"
+            datacheck_se_errors.err_no_122 = "1"
             kj_errmsg_item_info_se.Item(122, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D01-0" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(122).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
@@ -60,9 +60,9 @@ Partial Module kj_DataChkCommon
 
         ' This runs even when the count is "00", so the head's D_02 is always checked.
         If kj_ChkHiHokensyaKbn(kj_se_private_rec(0).D_02) = True Then
-            err_no_123 = "0"
+            datacheck_se_errors.err_no_123 = "0"
         Else
-            err_no_123 = "1"
+            datacheck_se_errors.err_no_123 = "1"
             kj_errmsg_item_info_se.Item(123, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(123).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
@@ -70,8 +70,8 @@ Partial Module kj_DataChkCommon
 
         ' Clears the per-member flags first so a "1" left from an earlier record does not carry
         ' into this one.
-        For i = 0 To UBound(err_no_124) - 1
-            err_no_124(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_124) - 1
+            datacheck_se_errors.err_no_124(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             ' Starts at 1 so the head is skipped. Member i uses flag i - 1 and slot 123 + i.
@@ -81,13 +81,13 @@ Partial Module kj_DataChkCommon
                     If 1 <= CShort(Trim(kj_se_private_rec(i).D_02)) And CShort(Trim(kj_se_private_rec(i).D_02)) <= 3 Then
                         'OK
                     Else
-                        err_no_124(i - 1) = "1"
+                        datacheck_se_errors.err_no_124(i - 1) = "1"
                         kj_errmsg_item_info_se.Item(123 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(123 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
                     End If
                 Else
-                    err_no_124(i - 1) = "1"
+                    datacheck_se_errors.err_no_124(i - 1) = "1"
                     kj_errmsg_item_info_se.Item(123 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(123 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -97,16 +97,16 @@ Partial Module kj_DataChkCommon
 
         ' The head's D_03 must be exactly "0" after trimming.
         If Trim(kj_se_private_rec(0).D_03) = "0" Then
-            err_no_125 = "0"
+            datacheck_se_errors.err_no_125 = "0"
         Else
-            err_no_125 = "1"
+            datacheck_se_errors.err_no_125 = "1"
             kj_errmsg_item_info_se.Item(136, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-0" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(136).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
         End If
 
-        For i = 0 To UBound(err_no_126) - 1
-            err_no_126(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_126) - 1
+            datacheck_se_errors.err_no_126(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(SeRec.D_00) - 1
@@ -116,13 +116,13 @@ Partial Module kj_DataChkCommon
                     If 1 <= CShort(Trim(kj_se_private_rec(i).D_03)) And CShort(Trim(kj_se_private_rec(i).D_03)) <= 4 Then
                         'OK
                     Else
-                        err_no_126(i - 1) = "1"
+                        datacheck_se_errors.err_no_126(i - 1) = "1"
                         kj_errmsg_item_info_se.Item(136 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(136 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
                     End If
                 Else
-                    err_no_126(i - 1) = "1"
+                    datacheck_se_errors.err_no_126(i - 1) = "1"
                     kj_errmsg_item_info_se.Item(136 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(136 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -130,7 +130,7 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_127 = "0"
+        datacheck_se_errors.err_no_127 = "0"
         dblKojinCnt = 0
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(Trim(SeRec.D_00)) - 1
@@ -141,14 +141,14 @@ Partial Module kj_DataChkCommon
                 End If
             Next i
             If dblKojinCnt > 1 Then
-                err_no_127 = "1"
+                datacheck_se_errors.err_no_127 = "1"
                 kj_errmsg_item_info_se.Item(149, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-1" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(149).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_129 = "0"
+        datacheck_se_errors.err_no_129 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.D_00)) = True Then
@@ -170,15 +170,15 @@ Partial Module kj_DataChkCommon
             If dblKojinCnt - dblKojinSnkKaisuCnt = 0 Then
                 'OK
             Else
-                err_no_129 = "1"
+                datacheck_se_errors.err_no_129 = "1"
                 kj_errmsg_item_info_se.Item(151, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(151).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        For i = 0 To UBound(err_no_130) - 1
-            err_no_130(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_130) - 1
+            datacheck_se_errors.err_no_130(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -187,7 +187,7 @@ Partial Module kj_DataChkCommon
                 If kj_ChkSex(kj_se_private_rec(i).D_04) = True Then
                     'OK
                 Else
-                    err_no_130(i) = "1"
+                    datacheck_se_errors.err_no_130(i) = "1"
                     kj_errmsg_item_info_se.Item(152 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D04-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(152 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -195,8 +195,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_131) - 1
-            err_no_131(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_131) - 1
+            datacheck_se_errors.err_no_131(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -205,7 +205,7 @@ Partial Module kj_DataChkCommon
                     If kj_se_private_rec(0).D_04 <> kj_se_private_rec(i).D_04 Then
                         'OK
                     Else
-                        err_no_131(i) = "1"
+                        datacheck_se_errors.err_no_131(i) = "1"
                         kj_errmsg_item_info_se.Item(164 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D04-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(164 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -214,12 +214,12 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_132 = "0"
+        datacheck_se_errors.err_no_132 = "0"
         ' D_05 must be 5 characters after trimming. It is split at character 1, characters 2 and
         ' 3, and characters 4 and 5. The head is checked with kj_ChkBirth and the others with
         ' kj_ChkBirthSub below.
         If Len(Trim(kj_se_private_rec(0).D_05)) <> 5 Then
-            err_no_132 = "1"
+            datacheck_se_errors.err_no_132 = "1"
             kj_errmsg_item_info_se.Item(177, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-0" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(177).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
@@ -227,20 +227,20 @@ Partial Module kj_DataChkCommon
             If kj_ChkBirth(Left(kj_se_private_rec(0).D_05, 1), Mid(kj_se_private_rec(0).D_05, 2, 2), Mid(kj_se_private_rec(0).D_05, 4, 2)) = True Then
                 'OK
             Else
-                err_no_132 = "1"
+                datacheck_se_errors.err_no_132 = "1"
                 kj_errmsg_item_info_se.Item(177, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-0" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(177).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        For i = 0 To UBound(err_no_133) - 1
-            err_no_133(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_133) - 1
+            datacheck_se_errors.err_no_133(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(Trim(SeRec.D_00)) - 1
                 If Len(Trim(kj_se_private_rec(i).D_05)) <> 5 Then
-                    err_no_133(i - 1) = "1"
+                    datacheck_se_errors.err_no_133(i - 1) = "1"
                     kj_errmsg_item_info_se.Item(177 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(177 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -248,7 +248,7 @@ Partial Module kj_DataChkCommon
                     If kj_ChkBirthSub(Left(kj_se_private_rec(i).D_05, 1), Mid(kj_se_private_rec(i).D_05, 2, 2), Mid(kj_se_private_rec(i).D_05, 4, 2)) = True Then
                         'OK
                     Else
-                        err_no_133(i - 1) = "1"
+                        datacheck_se_errors.err_no_133(i - 1) = "1"
                         kj_errmsg_item_info_se.Item(177 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(177 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -257,7 +257,7 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_134 = "0"
+        datacheck_se_errors.err_no_134 = "0"
         formatNen = ""
         With kj_se_private_rec(0)
             If .D_03 = "0" Then
@@ -275,7 +275,7 @@ Partial Module kj_DataChkCommon
                         ' from "1" to "3" whose D_05 ends in "9" and who is exactly 75. The other
                         ' is any head younger than 15.
                         If "1" <= .D_02 And .D_02 <= "3" And Right(.D_05, 1) = "9" And CDbl(formatNen) = 75 Then
-                            err_no_134 = "1"
+                            datacheck_se_errors.err_no_134 = "1"
                             kj_errmsg_item_info_se.Item(190, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-0" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(190).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -283,7 +283,7 @@ Partial Module kj_DataChkCommon
                         If 15 <= CShort(formatNen) Then
                             'OK
                         Else
-                            err_no_134 = "1"
+                            datacheck_se_errors.err_no_134 = "1"
                             kj_errmsg_item_info_se.Item(190, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-0" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(190).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -293,8 +293,8 @@ Partial Module kj_DataChkCommon
             End If
         End With
 
-        For i = 0 To UBound(err_no_135) - 1
-            err_no_135(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_135) - 1
+            datacheck_se_errors.err_no_135(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(Trim(SeRec.D_00)) - 1
@@ -304,7 +304,7 @@ Partial Module kj_DataChkCommon
                 If kj_GetAge(strdate1, strdate2, formatNen) = True Then
                     If formatNen = "?" Then
                     ElseIf Right(kj_se_private_rec(i).D_05, 1) = "9" And CShort(formatNen) = 75 Then
-                        err_no_135(i - 1) = "1"
+                        datacheck_se_errors.err_no_135(i - 1) = "1"
                         kj_errmsg_item_info_se.Item(190 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(190 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -313,8 +313,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_136) - 1
-            err_no_136(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_136) - 1
+            datacheck_se_errors.err_no_136(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -328,7 +328,7 @@ Partial Module kj_DataChkCommon
                         If formatNen = "?" Then
                         Else
                             If CShort(formatNen) < 18 Then
-                                err_no_136(i) = "1"
+                                datacheck_se_errors.err_no_136(i) = "1"
                                 kj_errmsg_item_info_se.Item(202 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-" & i & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(202 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -339,8 +339,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_137) - 1
-            err_no_137(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_137) - 1
+            datacheck_se_errors.err_no_137(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -352,7 +352,7 @@ Partial Module kj_DataChkCommon
                         If formatNen = "?" Then
                         Else
                             If CShort(formatNen) < 16 Then
-                                err_no_137(i) = "1"
+                                datacheck_se_errors.err_no_137(i) = "1"
                                 kj_errmsg_item_info_se.Item(214 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-" & i & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(214 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -363,8 +363,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_138) - 1
-            err_no_138(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_138) - 1
+            datacheck_se_errors.err_no_138(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(Trim(SeRec.D_00)) - 1
@@ -383,7 +383,7 @@ Partial Module kj_DataChkCommon
                                 ' ages fail: head 40 and member 40 are flagged. Either age being
                                 ' "?" skips the rule.
                                 If CShort(formatNen) <= CShort(formatNen1) Then
-                                    err_no_138(i) = "1"
+                                    datacheck_se_errors.err_no_138(i) = "1"
                                     kj_errmsg_item_info_se.Item(226 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-" & i & vbNullChar).PadRight(8, Chr(0)))
                                     kj_errmsg_info_se.Err_Renamed(226 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                     SE_chkSetaiThird = False
@@ -395,8 +395,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_139) - 1
-            err_no_139(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_139) - 1
+            datacheck_se_errors.err_no_139(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -414,7 +414,7 @@ Partial Module kj_DataChkCommon
                             If 55 <= CShort(formatNen) And CShort(formatNen) < 65 Then
                                 'OK
                             Else
-                                err_no_139(i) = "1"
+                                datacheck_se_errors.err_no_139(i) = "1"
                                 kj_errmsg_item_info_se.Item(239 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-" & i & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(239 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -425,8 +425,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_140) - 1
-            err_no_140(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_140) - 1
+            datacheck_se_errors.err_no_140(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -440,7 +440,7 @@ Partial Module kj_DataChkCommon
                             If CShort(formatNen) < 65 Then
                                 'OK
                             Else
-                                err_no_140(i) = "1"
+                                datacheck_se_errors.err_no_140(i) = "1"
                                 kj_errmsg_item_info_se.Item(252 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-" & i & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(252 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -451,8 +451,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_141) - 1
-            err_no_141(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_141) - 1
+            datacheck_se_errors.err_no_141(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -462,7 +462,7 @@ Partial Module kj_DataChkCommon
                     If kj_ChkSyotokuKind(kj_se_private_rec(i).D_07) Then
                         'OK
                     Else
-                        err_no_141(i) = "1"
+                        datacheck_se_errors.err_no_141(i) = "1"
                         kj_errmsg_item_info_se.Item(265 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D07-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(265 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -472,7 +472,7 @@ Partial Module kj_DataChkCommon
                     If kj_se_private_rec(i).D_06 = "1" Or kj_se_private_rec(i).D_06 = "4" Then
                         'OK
                     Else
-                        err_no_141(i) = "1"
+                        datacheck_se_errors.err_no_141(i) = "1"
                         kj_errmsg_item_info_se.Item(265 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D07-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(265 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -481,8 +481,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_142) - 1
-            err_no_142(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_142) - 1
+            datacheck_se_errors.err_no_142(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -491,7 +491,7 @@ Partial Module kj_DataChkCommon
                     If Trim(kj_se_private_rec(i).D_07) = "" Then
                         'OK
                     Else
-                        err_no_142(i) = "1"
+                        datacheck_se_errors.err_no_142(i) = "1"
                         kj_errmsg_item_info_se.Item(278 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D07-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(278 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -500,8 +500,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_143) - 1
-            err_no_143(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_143) - 1
+            datacheck_se_errors.err_no_143(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -511,7 +511,7 @@ Partial Module kj_DataChkCommon
                     If IsNumeric(Trim(kj_se_private_rec(i).D_12)) = True And CDec(Trim(kj_se_private_rec(i).D_12)) >= 0 Then
                         'OK
                     Else
-                        err_no_143(i) = "1"
+                        datacheck_se_errors.err_no_143(i) = "1"
                         kj_errmsg_item_info_se.Item(291 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D12-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(291 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -520,8 +520,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_144) - 1
-            err_no_144(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_144) - 1
+            datacheck_se_errors.err_no_144(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -529,7 +529,7 @@ Partial Module kj_DataChkCommon
                     If IsNumeric(Trim(kj_se_private_rec(i).D_13)) = True And CDec(Trim(kj_se_private_rec(i).D_13)) >= 0 Then
                         'OK
                     Else
-                        err_no_144(i) = "1"
+                        datacheck_se_errors.err_no_144(i) = "1"
                         kj_errmsg_item_info_se.Item(304 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(304 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -538,8 +538,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_145) - 1
-            err_no_145(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_145) - 1
+            datacheck_se_errors.err_no_145(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -562,7 +562,7 @@ Partial Module kj_DataChkCommon
                         If dblKojinCnt > 0 Or dblKojinSnkKaisuCnt > 0 Or dblSetaiCnt > 0 Then
                             'OK
                         Else
-                            err_no_145(i) = "1"
+                            datacheck_se_errors.err_no_145(i) = "1"
                             kj_errmsg_item_info_se.Item(317 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D06-" & i & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(317 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -572,8 +572,8 @@ Partial Module kj_DataChkCommon
             Next
         End If
 
-        For i = 0 To UBound(err_no_146) - 1
-            err_no_146(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_146) - 1
+            datacheck_se_errors.err_no_146(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -596,7 +596,7 @@ Partial Module kj_DataChkCommon
                         If dblKojinCnt < 1 And dblKojinSnkKaisuCnt = 0 And dblSetaiCnt = 0 Then
                             'OK
                         Else
-                            err_no_146(i) = "1"
+                            datacheck_se_errors.err_no_146(i) = "1"
                             kj_errmsg_item_info_se.Item(330 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D06-" & i & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(330 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -606,8 +606,8 @@ Partial Module kj_DataChkCommon
             Next
         End If
 
-        For i = 0 To UBound(err_no_147) - 1
-            err_no_147(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_147) - 1
+            datacheck_se_errors.err_no_147(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -618,7 +618,7 @@ Partial Module kj_DataChkCommon
                         If CDec(Trim(kj_se_private_rec(i).D_15)) = 0 Or CDec(Trim(kj_se_private_rec(i).D_15)) = 330000 Then
                             'OK
                         Else
-                            err_no_147(i) = "1"
+                            datacheck_se_errors.err_no_147(i) = "1"
                             kj_errmsg_item_info_se.Item(343 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D15-" & i & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(343 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -628,8 +628,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_148) - 1
-            err_no_148(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_148) - 1
+            datacheck_se_errors.err_no_148(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -662,7 +662,7 @@ Partial Module kj_DataChkCommon
                     (dblSetaiCnt = 0 And dblKojinCnt <= dblKojinSnkKaisuCnt) Then
                     'OK
                 Else
-                    err_no_148(i) = "1"
+                    datacheck_se_errors.err_no_148(i) = "1"
                     kj_errmsg_item_info_se.Item(356 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D16-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(356 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -670,8 +670,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_149) - 1
-            err_no_149(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_149) - 1
+            datacheck_se_errors.err_no_149(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -679,7 +679,7 @@ Partial Module kj_DataChkCommon
                     If IsNumeric(Trim(kj_se_private_rec(i).D_17)) = True And CDec(Trim(kj_se_private_rec(i).D_17)) >= 0 Then
                         'OK
                     Else
-                        err_no_149(i) = "1"
+                        datacheck_se_errors.err_no_149(i) = "1"
                         kj_errmsg_item_info_se.Item(369 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D17-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(369 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -688,7 +688,7 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_150 = "0"
+        datacheck_se_errors.err_no_150 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 ' Every member with D_07 "07" needs a positive D_17. All members share the single
@@ -701,7 +701,7 @@ Partial Module kj_DataChkCommon
                     If dblKojinCnt > 0 Then
                         'OK
                     Else
-                        err_no_150 = "1"
+                        datacheck_se_errors.err_no_150 = "1"
                         kj_errmsg_item_info_se.Item(448 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D17-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(448 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -710,8 +710,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_151) - 1
-            err_no_151(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_151) - 1
+            datacheck_se_errors.err_no_151(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -720,7 +720,7 @@ Partial Module kj_DataChkCommon
                     If IsNumeric(Trim(kj_se_private_rec(i).D_17)) = True And CDec(Trim(kj_se_private_rec(i).D_17)) < 10000000 Then
                         'OK
                     Else
-                        err_no_151(i) = "1"
+                        datacheck_se_errors.err_no_151(i) = "1"
                         kj_errmsg_item_info_se.Item(383 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D17-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(383 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -729,8 +729,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_152) - 1
-            err_no_152(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_152) - 1
+            datacheck_se_errors.err_no_152(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -744,7 +744,7 @@ Partial Module kj_DataChkCommon
                             Else
                                 ' A positive D_17 requires the member to be at least 55.
                                 If CShort(formatNen) < 55 Then
-                                    err_no_152(i) = "1"
+                                    datacheck_se_errors.err_no_152(i) = "1"
                                     kj_errmsg_item_info_se.Item(396 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D17-" & i & vbNullChar).PadRight(8, Chr(0)))
                                     kj_errmsg_info_se.Err_Renamed(396 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                     SE_chkSetaiThird = False
@@ -756,7 +756,7 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_153 = "0"
+        datacheck_se_errors.err_no_153 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -823,7 +823,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinCnt And dblKojinCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_153 = "1"
+                    datacheck_se_errors.err_no_153 = "1"
                     kj_errmsg_item_info_se.Item(409, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(409).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -841,7 +841,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinSnkKaisuCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinSnkKaisuCnt And dblKojinSnkKaisuCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_153 = "1"
+                    datacheck_se_errors.err_no_153 = "1"
                     kj_errmsg_item_info_se.Item(409, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(409).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -857,7 +857,7 @@ Partial Module kj_DataChkCommon
                 If dblSetaiCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblSetaiCnt And dblSetaiCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_153 = "1"
+                    datacheck_se_errors.err_no_153 = "1"
                     kj_errmsg_item_info_se.Item(409, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(409).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -865,7 +865,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_154 = "0"
+        datacheck_se_errors.err_no_154 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -924,7 +924,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinCnt And dblKojinCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_154 = "1"
+                    datacheck_se_errors.err_no_154 = "1"
                     kj_errmsg_item_info_se.Item(410, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(410).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -940,7 +940,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinSnkKaisuCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinSnkKaisuCnt And dblKojinSnkKaisuCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_154 = "1"
+                    datacheck_se_errors.err_no_154 = "1"
                     kj_errmsg_item_info_se.Item(410, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(410).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -956,7 +956,7 @@ Partial Module kj_DataChkCommon
                 If dblSetaiCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblSetaiCnt And dblSetaiCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_154 = "1"
+                    datacheck_se_errors.err_no_154 = "1"
                     kj_errmsg_item_info_se.Item(410, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(410).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -964,7 +964,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_155 = "0"
+        datacheck_se_errors.err_no_155 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -1022,7 +1022,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinCnt And dblKojinCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_155 = "1"
+                    datacheck_se_errors.err_no_155 = "1"
                     kj_errmsg_item_info_se.Item(411, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(411).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1038,7 +1038,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinSnkKaisuCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblKojinSnkKaisuCnt And dblKojinSnkKaisuCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_155 = "1"
+                    datacheck_se_errors.err_no_155 = "1"
                     kj_errmsg_item_info_se.Item(411, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(411).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1054,7 +1054,7 @@ Partial Module kj_DataChkCommon
                 If dblSetaiCnt = 0 And dblKkolSetaiCnt = 0 Then
                 ElseIf dblKkolSetaiCnt * 0.9 < dblSetaiCnt And dblSetaiCnt < dblKkolSetaiCnt * 1.1 Then
                 Else
-                    err_no_155 = "1"
+                    datacheck_se_errors.err_no_155 = "1"
                     kj_errmsg_item_info_se.Item(411, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(411).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1064,7 +1064,7 @@ Partial Module kj_DataChkCommon
 
         ' The two tests make B_46 > 0 hold exactly when A_08 is between "2" and "8". Both sides
         ' write err_no_156 and slot 412.
-        err_no_156 = "0"
+        datacheck_se_errors.err_no_156 = "0"
         dblKojinCnt = 0
         If IsNumeric(Trim(SeRec.B_46)) = True Then
             dblKojinCnt = CDec(Trim(SeRec.B_46))
@@ -1073,7 +1073,7 @@ Partial Module kj_DataChkCommon
             If "2" <= SeRec.A_08 And SeRec.A_08 <= "8" Then
                 'OK
             Else
-                err_no_156 = "1"
+                datacheck_se_errors.err_no_156 = "1"
                 kj_errmsg_item_info_se.Item(412, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(412).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1083,7 +1083,7 @@ Partial Module kj_DataChkCommon
             If 0 < dblKojinCnt Then
                 'OK
             Else
-                err_no_156 = "1"
+                datacheck_se_errors.err_no_156 = "1"
                 kj_errmsg_item_info_se.Item(412, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(412).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1091,7 +1091,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' Same two-way rule for E_46, using slot 413.
-        err_no_157 = "0"
+        datacheck_se_errors.err_no_157 = "0"
         dblKojinCnt = 0
         If IsNumeric(Trim(SeRec.E_46)) = True Then
             dblKojinCnt = CDec(Trim(SeRec.E_46))
@@ -1100,7 +1100,7 @@ Partial Module kj_DataChkCommon
             If "2" <= SeRec.A_08 And SeRec.A_08 <= "8" Then
                 'OK
             Else
-                err_no_157 = "1"
+                datacheck_se_errors.err_no_157 = "1"
                 kj_errmsg_item_info_se.Item(413, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(413).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1110,14 +1110,14 @@ Partial Module kj_DataChkCommon
             If 0 < dblKojinCnt Then
                 'OK
             Else
-                err_no_157 = "1"
+                datacheck_se_errors.err_no_157 = "1"
                 kj_errmsg_item_info_se.Item(413, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(413).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_158 = "0"
+        datacheck_se_errors.err_no_158 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.C_45)) = True Then
@@ -1131,12 +1131,12 @@ Partial Module kj_DataChkCommon
         ' range is not flagged.
         If "2" <= SeRec.A_08 And SeRec.A_08 <= "8" Then
             If dblKojinCnt = 0 And dblKojinSnkKaisuCnt > 0 Then
-                err_no_158 = "1"
+                datacheck_se_errors.err_no_158 = "1"
                 kj_errmsg_item_info_se.Item(414, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(414).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             ElseIf dblKojinCnt > 0 And dblKojinSnkKaisuCnt = 0 Then
-                err_no_158 = "1"
+                datacheck_se_errors.err_no_158 = "1"
                 kj_errmsg_item_info_se.Item(414, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(414).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1146,14 +1146,14 @@ Partial Module kj_DataChkCommon
             If "2" <= SeRec.A_08 And SeRec.A_08 <= "8" Then
                 'OK
             Else
-                err_no_158 = "1"
+                datacheck_se_errors.err_no_158 = "1"
                 kj_errmsg_item_info_se.Item(414, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(414).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_159 = "0"
+        datacheck_se_errors.err_no_159 = "0"
         ' When A_09 is "5", the head's trimmed D_07 must be one of the listed codes or blank; flag
         ' "2".
         If SeRec.A_09 = "5" Then
@@ -1161,14 +1161,14 @@ Partial Module kj_DataChkCommon
                 Case "04", "05", "07", "08", "09", "10", "11", ""
                     'OK
                 Case Else
-                    err_no_159 = "1"
+                    datacheck_se_errors.err_no_159 = "1"
                     kj_errmsg_item_info_se.Item(415, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A09" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(415).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
             End Select
         End If
 
-        err_no_160 = "0"
+        datacheck_se_errors.err_no_160 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.B_45)) = True Then
@@ -1190,14 +1190,14 @@ Partial Module kj_DataChkCommon
         If dblKojinCnt > CDec(kj_strIniValIryoFuka) Then
             If dblKojinSnkKaisuCnt > 0 Then
             Else
-                err_no_160 = "1"
+                datacheck_se_errors.err_no_160 = "1"
                 kj_errmsg_item_info_se.Item(416, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B45" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(416).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_161 = "0"
+        datacheck_se_errors.err_no_161 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.E_45)) = True Then
@@ -1216,14 +1216,14 @@ Partial Module kj_DataChkCommon
         If dblKojinCnt > CDec(kj_strIniValKokiFuka) Then
             If dblKojinSnkKaisuCnt > 0 Then
             Else
-                err_no_161 = "1"
+                datacheck_se_errors.err_no_161 = "1"
                 kj_errmsg_item_info_se.Item(417, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E45" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(417).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_162 = "0"
+        datacheck_se_errors.err_no_162 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.C_45)) = True Then
@@ -1242,21 +1242,21 @@ Partial Module kj_DataChkCommon
         If dblKojinCnt > CDec(kj_strIniValKaigoFuka) Then
             If dblKojinSnkKaisuCnt > 0 Then
             Else
-                err_no_162 = "1"
+                datacheck_se_errors.err_no_162 = "1"
                 kj_errmsg_item_info_se.Item(418, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C45" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(418).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_163 = "0"
+        datacheck_se_errors.err_no_163 = "0"
         ' Applies only when both fields are numeric; a blank B_48 or B_49 skips the limit.
         If IsNumeric(Trim(SeRec.B_48)) = True And IsNumeric(Trim(SeRec.B_49)) = True Then
             If CDec(Trim(SeRec.B_48)) > 0 Then
                 If CDec(Trim(SeRec.B_49)) <= CDec(kj_strIniValIryoFuka) Then
                     'OK
                 Else
-                    err_no_163 = "1"
+                    datacheck_se_errors.err_no_163 = "1"
                     kj_errmsg_item_info_se.Item(419, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B48" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(419).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1264,13 +1264,13 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_164 = "0"
+        datacheck_se_errors.err_no_164 = "0"
         If IsNumeric(Trim(SeRec.E_48)) = True And IsNumeric(Trim(SeRec.E_49)) = True Then
             If CDec(Trim(SeRec.E_48)) > 0 Then
                 If CDec(Trim(SeRec.E_49)) <= CDec(kj_strIniValKokiFuka) Then
                     'OK
                 Else
-                    err_no_164 = "1"
+                    datacheck_se_errors.err_no_164 = "1"
                     kj_errmsg_item_info_se.Item(420, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E48" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(420).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1278,13 +1278,13 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_165 = "0"
+        datacheck_se_errors.err_no_165 = "0"
         If IsNumeric(Trim(SeRec.C_48)) = True And IsNumeric(Trim(SeRec.C_49)) = True Then
             If CDec(Trim(SeRec.C_48)) > 0 Then
                 If CDec(Trim(SeRec.C_49)) <= CDec(kj_strIniValKaigoFuka) Then
                     'OK
                 Else
-                    err_no_165 = "1"
+                    datacheck_se_errors.err_no_165 = "1"
                     kj_errmsg_item_info_se.Item(421, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C48" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(421).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1292,13 +1292,13 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_166 = "0"
+        datacheck_se_errors.err_no_166 = "0"
         ' The two tests make A_06 = "1" hold exactly when the head's D_02 is "4".
         If SeRec.A_06 = "1" Then
             If kj_se_private_rec(0).D_02 = "4" Then
                 'OK
             Else
-                err_no_166 = "1"
+                datacheck_se_errors.err_no_166 = "1"
                 kj_errmsg_item_info_se.Item(422, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A06" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(422).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1308,7 +1308,7 @@ Partial Module kj_DataChkCommon
             If SeRec.A_06 = "1" Then
                 'OK
             Else
-                err_no_166 = "1"
+                datacheck_se_errors.err_no_166 = "1"
                 kj_errmsg_item_info_se.Item(422, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A06" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(422).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiThird = False
@@ -1317,7 +1317,7 @@ Partial Module kj_DataChkCommon
 
         ' Only the first member with D_02 "1" decides the rule, because the loop exits after it. A
         ' blank or non-numeric B_24 passes.
-        err_no_167 = "0"
+        datacheck_se_errors.err_no_167 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 If kj_se_private_rec(i).D_02 = "1" Then
@@ -1325,7 +1325,7 @@ Partial Module kj_DataChkCommon
                         If (CDec(Trim(SeRec.B_24)) = 0) Then
                             'OK
                         Else
-                            err_no_167 = "1"
+                            datacheck_se_errors.err_no_167 = "1"
                             kj_errmsg_item_info_se.Item(423, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B24" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(423).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -1337,7 +1337,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' Same first-match rule for E_24; this one writes flag "1" where the B_24 rule writes "2".
-        err_no_168 = "0"
+        datacheck_se_errors.err_no_168 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 If kj_se_private_rec(i).D_02 = "1" Then
@@ -1345,7 +1345,7 @@ Partial Module kj_DataChkCommon
                         If (CDec(Trim(SeRec.E_24)) = 0) Then
                             'OK
                         Else
-                            err_no_168 = "1"
+                            datacheck_se_errors.err_no_168 = "1"
                             kj_errmsg_item_info_se.Item(424, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E24" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(424).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -1358,7 +1358,7 @@ Partial Module kj_DataChkCommon
 
         ' Only the first member with D_02 "1" aged 40 to 64 at the reference date is checked
         ' against C_24.
-        err_no_169 = "0"
+        datacheck_se_errors.err_no_169 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 formatNen = ""
@@ -1372,7 +1372,7 @@ Partial Module kj_DataChkCommon
                                 If (CDec(Trim(SeRec.C_24)) = 0) Then
                                     'OK
                                 Else
-                                    err_no_169 = "1"
+                                    datacheck_se_errors.err_no_169 = "1"
                                     kj_errmsg_item_info_se.Item(425, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C24" & vbNullChar).PadRight(8, Chr(0)))
                                     kj_errmsg_info_se.Err_Renamed(425).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                     SE_chkSetaiThird = False
@@ -1387,7 +1387,7 @@ Partial Module kj_DataChkCommon
 
         ' This rule and the one after it together make B_05 > 0 hold exactly when some member has
         ' D_02 "1".
-        err_no_170 = "0"
+        datacheck_se_errors.err_no_170 = "0"
         dblKojinCnt = 0
         If IsNumeric(Trim(SeRec.B_05)) = True Then
             dblKojinCnt = CDec(Trim(SeRec.B_05))
@@ -1398,7 +1398,7 @@ Partial Module kj_DataChkCommon
                     If dblKojinCnt > 0 Then
                         'OK
                     Else
-                        err_no_170 = "1"
+                        datacheck_se_errors.err_no_170 = "1"
                         kj_errmsg_item_info_se.Item(426, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B05" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(426).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -1421,7 +1421,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_170 = "1"
+                    datacheck_se_errors.err_no_170 = "1"
                     kj_errmsg_item_info_se.Item(426, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B05" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(426).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1431,12 +1431,12 @@ Partial Module kj_DataChkCommon
 
         ' When a member has D_02 "1", E_05 must be non-blank and, if numeric, above zero. Only the
         ' first such member is looked at, because the loop exits after it.
-        err_no_171 = "0"
+        datacheck_se_errors.err_no_171 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 If kj_se_private_rec(i).D_02 = "1" Then
                     If Trim(SeRec.E_05) = "" Then
-                        err_no_171 = "1"
+                        datacheck_se_errors.err_no_171 = "1"
                         kj_errmsg_item_info_se.Item(427, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E05" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(427).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -1445,7 +1445,7 @@ Partial Module kj_DataChkCommon
                         If CDec(Trim(SeRec.E_05)) > 0 Then
                             'OK
                         Else
-                            err_no_171 = "1"
+                            datacheck_se_errors.err_no_171 = "1"
                             kj_errmsg_item_info_se.Item(427, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E05" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(427).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -1473,7 +1473,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_171 = "1"
+                    datacheck_se_errors.err_no_171 = "1"
                     kj_errmsg_item_info_se.Item(427, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E05" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(427).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1481,7 +1481,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_172 = "0"
+        datacheck_se_errors.err_no_172 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 formatNen = ""
@@ -1494,7 +1494,7 @@ Partial Module kj_DataChkCommon
                         ' exits after it. The flag written is "2".
                         If kj_se_private_rec(i).D_02 = "1" And 40 <= CShort(formatNen) And CShort(formatNen) < 65 Then
                             If Trim(SeRec.C_05) = "" Then
-                                err_no_172 = "1"
+                                datacheck_se_errors.err_no_172 = "1"
                                 kj_errmsg_item_info_se.Item(428, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C05" & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(428).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -1503,7 +1503,7 @@ Partial Module kj_DataChkCommon
                                 If CDec(Trim(SeRec.C_05)) > 0 Then
                                     'OK
                                 Else
-                                    err_no_172 = "1"
+                                    datacheck_se_errors.err_no_172 = "1"
                                     kj_errmsg_item_info_se.Item(428, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C05" & vbNullChar).PadRight(8, Chr(0)))
                                     kj_errmsg_info_se.Err_Renamed(428).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                     SE_chkSetaiThird = False
@@ -1542,7 +1542,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_172 = "1"
+                    datacheck_se_errors.err_no_172 = "1"
                     kj_errmsg_item_info_se.Item(428, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C05" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(428).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1552,7 +1552,7 @@ Partial Module kj_DataChkCommon
 
         ' Some member with D_02 "2" or "3" requires B_25 > 0, and the block after this one
         ' requires the reverse. A blank or non-numeric B_25 counts as 0.
-        err_no_173 = "0"
+        datacheck_se_errors.err_no_173 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 If kj_se_private_rec(i).D_02 = "2" Or kj_se_private_rec(i).D_02 = "3" Then
@@ -1563,7 +1563,7 @@ Partial Module kj_DataChkCommon
                     If (dblKojinCnt > 0) Then
                         'OK
                     Else
-                        err_no_173 = "1"
+                        datacheck_se_errors.err_no_173 = "1"
                         kj_errmsg_item_info_se.Item(429, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B25" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(429).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -1590,7 +1590,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_173 = "1"
+                    datacheck_se_errors.err_no_173 = "1"
                     kj_errmsg_item_info_se.Item(429, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B25" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(429).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1599,7 +1599,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' Same pair of rules for E_25.
-        err_no_174 = "0"
+        datacheck_se_errors.err_no_174 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 If kj_se_private_rec(i).D_02 = "2" Or kj_se_private_rec(i).D_02 = "3" Then
@@ -1610,7 +1610,7 @@ Partial Module kj_DataChkCommon
                     If (dblKojinCnt > 0) Then
                         'OK
                     Else
-                        err_no_174 = "1"
+                        datacheck_se_errors.err_no_174 = "1"
                         kj_errmsg_item_info_se.Item(430, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E25" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(430).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -1637,7 +1637,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_174 = "1"
+                    datacheck_se_errors.err_no_174 = "1"
                     kj_errmsg_item_info_se.Item(430, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E25" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(430).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1646,7 +1646,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' Same pair of rules for C_25, limited to members aged 40 to 64, with flag "2".
-        err_no_175 = "0"
+        datacheck_se_errors.err_no_175 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
                 formatNen = ""
@@ -1663,7 +1663,7 @@ Partial Module kj_DataChkCommon
                             If (dblKojinCnt > 0) Then
                                 'OK
                             Else
-                                err_no_175 = "1"
+                                datacheck_se_errors.err_no_175 = "1"
                                 kj_errmsg_item_info_se.Item(431, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C25" & vbNullChar).PadRight(8, Chr(0)))
                                 kj_errmsg_info_se.Err_Renamed(431).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiThird = False
@@ -1700,7 +1700,7 @@ Partial Module kj_DataChkCommon
                     End If
                 Next i
                 If dblKojinSnkKaisuCnt = 0 Then
-                    err_no_175 = "1"
+                    datacheck_se_errors.err_no_175 = "1"
                     kj_errmsg_item_info_se.Item(431, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C25" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(431).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1747,7 +1747,7 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_176 = "0"
+        datacheck_se_errors.err_no_176 = "0"
         If SeRec.A_08 = "2" Then
             dblKojinSnkKaisuCnt = 0
             If SeRec.A_06 = "1" Then
@@ -1765,14 +1765,14 @@ Partial Module kj_DataChkCommon
             If dblKojinCnt - (150000 * dblKkolSetaiCnt) <= 330000 + (520000 * dblKojinSnkKaisuCnt) Then
                 'OK
             Else
-                err_no_176 = "1"
+                datacheck_se_errors.err_no_176 = "1"
                 kj_errmsg_item_info_se.Item(432, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(432).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_177 = "0"
+        datacheck_se_errors.err_no_177 = "0"
         If SeRec.A_08 = "3" Or _
         SeRec.A_08 = "4" Or _
         SeRec.A_08 = "5" Then
@@ -1790,28 +1790,28 @@ Partial Module kj_DataChkCommon
                (dblKojinCnt - (150000 * dblKkolSetaiCnt) <= 330000 + (285000 * dblKojinSnkKaisuCnt)) Then
                 'OK
             Else
-                err_no_177 = "1"
+                datacheck_se_errors.err_no_177 = "1"
                 kj_errmsg_item_info_se.Item(433, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(433).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_178 = "0"
+        datacheck_se_errors.err_no_178 = "0"
         If SeRec.A_08 = "6" Or SeRec.A_08 = "7" Or SeRec.A_08 = "8" Then
             ' Worked example: dblKojinCnt 450,000 with one counted member gives 450,000 - 150,000
             ' = 300,000, which is within 330,000 and passes.
             If dblKojinCnt - (150000 * dblKkolSetaiCnt) <= 330000 Then
                 'OK
             Else
-                err_no_178 = "1"
+                datacheck_se_errors.err_no_178 = "1"
                 kj_errmsg_item_info_se.Item(434, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(434).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_179 = "0"
+        datacheck_se_errors.err_no_179 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -1843,13 +1843,13 @@ Partial Module kj_DataChkCommon
         If dblKkolSetaiCnt * dblKojinCnt = dblSetaiCnt * dblKojinSnkKaisuCnt Then
             'OK
         Else
-            err_no_179 = "1"
+            datacheck_se_errors.err_no_179 = "1"
             kj_errmsg_item_info_se.Item(435, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B03" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(435).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
         End If
 
-        err_no_180 = "0"
+        datacheck_se_errors.err_no_180 = "0"
         If kj_se_private_rec(0).D_02 <> "4" Then
             dblKojinCnt = 0
             dblKojinSnkKaisuCnt = 0
@@ -1873,7 +1873,7 @@ Partial Module kj_DataChkCommon
                 If dblKojinSnkKaisuCnt <= dblKojinCnt * 0.5 Then
                     'OK
                 Else
-                    err_no_180 = "1"
+                    datacheck_se_errors.err_no_180 = "1"
                     kj_errmsg_item_info_se.Item(436, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(436).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1881,7 +1881,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_181 = "0"
+        datacheck_se_errors.err_no_181 = "0"
         If kj_se_private_rec(0).D_02 = "4" Then
             dblKojinCnt = 0
             dblKojinSnkKaisuCnt = 0
@@ -1906,7 +1906,7 @@ Partial Module kj_DataChkCommon
                     If CDec(Trim(SeRec.B_41)) <= dblKojinCnt * 0.5 Then
                         'OK
                     Else
-                        err_no_181 = "1"
+                        datacheck_se_errors.err_no_181 = "1"
                         kj_errmsg_item_info_se.Item(437, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(437).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -1916,7 +1916,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' B_24 = 0 with a positive B_04 requires at least one member with D_02 "1".
-        err_no_182 = "0"
+        datacheck_se_errors.err_no_182 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -1937,7 +1937,7 @@ Partial Module kj_DataChkCommon
                 If (dblKojinCnt = 1) Then
                     'OK
                 Else
-                    err_no_182 = "1"
+                    datacheck_se_errors.err_no_182 = "1"
                     kj_errmsg_item_info_se.Item(438, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B04" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(438).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1945,7 +1945,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_183 = "0"
+        datacheck_se_errors.err_no_183 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -1966,7 +1966,7 @@ Partial Module kj_DataChkCommon
                 If (dblKojinCnt = 1) Then
                     'OK
                 Else
-                    err_no_183 = "1"
+                    datacheck_se_errors.err_no_183 = "1"
                     kj_errmsg_item_info_se.Item(439, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E04" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(439).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -1975,7 +1975,7 @@ Partial Module kj_DataChkCommon
         End If
 
         ' For C_04 the matching member must also be aged 40 to 64.
-        err_no_184 = "0"
+        datacheck_se_errors.err_no_184 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         dblSetaiCnt = 0
@@ -2004,7 +2004,7 @@ Partial Module kj_DataChkCommon
                 If (dblKojinCnt = 1) Then
                     'OK
                 Else
-                    err_no_184 = "1"
+                    datacheck_se_errors.err_no_184 = "1"
                     kj_errmsg_item_info_se.Item(440, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C04" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(440).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -2012,14 +2012,14 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_185 = "0"
+        datacheck_se_errors.err_no_185 = "0"
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             ' A head with D_02 "4" needs at least one other member, so D_00 must be 2 or more.
             If kj_se_private_rec(0).D_02 = "4" Then
                 If CShort(Trim(SeRec.D_00)) >= 2 Then
                     'OK
                 Else
-                    err_no_185 = "1"
+                    datacheck_se_errors.err_no_185 = "1"
                     kj_errmsg_item_info_se.Item(441, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A06" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(441).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -2029,7 +2029,7 @@ Partial Module kj_DataChkCommon
 
         ' A positive B_02 requires a positive B_10. The same pairing follows for B_22 with B_30
         ' and B_42 with B_50, all with flag "2".
-        err_no_186 = "0"
+        datacheck_se_errors.err_no_186 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.B_02)) = True Then
@@ -2042,14 +2042,14 @@ Partial Module kj_DataChkCommon
             If (dblKojinSnkKaisuCnt > 0) Then
                 'OK
             Else
-                err_no_186 = "1"
+                datacheck_se_errors.err_no_186 = "1"
                 kj_errmsg_item_info_se.Item(442, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B02" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(442).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_187 = "0"
+        datacheck_se_errors.err_no_187 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.B_22)) = True Then
@@ -2062,14 +2062,14 @@ Partial Module kj_DataChkCommon
             If dblKojinSnkKaisuCnt > 0 Then
                 'OK
             Else
-                err_no_187 = "1"
+                datacheck_se_errors.err_no_187 = "1"
                 kj_errmsg_item_info_se.Item(443, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B22" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(443).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_188 = "0"
+        datacheck_se_errors.err_no_188 = "0"
         dblKojinCnt = 0
         dblKojinSnkKaisuCnt = 0
         If IsNumeric(Trim(SeRec.B_42)) = True Then
@@ -2082,15 +2082,15 @@ Partial Module kj_DataChkCommon
             If dblKojinSnkKaisuCnt > 0 Then
                 'OK
             Else
-                err_no_188 = "1"
+                datacheck_se_errors.err_no_188 = "1"
                 kj_errmsg_item_info_se.Item(444, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B42" & vbNullChar).PadRight(8, Chr(0)))
                 kj_errmsg_info_se.Err_Renamed(444).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiThird = False
             End If
         End If
 
-        err_no_189 = "0"
-        err_no_190 = "0"
+        datacheck_se_errors.err_no_189 = "0"
+        datacheck_se_errors.err_no_190 = "0"
 
         ' err_no_189 is only cleared here; err_no_190 belongs to the E_03 rule below.
         dblKojinCnt = 0
@@ -2122,13 +2122,13 @@ Partial Module kj_DataChkCommon
         If dblKkolSetaiCnt * dblKojinCnt = dblSetaiCnt * dblKojinSnkKaisuCnt Then
             'OK
         Else
-            err_no_190 = "1"
+            datacheck_se_errors.err_no_190 = "1"
             kj_errmsg_item_info_se.Item(446, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E03" & vbNullChar).PadRight(8, Chr(0)))
             kj_errmsg_info_se.Err_Renamed(446).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiThird = False
         End If
 
-        err_no_191 = "0"
+        datacheck_se_errors.err_no_191 = "0"
         formatNen = ""
         With kj_se_private_rec(0)
             If .D_03 = "0" Then
@@ -2143,7 +2143,7 @@ Partial Module kj_DataChkCommon
                            ("4" = .D_02 And CShort(formatNen) <= 110) Then
                             'OK
                         Else
-                            err_no_191 = "1"
+                            datacheck_se_errors.err_no_191 = "1"
                             kj_errmsg_item_info_se.Item(447, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D03-0" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(447).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -2153,8 +2153,8 @@ Partial Module kj_DataChkCommon
             End If
         End With
 
-        For i = 0 To UBound(err_no_192) - 1
-            err_no_192(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_192) - 1
+            datacheck_se_errors.err_no_192(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 1 To CShort(Trim(SeRec.D_00)) - 1
@@ -2169,7 +2169,7 @@ Partial Module kj_DataChkCommon
                         If 0 <= CShort(formatNen) And CShort(formatNen) < 75 Then
                             'OK
                         Else
-                            err_no_192(i - 1) = "1"
+                            datacheck_se_errors.err_no_192(i - 1) = "1"
                             kj_errmsg_item_info_se.Item(486 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-" & i & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_info_se.Err_Renamed(486 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                             SE_chkSetaiThird = False
@@ -2179,8 +2179,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_193) - 1
-            err_no_193(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_193) - 1
+            datacheck_se_errors.err_no_193(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -2189,7 +2189,7 @@ Partial Module kj_DataChkCommon
                 If kj_ChkSyotokuUmu(kj_se_private_rec(i).D_06) = True Then
                     'OK
                 Else
-                    err_no_193(i) = "1"
+                    datacheck_se_errors.err_no_193(i) = "1"
                     kj_errmsg_item_info_se.Item(461 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D06-" & i & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(461 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiThird = False
@@ -2197,8 +2197,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_194) - 1
-            err_no_194(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_194) - 1
+            datacheck_se_errors.err_no_194(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -2211,7 +2211,7 @@ Partial Module kj_DataChkCommon
                     If dblKojinCnt > 0 Then
                         'OK
                     Else
-                        err_no_194(i) = "1"
+                        datacheck_se_errors.err_no_194(i) = "1"
                         kj_errmsg_item_info_se.Item(474 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(474 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -2220,8 +2220,8 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        For i = 0 To UBound(err_no_195) - 1
-            err_no_195(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_195) - 1
+            datacheck_se_errors.err_no_195(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             For i = 0 To CShort(Trim(SeRec.D_00)) - 1
@@ -2231,7 +2231,7 @@ Partial Module kj_DataChkCommon
                     If kj_ChkSyotokuUmu(kj_se_private_rec(i).D_06) = True Then
                         'OK
                     Else
-                        err_no_195(i) = "1"
+                        datacheck_se_errors.err_no_195(i) = "1"
                         kj_errmsg_item_info_se.Item(499 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-" & i & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(499 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiThird = False
@@ -2249,7 +2249,7 @@ Partial Module kj_DataChkCommon
 ' err_no_000 and slot 0 and returns False. Rules after the failing statement are never evaluated,
 ' and their err_no_ variables keep whatever value they held before this call.
 ChkData_SE_ChkSetaiThird_Err:
-        err_no_000 = "1"
+        datacheck_se_errors.err_no_000 = "1"
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
         SE_chkSetaiThird = False
     End Function

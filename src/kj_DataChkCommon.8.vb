@@ -38,12 +38,12 @@ Partial Module kj_DataChkCommon
         SE_chkSetaiFourth = True
 
         '' V12.0  A13　なし　A18・O16　ありは、すでにチェック済み----- ADD START
-        err_no_196 = "0"
+        datacheck_se_errors.err_no_196 = "0"
         With kj_se_details_rec
             ' A_13 and A_18 must be both zero or both nonzero. Each direction uses its own slot,
             ' and the item listed first is the one that is missing.
             If (CNum(.A_13) > 0) And (CNum(.A_18) = 0) Then
-                err_no_196 = "1" '' A13　, B42, E42, C42 
+                datacheck_se_errors.err_no_196 = "1" '' A13　, B42, E42, C42 
                 kj_errmsg_item_info_se(512, 0).Item_no = "A18" & vbNullChar
                 kj_errmsg_item_info_se(512, 1).Item_no = "A13" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(512).Err_Flg = "2" & vbNullChar
@@ -52,9 +52,9 @@ Partial Module kj_DataChkCommon
             '' V12.0  A13　なし　A18・O16　ありは、すでにチェック済み----- ADD END
 
             '' V12.0  B46　保険者数　なし　A18・O16　ありは、すでにチェック済み----- ADD START
-            err_no_197 = "0"
+            datacheck_se_errors.err_no_197 = "0"
             If (CNum(.A_18) > 0) And (CNum(.A_13) = 0) Then
-                err_no_197 = "1" '' A13　, B42, E42, C42 
+                datacheck_se_errors.err_no_197 = "1" '' A13　, B42, E42, C42 
                 kj_errmsg_item_info_se(513, 0).Item_no = "A13" & vbNullChar
                 kj_errmsg_item_info_se(513, 1).Item_no = "A18" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(513).Err_Flg = "2" & vbNullChar
@@ -62,14 +62,14 @@ Partial Module kj_DataChkCommon
             End If
             '' V12.0  B46　保険者数　なし　A18・O16　ありは、すでにチェック済み----- ADD END
 
-            err_no_198 = "0"
+            datacheck_se_errors.err_no_198 = "0"
             ' For A_21 of 2, 5 or 6, an A_08 of 1 always fails, and the B46 item is added only
             ' when B_46 is also zero. With any other A_08, B_46 must be nonzero. Slot 514 lists
             ' different items in each branch.
             If (CNum(.A_21) = 2) Or (CNum(.A_21) = 5) Or (CNum(.A_21) = 6) Then
                 '' ''V13.0 20140204 当年・過年度区分=国保以外  都道府県コード（A08）なら加入保険者数(B46)＞0  V8.2             ----- UPD START
                 If (CNum(.A_08) = 1) And (CNum(.B_46) = 0) Then
-                    err_no_198 = "1" '' A08,B46
+                    datacheck_se_errors.err_no_198 = "1" '' A08,B46
                     kj_errmsg_item_info_se(514, 0).Item_no = "A08" & vbNullChar
                     kj_errmsg_item_info_se(514, 1).Item_no = "B46" & vbNullChar
                     kj_errmsg_item_info_se(514, 2).Item_no = "A21" & vbNullChar
@@ -78,7 +78,7 @@ Partial Module kj_DataChkCommon
                 Else
                     '' 1  都道府県コード なら 加入者数 誤り
                     If (CNum(.A_08) = 1) Then
-                        err_no_198 = "1" '' A21, B46 is Not 国保
+                        datacheck_se_errors.err_no_198 = "1" '' A21, B46 is Not 国保
                         kj_errmsg_item_info_se(514, 0).Item_no = "A08" & vbNullChar
                         kj_errmsg_item_info_se(514, 1).Item_no = "A21" & vbNullChar
                         kj_errmsg_info_se.Err_Renamed(514).Err_Flg = "1" & vbNullChar
@@ -86,7 +86,7 @@ Partial Module kj_DataChkCommon
                     Else
                         '' 国保以外 加入者数　０ならば エラー
                         If CNum(.B_46) = 0 Then
-                            err_no_198 = "1" '' A21, B46 is Not 国保
+                            datacheck_se_errors.err_no_198 = "1" '' A21, B46 is Not 国保
                             kj_errmsg_item_info_se(514, 0).Item_no = "B46" & vbNullChar
                             kj_errmsg_item_info_se(514, 1).Item_no = "A21" & vbNullChar
                             kj_errmsg_info_se.Err_Renamed(514).Err_Flg = "1" & vbNullChar
@@ -98,10 +98,10 @@ Partial Module kj_DataChkCommon
             End If
 
             '' V12.0  B46　保険者数　なし　O16　ありは、すでにチェック済み----- ADD START
-            err_no_199 = "0"
-            err_no_200 = "0"
-            err_no_201 = "0"
-            err_no_202 = "0"
+            datacheck_se_errors.err_no_199 = "0"
+            datacheck_se_errors.err_no_200 = "0"
+            datacheck_se_errors.err_no_201 = "0"
+            datacheck_se_errors.err_no_202 = "0"
             '' V13.0 保険者数、国保合算
             If (CNum(.A_21) = 1) Or (CNum(.A_21) = 3) Or (CNum(.A_21) = 5) Then
                 ' Index 0 of kj_se_details_All_rec is never compared. A record with A_21 of 3 or 5
@@ -114,7 +114,7 @@ Partial Module kj_DataChkCommon
 
                         If (CNum(.A_21) = 3) Or (CNum(.A_21) = 5) Then
                             If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
-                                err_no_199 = "1" '' B44,
+                                datacheck_se_errors.err_no_199 = "1" '' B44,
                                 kj_errmsg_item_info_se(515, 0).Item_no = "B44" & vbNullChar
                                 kj_errmsg_item_info_se(515, 1).Item_no = "A21" & vbNullChar
                                 kj_errmsg_info_se.Err_Renamed(515).Err_Flg = "2" & vbNullChar
@@ -122,7 +122,7 @@ Partial Module kj_DataChkCommon
                             End If
                             ''V13.0 20140207 退職者加入者数チェック 20140207
                             If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
-                                err_no_200 = "1" '' E44,
+                                datacheck_se_errors.err_no_200 = "1" '' E44,
                                 kj_errmsg_item_info_se(516, 0).Item_no = "E44" & vbNullChar
                                 kj_errmsg_item_info_se(516, 1).Item_no = "A21" & vbNullChar
                                 kj_errmsg_info_se.Err_Renamed(516).Err_Flg = "2" & vbNullChar
@@ -137,7 +137,7 @@ Partial Module kj_DataChkCommon
                         If (CNum(.A_21) = 1) Then
 
                             If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
-                                err_no_201 = "1" '' B44,
+                                datacheck_se_errors.err_no_201 = "1" '' B44,
                                 kj_errmsg_item_info_se(517, 0).Item_no = "B44" & vbNullChar
                                 kj_errmsg_item_info_se(517, 1).Item_no = "A21" & vbNullChar
                                 kj_errmsg_info_se.Err_Renamed(517).Err_Flg = "2" & vbNullChar
@@ -145,7 +145,7 @@ Partial Module kj_DataChkCommon
                             End If
                             ''V13.0 20140207 退職者加入者数チェック 20140207
                             If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
-                                err_no_202 = "1" '' E44,
+                                datacheck_se_errors.err_no_202 = "1" '' E44,
                                 kj_errmsg_item_info_se(518, 0).Item_no = "E44" & vbNullChar
                                 kj_errmsg_item_info_se(518, 1).Item_no = "A21" & vbNullChar
                                 kj_errmsg_info_se.Err_Renamed(518).Err_Flg = "2" & vbNullChar
@@ -157,13 +157,13 @@ Partial Module kj_DataChkCommon
             End If
             '' V12.0  B46　保険者数　なし　O16　ありは、すでにチェック済み----- ADD END
 
-            err_no_203 = "0"
+            datacheck_se_errors.err_no_203 = "0"
             If CNum(.A_21) = 7 Then
                 ' The Then branch is empty on purpose. An A_21 of 7 passes only when B_47 + E_47 +
                 ' C_47 is above zero.
                 If (CNum(.B_47) + CNum(.E_47) + CNum(.C_47)) > 0 Then
                 Else
-                    err_no_203 = "1" '' A21,B47,E47,C47
+                    datacheck_se_errors.err_no_203 = "1" '' A21,B47,E47,C47
                     kj_errmsg_item_info_se(519, 0).Item_no = "A21" & vbNullChar
                     kj_errmsg_item_info_se(519, 1).Item_no = "B47" & vbNullChar
                     kj_errmsg_item_info_se(519, 2).Item_no = "E47" & vbNullChar
@@ -200,9 +200,9 @@ Partial Module kj_DataChkCommon
             ' When no member has D_02 = 1, B_05, E_05, C_05, B_09, E_09 and C_09 must all be zero.
             If wHonnin = False Then   '' 本人
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD START
-                err_no_205 = "0"
+                datacheck_se_errors.err_no_205 = "0"
                 If CNum(kj_se_details_rec.B_05) > 0 Then
-                    err_no_205 = "1" ''B05
+                    datacheck_se_errors.err_no_205 = "1" ''B05
                     kj_errmsg_item_info_se(521, 0).Item_no = "B05" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(521).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -210,9 +210,9 @@ Partial Module kj_DataChkCommon
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
 
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD START
-                err_no_206 = "0"
+                datacheck_se_errors.err_no_206 = "0"
                 If CNum(kj_se_details_rec.E_05) > 0 Then
-                    err_no_206 = "1" ''E05
+                    datacheck_se_errors.err_no_206 = "1" ''E05
                     kj_errmsg_item_info_se(522, 0).Item_no = "E05" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(522).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -220,9 +220,9 @@ Partial Module kj_DataChkCommon
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
 
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD START
-                err_no_207 = "0"
+                datacheck_se_errors.err_no_207 = "0"
                 If CNum(kj_se_details_rec.C_05) > 0 Then
-                    err_no_207 = "1" ''C05
+                    datacheck_se_errors.err_no_207 = "1" ''C05
                     kj_errmsg_item_info_se(523, 0).Item_no = "C05" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(523).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -230,9 +230,9 @@ Partial Module kj_DataChkCommon
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
 
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD START
-                err_no_211 = "0"
+                datacheck_se_errors.err_no_211 = "0"
                 If CNum(kj_se_details_rec.B_09) > 0 Then
-                    err_no_211 = "1" ''B09
+                    datacheck_se_errors.err_no_211 = "1" ''B09
                     kj_errmsg_item_info_se(527, 0).Item_no = "B09" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(527).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -240,9 +240,9 @@ Partial Module kj_DataChkCommon
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD END
 
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD START
-                err_no_212 = "0"
+                datacheck_se_errors.err_no_212 = "0"
                 If CNum(kj_se_details_rec.E_09) > 0 Then
-                    err_no_212 = "1" ''E09
+                    datacheck_se_errors.err_no_212 = "1" ''E09
                     kj_errmsg_item_info_se(528, 0).Item_no = "E09" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(528).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -250,9 +250,9 @@ Partial Module kj_DataChkCommon
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD END
 
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD START
-                err_no_213 = "0"
+                datacheck_se_errors.err_no_213 = "0"
                 If CNum(kj_se_details_rec.C_09) > 0 Then
-                    err_no_213 = "1" ''C09
+                    datacheck_se_errors.err_no_213 = "1" ''C09
                     kj_errmsg_item_info_se(529, 0).Item_no = "C09" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(529).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -263,49 +263,49 @@ Partial Module kj_DataChkCommon
             ' When no member has D_02 of 2 or 3, B_25, E_25, C_25, B_29, E_29 and C_29 must all be
             ' zero.
             If wIchiman = False Then  ''2)　被保険者の数と実際入力されているデータ行数が一致する
-                err_no_208 = "0"
+                datacheck_se_errors.err_no_208 = "0"
                 If CNum(kj_se_details_rec.B_25) > 0 Then
-                    err_no_208 = "1" '' B25
+                    datacheck_se_errors.err_no_208 = "1" '' B25
                     kj_errmsg_item_info_se(524, 0).Item_no = "B25" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(524).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
                 End If
 
-                err_no_209 = "0"
+                datacheck_se_errors.err_no_209 = "0"
                 If CNum(kj_se_details_rec.E_25) > 0 Then
-                    err_no_209 = "1" '' E25
+                    datacheck_se_errors.err_no_209 = "1" '' E25
                     kj_errmsg_item_info_se(525, 0).Item_no = "E25" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(525).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
                 End If
 
-                err_no_210 = "0"
+                datacheck_se_errors.err_no_210 = "0"
                 If CNum(kj_se_details_rec.C_25) > 0 Then
-                    err_no_210 = "1" '' C25
+                    datacheck_se_errors.err_no_210 = "1" '' C25
                     kj_errmsg_item_info_se(526, 0).Item_no = "C25" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(526).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
                 End If
                 ''V16.0　個人番号対応-------------------------------ADD STR
-                err_no_214 = "0"
+                datacheck_se_errors.err_no_214 = "0"
                 If CNum(kj_se_details_rec.B_29) > 0 Then
-                    err_no_214 = "1" '' B29
+                    datacheck_se_errors.err_no_214 = "1" '' B29
                     kj_errmsg_item_info_se(530, 0).Item_no = "B29" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(530).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
                 End If
 
-                err_no_215 = "0"
+                datacheck_se_errors.err_no_215 = "0"
                 If CNum(kj_se_details_rec.E_29) > 0 Then
-                    err_no_215 = "1" '' E29
+                    datacheck_se_errors.err_no_215 = "1" '' E29
                     kj_errmsg_item_info_se(531, 0).Item_no = "E29" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(531).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
                 End If
 
-                err_no_216 = "0"
+                datacheck_se_errors.err_no_216 = "0"
                 If CNum(kj_se_details_rec.C_29) > 0 Then
-                    err_no_216 = "1" '' C29
+                    datacheck_se_errors.err_no_216 = "1" '' C29
                     kj_errmsg_item_info_se(532, 0).Item_no = "C29" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(532).Err_Flg = "1" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -314,10 +314,10 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_217 = "0"
+        datacheck_se_errors.err_no_217 = "0"
         ' B_41 and E_41 must be both zero or both nonzero.
         If (CNum(kj_se_details_rec.B_41) = 0 And CNum(kj_se_details_rec.E_41) > 0) Or (CNum(kj_se_details_rec.B_41) > 0 And CNum(kj_se_details_rec.E_41) = 0) Then
-            err_no_217 = "1" '' B41, E41
+            datacheck_se_errors.err_no_217 = "1" '' B41, E41
             kj_errmsg_item_info_se(533, 0).Item_no = "B41" & vbNullChar
             kj_errmsg_item_info_se(533, 1).Item_no = "E41" & vbNullChar
             kj_errmsg_info_se.Err_Renamed(533).Err_Flg = "2" & vbNullChar
@@ -326,21 +326,21 @@ Partial Module kj_DataChkCommon
 
         '' V13.0 再審査等、前期高齢者財政調整額、後期高齢者財政調整額、退職者一部負担金等 は、
         ''       保険者数にかかわらず、必須となった
-        err_no_218 = "0"
+        datacheck_se_errors.err_no_218 = "0"
         ' Both B_43 and E_43 must be nonzero whatever the other counts are. C_43 is required only
         ' when C_45 is nonzero.
         If CNum(kj_se_details_rec.B_43) = 0 Or CNum(kj_se_details_rec.E_43) = 0 Then
-            err_no_218 = "1" '' B43, E43
+            datacheck_se_errors.err_no_218 = "1" '' B43, E43
             kj_errmsg_item_info_se(534, 0).Item_no = "B43" & vbNullChar
             kj_errmsg_item_info_se(534, 1).Item_no = "E43" & vbNullChar
             kj_errmsg_info_se.Err_Renamed(534).Err_Flg = "1" & vbNullChar
             SE_chkSetaiFourth = False
         End If
 
-        err_no_219 = "0"
+        datacheck_se_errors.err_no_219 = "0"
         ' B_47 and E_47 must be both zero or both nonzero.
         If (CNum(kj_se_details_rec.B_47) = 0 And CNum(kj_se_details_rec.E_47) > 0) Or (CNum(kj_se_details_rec.B_47) > 0 And CNum(kj_se_details_rec.E_47) = 0) Then
-            err_no_219 = "1" '' B47, E47
+            datacheck_se_errors.err_no_219 = "1" '' B47, E47
             kj_errmsg_item_info_se(535, 0).Item_no = "B47" & vbNullChar
             kj_errmsg_item_info_se(535, 1).Item_no = "E47" & vbNullChar
             kj_errmsg_info_se.Err_Renamed(535).Err_Flg = "2" & vbNullChar
@@ -348,11 +348,11 @@ Partial Module kj_DataChkCommon
         End If
 
         '' E47-0 B47に何かデータがあるならば、E47-0、C47-0  何かしら値入っている事
-        err_no_220 = "0"
+        datacheck_se_errors.err_no_220 = "0"
         ' A nonzero C_47 needs both B_47 and E_47 to be nonzero.
         If (CNum(kj_se_details_rec.C_47) > 0) Then
             If (CNum(kj_se_details_rec.B_47) = 0 Or CNum(kj_se_details_rec.E_47) = 0) Then
-                err_no_220 = "1" '' B47, E47
+                datacheck_se_errors.err_no_220 = "1" '' B47, E47
                 kj_errmsg_item_info_se(536, 0).Item_no = "B47" & vbNullChar
                 kj_errmsg_item_info_se(536, 1).Item_no = "E47" & vbNullChar
                 kj_errmsg_item_info_se(536, 2).Item_no = "C47" & vbNullChar
@@ -361,12 +361,12 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_221 = "0"
+        datacheck_se_errors.err_no_221 = "0"
         ' When B_45 is below the value in kj_strIniValIryoFuka, B_48 must be zero. A B_45 equal to
         ' that value is not below it, so B_48 may then be set.
         If CNum(kj_se_details_rec.B_45) < CNum(kj_strIniValIryoFuka) Then
             If CNum(kj_se_details_rec.B_48) > 0 Then
-                err_no_221 = "1" '' B48, B45, CNum(kj_strIniValIryoFuka)
+                datacheck_se_errors.err_no_221 = "1" '' B48, B45, CNum(kj_strIniValIryoFuka)
                 kj_errmsg_item_info_se(537, 0).Item_no = "B48" & vbNullChar
                 kj_errmsg_item_info_se(537, 1).Item_no = "B45" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(537).Err_Flg = "2" & vbNullChar
@@ -374,11 +374,11 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_222 = "0"
+        datacheck_se_errors.err_no_222 = "0"
         ' This follows the same pattern for E_45 against kj_strIniValKokiFuka, with E_48.
         If CNum(kj_se_details_rec.E_45) < CNum(kj_strIniValKokiFuka) Then
             If CNum(kj_se_details_rec.E_48) > 0 Then
-                err_no_222 = "1" '' E48, E45, CNum(kj_strIniValKokiFuka)
+                datacheck_se_errors.err_no_222 = "1" '' E48, E45, CNum(kj_strIniValKokiFuka)
                 kj_errmsg_item_info_se(538, 0).Item_no = "E48" & vbNullChar
                 kj_errmsg_item_info_se(538, 1).Item_no = "E45" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(538).Err_Flg = "2" & vbNullChar
@@ -386,11 +386,11 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_223 = "0"
+        datacheck_se_errors.err_no_223 = "0"
         ' This follows the same pattern for C_45 against kj_strIniValKaigoFuka, with C_48.
         If CNum(kj_se_details_rec.C_45) < CNum(kj_strIniValKaigoFuka) Then
             If CNum(kj_se_details_rec.C_48) > 0 Then
-                err_no_223 = "1" '' C48, C45, CNum(kj_strIniValKaigoFuka)
+                datacheck_se_errors.err_no_223 = "1" '' C48, C45, CNum(kj_strIniValKaigoFuka)
                 kj_errmsg_item_info_se(539, 0).Item_no = "C48" & vbNullChar
                 kj_errmsg_item_info_se(539, 1).Item_no = "C45" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(539).Err_Flg = "2" & vbNullChar
@@ -400,12 +400,12 @@ Partial Module kj_DataChkCommon
 
         '' E05-0 【国民健康保険の場合】 B05 生年月日 は 放置老人のみ対象であるため、
         ''       【介護保険】の場合の 被保険者のみ入力必須となった
-        err_no_224 = "0"
+        datacheck_se_errors.err_no_224 = "0"
         If CNum(kj_se_details_rec.A_06) = 2 Then
             If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
                 ' Only member 0 is checked here. With A_06 = 2, its D_02 must not be 4.
                 If CNum(kj_se_private_rec(0).D_02) = 4 Then
-                    err_no_224 = "1" ''D02-0	性格
+                    datacheck_se_errors.err_no_224 = "1" ''D02-0	性格
                     kj_errmsg_item_info_se(540, 0).Item_no = "D02-0" & vbNullChar
                     kj_errmsg_item_info_se(540, 1).Item_no = "A06" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(540).Err_Flg = "1" & vbNullChar
@@ -423,8 +423,8 @@ Partial Module kj_DataChkCommon
         '' E15-b	D15-b	減額認定者の総所得額	 ２１〜
         '' E16-b	D16-b	高額区分	          ２０３０
         ''クリア
-        For i = 0 To UBound(err_no_225) - 1
-            err_no_225(i) = "0"
+        For i = 0 To UBound(datacheck_se_errors.err_no_225) - 1
+            datacheck_se_errors.err_no_225(i) = "0"
         Next i
         If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
             For i = 0 To CShort(Trim(kj_se_details_rec.D_00)) - 1
@@ -441,7 +441,7 @@ Partial Module kj_DataChkCommon
                     If (CNum(kj_se_private_rec(i).D_15) <> 330000) Then
                         ' D_15 must be exactly 330000 for any member whose D_08 + D_12 + D_13 is
                         ' above zero. Member i reports in slot 541 + i, so member 2 uses slot 543.
-                        err_no_225(i) = "1"
+                        datacheck_se_errors.err_no_225(i) = "1"
                         '' V14.0-----ADD END 総所得額をチェックする
 
                         kj_errmsg_item_info_se(541 + i, 0).Item_no = "D08" & "-" & i & vbNullChar
@@ -494,10 +494,10 @@ Partial Module kj_DataChkCommon
             Next i
         End If
 
-        err_no_204 = "0"
+        datacheck_se_errors.err_no_204 = "0"
 
         If wO < 0 Then
-            err_no_204 = "1" '' D16 
+            datacheck_se_errors.err_no_204 = "1" '' D16 
             If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
                 kj_errmsg_item_info_se(520, 0).Item_no = "D16" & "-0" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(520).Err_Flg = "1" & vbNullChar
@@ -505,7 +505,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_226 = "0"
+        datacheck_se_errors.err_no_226 = "0"
         ' When the household total wM is below 330000, the D_16 total must be zero. For example, a
         ' wM of 329999 with any nonzero D_16 fails.
         If (wM < 330000) Then
@@ -513,14 +513,14 @@ Partial Module kj_DataChkCommon
             If wO = 0 Then
             Else
                 '' D16 
-                err_no_226 = "1" '' D16 
+                datacheck_se_errors.err_no_226 = "1" '' D16 
                 kj_errmsg_item_info_se(554, 0).Item_no = "D08" & "-0" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(554).Err_Flg = "2" & vbNullChar
                 SE_chkSetaiFourth = False
             End If
         End If
 
-        err_no_227 = "0"
+        datacheck_se_errors.err_no_227 = "0"
         If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
             For i = 0 To CShort(Trim(kj_se_details_rec.D_00)) - 1
                 ' D_05 gets "01" appended before the age is taken. The reference date joins
@@ -542,7 +542,7 @@ Partial Module kj_DataChkCommon
             ' runs, and C_45 must then be zero.
             If i = CShort(Trim(kj_se_details_rec.D_00)) Then
                 If CNum(kj_se_details_rec.C_45) > 0 Then
-                    err_no_227 = "1" ''
+                    datacheck_se_errors.err_no_227 = "1" ''
                     kj_errmsg_item_info_se(555, 0).Item_no = "D05" & "-0" & vbNullChar
                     kj_errmsg_info_se.Err_Renamed(555).Err_Flg = "2" & vbNullChar
                     SE_chkSetaiFourth = False
@@ -551,10 +551,10 @@ Partial Module kj_DataChkCommon
         End If
 
         '' 40未満の場合
-        err_no_228 = "0"
+        datacheck_se_errors.err_no_228 = "0"
         If CNum(kj_se_details_rec.C_45) > 0 Then
             If CNum(kj_se_details_rec.C_43) = 0 Then
-                err_no_228 = "1" '' C43, C45
+                datacheck_se_errors.err_no_228 = "1" '' C43, C45
                 kj_errmsg_item_info_se(556, 0).Item_no = "C43" & vbNullChar
                 kj_errmsg_item_info_se(556, 1).Item_no = "C45" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(556).Err_Flg = "2" & vbNullChar
@@ -562,7 +562,7 @@ Partial Module kj_DataChkCommon
             End If
         End If
 
-        err_no_229 = "0"
+        datacheck_se_errors.err_no_229 = "0"
         If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
             ' D_02 is compared as text here, so only the exact strings "1", "2" or "3" match. When
             ' member 0 matches and the D_16 total is zero, B_41 must be zero.
@@ -570,7 +570,7 @@ Partial Module kj_DataChkCommon
                 If wO = 0 Then  ''高額区分
                     '' 再計算申請、再審査対象レセプトは、高額区分をＯＦＦ
                     If CNum(kj_se_details_rec.B_41) > 0 Then
-                        err_no_229 = "1" '' B41,
+                        datacheck_se_errors.err_no_229 = "1" '' B41,
                         kj_errmsg_item_info_se(557, 0).Item_no = "B41" & vbNullChar
                         kj_errmsg_info_se.Err_Renamed(557).Err_Flg = "2" & vbNullChar
                         SE_chkSetaiFourth = False
@@ -581,12 +581,12 @@ Partial Module kj_DataChkCommon
 
         '' V14.0 一世帯ごとの限度額（入院・外来、外来の場合は個人ごと）2,000万円を超える場合 世帯合計で
         ''       D48-b	D48-b	再審査等	 ２１〜 (２１以外入ってはいけない)
-        err_no_230 = "0"
+        datacheck_se_errors.err_no_230 = "0"
         ' This is the last rule, so returning False here skips no other check. A wP of 20,000,001
         ' with B_48 = 0 fails.
         If wP > 20000000 Then
             If CNum(kj_se_details_rec.B_48) = 0 Then
-                err_no_230 = "1" '' B48, wP
+                datacheck_se_errors.err_no_230 = "1" '' B48, wP
                 kj_errmsg_item_info_se(558, 0).Item_no = "B48" & vbNullChar
                 kj_errmsg_info_se.Err_Renamed(558).Err_Flg = "2" & vbNullChar
                 Return False
@@ -598,7 +598,7 @@ Partial Module kj_DataChkCommon
 
 ' Flags set before the error keep their values, and slot 0 records the runtime error.
 DaChk_error:
-        err_no_000 = "1"                                    ''エラー
+        datacheck_se_errors.err_no_000 = "1"                                    ''エラー
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = "1" & vbNullChar
         SE_chkSetaiFourth = False
     End Function

@@ -222,7 +222,7 @@ kj_KJLH_HokenOffGet_Err:
         Dim gch2 As System.Runtime.InteropServices.GCHandle
 
         Dim lngTmpAddr As System.IntPtr
-        Dim lngCurAddr As Integer
+        Dim lngCurAddr As System.IntPtr
         Dim lngCount As Integer
         Dim lngMax As Integer
         Dim intLen As Integer
@@ -502,7 +502,7 @@ kj_KJLH_TenpusyoGet1_Err:
         'カレントディレクトリ変更
         ChDir(kj_strIniBinDir)
 
-        o_lngRtnCd = KJLH_CyosaDataSearch(i_strFile & Chr(0), CInt(lngAllocAddr), CInt(lngAllocAddr2))
+        o_lngRtnCd = KJLH_CyosaDataSearch(i_strFile & Chr(0), lngAllocAddr, lngAllocAddr2)
         If o_lngRtnCd <> 0 Then
             GoTo kj_KJLH_CyosaDatSearch_Err
         End If

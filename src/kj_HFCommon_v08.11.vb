@@ -63,10 +63,10 @@ Partial Module kj_HFCommon_v08
         '調査票データの取得
         If kj_strIniValUserKbn = "1" Then
             '個人は入力前データを取得
-            o_lngRtnCd = KJLH_CyosaDataGet(CInt(i_strCyousaCd), kj_strIniDatDir & "\" & i_strFileName & vbNullChar, i_strRecNo & vbNullChar, CInt(j_SAddr))
+            o_lngRtnCd = KJLH_CyosaDataGet(CInt(i_strCyousaCd), kj_strIniDatDir & "\" & i_strFileName & vbNullChar, i_strRecNo & vbNullChar, j_SAddr)
         Else
             '事業所は入力後データを取得
-            o_lngRtnCd = KJLH_CyosaDataGet(CInt(i_strCyousaCd), kj_strIniInDatDir & "\" & i_strFileName & vbNullChar, i_strRecNo & vbNullChar, CInt(j_SAddr))
+            o_lngRtnCd = KJLH_CyosaDataGet(CInt(i_strCyousaCd), kj_strIniInDatDir & "\" & i_strFileName & vbNullChar, i_strRecNo & vbNullChar, j_SAddr)
         End If
 
         ' A nonzero native code is not logged here, because Err.Number is 0; callers must check

@@ -360,7 +360,7 @@ ExceptionHandler:
         Dim lngPtr As IntPtr
         Dim shtLoopCnt As Short
         Dim shtLoopInnerCnt As Short
-        Dim lngStructAddr As Integer
+        Dim lngStructAddr As IntPtr
         Dim lngDataSize As Integer
         Dim lngErrOft As Integer
         Dim gch As GCHandle
@@ -378,7 +378,7 @@ ExceptionHandler:
 
         gch = GCHandle.Alloc(strTmpData, GCHandleType.Pinned)
         lngPtr = gch.AddrOfPinnedObject
-        lngStructAddr = lngPtr.ToInt32
+        lngStructAddr = lngPtr
 
         o_lngRtnCd = KJL_ErrMsgGet(i_strFileName & vbNullChar, i_lngFileNum, lngStructAddr, lngErrOft)
 
@@ -446,7 +446,7 @@ ExceptionHandler:
         Dim lngPtr As IntPtr
         Dim shtLoopCnt As Short
         Dim shtLoopInnerCnt As Short
-        Dim lngStructAddr As Integer
+        Dim lngStructAddr As IntPtr
         Dim lngDataSize As Integer
         Dim gch As GCHandle
 
@@ -469,7 +469,7 @@ ExceptionHandler:
         gch = GCHandle.Alloc(strTmpData, GCHandleType.Pinned)
 
         lngPtr = gch.AddrOfPinnedObject
-        lngStructAddr = lngPtr.ToInt32
+        lngStructAddr = lngPtr
 
         '-- 構造体へデータを格納する --
         For shtLoopCnt = 0 To i_lngFileNum - 1

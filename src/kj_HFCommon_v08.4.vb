@@ -262,7 +262,7 @@ Partial Module kj_HFCommon_v08
         Dim lngPtr As IntPtr
         Dim hGCHandle As Runtime.InteropServices.GCHandle
         Dim lngSize As Integer
-        Dim lngAdr As Integer
+        Dim lngAdr As IntPtr
         Dim strBufWork As String
         Dim intLbound As Short
 
@@ -329,7 +329,7 @@ Partial Module kj_HFCommon_v08
             '-- ポインタを割り当てる
             hGCHandle = Runtime.InteropServices.GCHandle.Alloc(strBufWork, Runtime.InteropServices.GCHandleType.Pinned)
             lngPtr = hGCHandle.AddrOfPinnedObject()
-            lngAdr = lngPtr.ToInt32
+            lngAdr = lngPtr
             hGCHandle.Free()
 
 

@@ -475,10 +475,10 @@ kj_GetCodeName:
         o_lngRtnCd = 0
 
         Dim c As Short
-        Dim i As Integer
+        Dim i As IntPtr
         Dim p As IntPtr
         Dim buf As String = New String(vbNullChar, 20)
-        Dim buffer As Integer
+        Dim buffer As IntPtr
         Dim hGCH As GCHandle
         Dim hGCH2 As GCHandle
 

@@ -72,7 +72,7 @@ Partial Module kj_HFCommon_v08
         gh_log = GCHandle.Alloc(kj_HFVariable_v08.kj_strEraBuf, GCHandleType.Pinned)
         'ポインタ取得
         pnt_lng = gh_log.AddrOfPinnedObject()
-        kj_HFVariable_v08.kj_lngEraPnt = CInt(pnt_lng)
+        kj_HFVariable_v08.kj_lngEraPnt = pnt_lng
         'Byte構造体への変換
         With kj_HFVariable_v08.gl_era_data_info_tbl_standard_byte
             ' Each field is encoded in code page 932, cut to its width and padded with nulls. This
@@ -97,7 +97,7 @@ Partial Module kj_HFCommon_v08
             gh_item = GCHandle.Alloc(kj_HFVariable_v08.kj_strItemBuf, GCHandleType.Pinned)
             'ポインタ取得
             pnt_lng = gh_item.AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngItemPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngItemPnt = pnt_lng
             'Byte構造体への代入
             For lp_Index = 0 To kj_HFVariable_v08.gl_mas_item_tbl.Item_no - 1
                 ' Items are packed one after another. The pointer moves on by the marshalled size
@@ -120,7 +120,7 @@ Partial Module kj_HFCommon_v08
             kj_HFVariable_v08.kj_strCdBuf = New String(vbNullChar, lngSize)
             'ポインタ取得
             pnt_lng = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdBuf, GCHandleType.Pinned).AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngCdPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngCdPnt = pnt_lng
             'コード数
             kj_HFVariable_v08.gl_mas_code_tbl_byte.code_num = kj_DataChkCommon.gl_mas_code_tbl.code_num
             For lp_Index = 0 To kj_DataChkCommon.gl_mas_code_tbl.code_num - 1
@@ -158,7 +158,7 @@ Partial Module kj_HFCommon_v08
             gh_cls = GCHandle.Alloc(kj_HFVariable_v08.kj_strClsBuf, GCHandleType.Pinned)
             'ポインタ取得
             pnt_lng = gh_cls.AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngClsPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngClsPnt = pnt_lng
             'Byte構造体への代入
             For lp_Index = 0 To kj_HFVariable_v08.gl_mas_class_tbl.cls_num - 1
                 ' Class records are marshalled straight from the source table with no byte
@@ -180,7 +180,7 @@ Partial Module kj_HFCommon_v08
             gh_cdt = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdtBuf, GCHandleType.Pinned)
             'ポインタ取得
             pnt_lng = gh_cdt.AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngCdtPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngCdtPnt = pnt_lng
             'Byte構造体への代入
             For lp_Index = 0 To kj_HFVariable_v08.gl_mas_cd_range_tbl.code_num - 1
                 ' Code range records are also marshalled directly, stepping by the size of
@@ -202,7 +202,7 @@ Partial Module kj_HFCommon_v08
             gh_calen = GCHandle.Alloc(kj_HFVariable_v08.kj_strCalenBuf, GCHandleType.Pinned)
             'ポインタ取得
             pnt_lng = gh_calen.AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngCalenPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngCalenPnt = pnt_lng
             'Byte構造体への代入
             For lp_Index = 0 To kj_DataChkCommon.gl_mas_calender_info.era_num - 1
                 ' Like the code table, the calendar byte table ends with exactly era_num entries.
@@ -240,7 +240,7 @@ Partial Module kj_HFCommon_v08
             gh_sysm = GCHandle.Alloc(kj_HFVariable_v08.kj_strSysMBuf, GCHandleType.Pinned)
             'ポインタ取得
             pnt_lng = gh_sysm.AddrOfPinnedObject
-            kj_HFVariable_v08.kj_lngSysMPnt = CInt(pnt_lng)
+            kj_HFVariable_v08.kj_lngSysMPnt = pnt_lng
             'Byte構造体への代入
             For lp_Index = 0 To gl_sysmsg_info_tbl.msg_num - 1
 
@@ -283,7 +283,7 @@ Partial Module kj_HFCommon_v08
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
-                    kj_HFVariable_v08.kj_lngErrMPnt = CInt(pnt_lng)
+                    kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
                     'Byte構造体への代入
                     For lp_Index = 0 To kj_HFVariable_v08.kj_errmsg_info_hs.Err_num - 1
                         ' Records are written back to back: one CHK_ERR_INFO_STR header, then its
@@ -320,7 +320,7 @@ Partial Module kj_HFCommon_v08
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
-                    kj_HFVariable_v08.kj_lngErrMPnt = CInt(pnt_lng)
+                    kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
                     'Byte構造体への代入
                     For lp_Index = 0 To kj_HFVariable_v08.kj_errmsg_info_ki.Err_num - 1
                         Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(lp_Index), pnt_lng, False)
@@ -349,7 +349,7 @@ Partial Module kj_HFCommon_v08
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
-                    kj_HFVariable_v08.kj_lngErrMPnt = CInt(pnt_lng)
+                    kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
                     'Byte構造体への代入
                     For lp_Index = 0 To kj_HFVariable_v08.kj_errmsg_info_se.Err_num - 1
                         Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.kj_errmsg_info_se.Err_Renamed(lp_Index), pnt_lng, False)

@@ -144,24 +144,4 @@ Public Structure hs_errors_format
     <VBFixedString(1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=2)> Public err_no_049 As String
 End Structure
 
-''' <summary>
-''' Fixed 934-Char buffer for one detail record of the instruction screen. It is Private, so only
-''' code in kj_DataChkCommon can use it. strBuff is Nothing until assigned, and the marshalled
-''' layout expects 934 elements, indices 0 to 933.
-''' </summary>
-Private Structure ptypBuff_Detail
-    '明細
-    '指示画面明細データ
-    <VBFixedString(934), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=934)> Public strBuff() As Char      'KW_Field
-End Structure
-
-''' <summary>
-''' Same pattern as ptypBuff_Detail for the heading data: 50 Chars, indices 0 to 49.
-''' </summary>
-Private Structure ptypBuff_Head
-    '見出し
-    '指示画面見出しデータ
-    <VBFixedString(50), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=50)> Public strBuff() As Char          'KW_Head
-End Structure
-
 End Module
