@@ -28,7 +28,7 @@ Partial Friend Class frmHokenshaHyo
         If SetData() = False Then Exit Sub
 
         'チェック指示票作成
-        w_sBfrDate = VB6.Format(DateAdd(DateInterval.Day, -1, VB6.Format((kj_strIniValUsedYear), "####/##/##")), "yyyymmdd")
+        w_sBfrDate = VB6.Format(DateAdd(DateInterval.Day, -1, CDate(VB6.Format((kj_strIniValUsedYear), "####/##/##"))), "yyyymmdd")
         ' The check date is the day before kj_strIniValUsedYear, with the year part replaced by
         ' kj_strIniValNengo and the two-digit kj_strIniValNendoW. Example: "20240401" gives
         ' "20240331", so "0331" is kept, and a nendo of 5 puts "05" before it.

@@ -176,39 +176,39 @@ Partial Class frmKumiHyo
         '
         'ボタン（下段）
         '
-        SetCtl(Me.cmdPrint, "cmdPrint", 3, 688, 26, 24, "印")
+        SetCtl(Me.cmdPrint, "cmdPrint", 3, 688, 40, 25, "印刷")
         Me.ToolTip1.SetToolTip(Me.cmdPrint, "調査票印刷")
-        SetCtl(Me._cmdHistory_0, "_cmdHistory_0", 27, 688, 26, 24, "←")
+        SetCtl(Me._cmdHistory_0, "_cmdHistory_0", 45, 688, 26, 25, "←")
         Me.cmdHistory.SetIndex(Me._cmdHistory_0, CType(0, Short))
         Me.ToolTip1.SetToolTip(Me._cmdHistory_0, "元に戻す")
-        SetCtl(Me._cmdHistory_1, "_cmdHistory_1", 51, 688, 26, 24, "→")
+        SetCtl(Me._cmdHistory_1, "_cmdHistory_1", 71, 688, 26, 25, "→")
         Me.cmdHistory.SetIndex(Me._cmdHistory_1, CType(1, Short))
         Me.ToolTip1.SetToolTip(Me._cmdHistory_1, "やり直し")
-        SetCtl(Me.cmdList, "cmdList", 75, 688, 26, 24, "一")
+        SetCtl(Me.cmdList, "cmdList", 99, 688, 40, 25, "一覧")
         Me.ToolTip1.SetToolTip(Me.cmdList, "調査票登録一覧画面を表示します")
-        SetCtl(Me.lblHistory, "lblHistory", 105, 690, 29, 21, "履歴")
+        SetCtl(Me.lblHistory, "lblHistory", 141, 688, 40, 25, "履歴")
         Me.lblHistory.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblHistory.Visible = False
-        SetCtl(Me._cmdPage_0, "_cmdPage_0", 208, 688, 26, 25, "◀")
+        SetCtl(Me._cmdPage_0, "_cmdPage_0", 214, 688, 26, 25, "◀")
         Me.cmdPage.SetIndex(Me._cmdPage_0, CType(0, Short))
         Me.ToolTip1.SetToolTip(Me._cmdPage_0, "前の調査票を表示します")
-        SetCtl(Me.lblBefore, "lblBefore", 236, 694, 28, 12, "前へ")
-        SetCtl(Me.lblPage, "lblPage", 267, 694, 54, 12)
+        SetCtl(Me.lblBefore, "lblBefore", 242, 692, 32, 17, "前へ")
+        SetCtl(Me.lblPage, "lblPage", 278, 692, 48, 17)
         Me.lblPage.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblPageWaku, "lblPageWaku", 264, 688, 60, 25)
+        SetCtl(Me.lblPageWaku, "lblPageWaku", 276, 688, 52, 25)
         Me.lblPageWaku.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.lblNext, "lblNext", 326, 694, 28, 12, "次へ")
-        SetCtl(Me._cmdPage_1, "_cmdPage_1", 352, 688, 26, 25, "▶")
+        SetCtl(Me.lblNext, "lblNext", 330, 692, 32, 17, "次へ")
+        SetCtl(Me._cmdPage_1, "_cmdPage_1", 362, 688, 26, 25, "▶")
         Me.cmdPage.SetIndex(Me._cmdPage_1, CType(1, Short))
         Me.ToolTip1.SetToolTip(Me._cmdPage_1, "次の調査票を表示します")
-        SetCtl(Me.cmdChk, "cmdChk", 382, 688, 110, 25, "エラーチェック")
+        SetCtl(Me.cmdChk, "cmdChk", 392, 688, 108, 25, "エラーチェック")
         Me.ToolTip1.SetToolTip(Me.cmdChk, "エラーチェックを行います")
-        SetCtl(Me.cmdSave, "cmdSave", 494, 688, 110, 25, "登　録")
+        SetCtl(Me.cmdSave, "cmdSave", 502, 688, 108, 25, "登　録")
         Me.cmdSave.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.cmdSave.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmdSave.UseVisualStyleBackColor = False
         Me.ToolTip1.SetToolTip(Me.cmdSave, "データを登録します")
-        SetCtl(Me.cmdDel, "cmdDel", 606, 688, 110, 25, "削　除")
+        SetCtl(Me.cmdDel, "cmdDel", 612, 688, 108, 25, "削　除")
         Me.cmdDel.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.cmdDel.Font = Me.cmdSave.Font
         Me.cmdDel.UseVisualStyleBackColor = False
@@ -222,44 +222,44 @@ Partial Class frmKumiHyo
         Me.lblItem.AutoSize = True
         Me.lblItem.Font = fntM
         Me.lblItem.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-        SetCtl(Me.lblSagyouKbn, "lblSagyouKbn", 898, 0, 119, 19)
+        SetCtl(Me.lblSagyouKbn, "lblSagyouKbn", 898, 0, 119, 24)
         Me.lblSagyouKbn.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblSagyouKbn.Font = fntM
         Me.lblSagyouKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblTitle, "lblTitle", 0, 0, 1017, 20, "調査票登録（組合員票）")
+        SetCtl(Me.lblTitle, "lblTitle", 0, 0, 1017, 24, "調査票登録（組合員票）")
         Me.lblTitle.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblTitle.Font = fntM
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblPrefecture, "lblPrefecture", 8, 23, 80, 20)
-        SetCtl(Me.lblAssoc, "lblAssoc", 88, 23, 180, 20)
-        SetCtl(Me.lblList, "lblList", 268, 23, 114, 20, "組合員票")
+        SetCtl(Me.lblPrefecture, "lblPrefecture", 8, 26, 80, 26)
+        SetCtl(Me.lblAssoc, "lblAssoc", 88, 26, 180, 26)
+        SetCtl(Me.lblList, "lblList", 268, 26, 114, 26, "組合員票")
         Me.lblList.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
-        SetCtl(Me.lblErrKbn, "lblErrKbn", 572, 23, 158, 20)
+        SetCtl(Me.lblErrKbn, "lblErrKbn", 572, 26, 158, 26)
         For Each lbl As System.Windows.Forms.Label In New System.Windows.Forms.Label() {Me.lblPrefecture, Me.lblAssoc, Me.lblList, Me.lblErrKbn}
             lbl.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
             lbl.Font = fntB
         Next
         Me.lblList.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblErrKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 600, 53, 70, 12, "更新日：")
+        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 110, 17, "更新日：")
         Me.lblUpdateTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblUpdate, "lblUpdate", 670, 53, 70, 12)
-        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 69, 110, 12, "ナンバリング番号：")
+        SetCtl(Me.lblUpdate, "lblUpdate", 670, 54, 72, 17)
+        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 110, 17, "ナンバリング番号：")
         Me.lblBangoTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblBango, "lblBango", 670, 69, 70, 12)
+        SetCtl(Me.lblBango, "lblBango", 670, 71, 72, 17)
         '
         'ssKumi_0（1行 x 4列：K_01 都道府県番号,K_02 保険者番号,K_03 群別,K_04）
         '
-        SetSpread(Me.ssKumi_0, Me.ssKumi_0_Sheet1, "ssKumi_0", 8, 45, 256, 42, 1, 4)
+        SetSpread(Me.ssKumi_0, Me.ssKumi_0_Sheet1, "ssKumi_0", 8, 54, 264, 44, 1, 4)
         SetInputKeys(Me.ssKumi_0)
-        SetCols(Me.ssKumi_0_Sheet1, "都道府県番号,74;保険者番号,74;群別,40;K04,60")
+        SetCols(Me.ssKumi_0_Sheet1, "都道府県番号,88;保険者番号,78;群別,36;K04,56")
         Dim txtK04 As New FarPoint.Win.Spread.CellType.TextCellType
         txtK04.MaxLength = 5
         Me.ssKumi_0_Sheet1.Columns.Get(3).CellType = txtK04
         '
         'fraKUMI（ssTitle_1～4 は見出しだけ、ssKumi_1～4 は 1行 x 3列：K_n1,K_n2,K_n3）
         '
-        SetCtl(Me.fraKUMI, "fraKUMI", 4, 88, 736, 590)
+        SetCtl(Me.fraKUMI, "fraKUMI", 4, 100, 736, 584)
         Dim ssTitle() As FarPoint.Win.Spread.FpSpread = {Me.ssTitle_1, Me.ssTitle_2, Me.ssTitle_3, Me.ssTitle_4}
         Dim sheetTitle() As FarPoint.Win.Spread.SheetView = {Me.ssTitle_1_Sheet1, Me.ssTitle_2_Sheet1, Me.ssTitle_3_Sheet1, Me.ssTitle_4_Sheet1}
         Dim ssKumi() As FarPoint.Win.Spread.FpSpread = {Me.ssKumi_1, Me.ssKumi_2, Me.ssKumi_3, Me.ssKumi_4}
@@ -268,20 +268,21 @@ Partial Class frmKumiHyo
             SetSpread(ssTitle(i), sheetTitle(i), "ssTitle_" & (i + 1), 0, i * 72, 604, 26, 0, 1)
             ssTitle(i).TabStop = False
             SetCols(sheetTitle(i), "保険料賦課状況,600")
-            SetSpread(ssKumi(i), sheetKumi(i), "ssKumi_" & (i + 1), 0, i * 72 + 26, 604, 42, 1, 3)
+            SetSpread(ssKumi(i), sheetKumi(i), "ssKumi_" & (i + 1), 0, i * 72 + 26, 604, 44, 1, 3)
             SetInputKeys(ssKumi(i))
             SetCols(sheetKumi(i), "K" & (i + 1) & "1,200;K" & (i + 1) & "2,200;K" & (i + 1) & "3,200")
             SetCurrency(sheetKumi(i), 0, 2, 0, 999999999999)
             Me.fraKUMI.Controls.Add(ssTitle(i))
             Me.fraKUMI.Controls.Add(ssKumi(i))
         Next
-        SetCtl(Me.Label2, "Label2", 2, 290, 400, 12, "組合員及び家族の状況（1行目は組合員本人）")
+        SetCtl(Me.Label2, "Label2", 2, 290, 400, 17, "組合員及び家族の状況（1行目は組合員本人）")
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
         Me.fraKUMI.Controls.Add(Me.Label2)
         '
         'ssKumi_5（13行 x 9列：行0 = kj_ki_private_rec、行1～12 = kj_ki_private_rec2(0～11)。
-        '　列 0 行削除ボタン,1 項番,2 K_51,3 K_52,4～6 K_53(元号・年・月),7 年齢,8 K_54（行0のみ））
+        '　列 0 行削除ボタン（行1～12）,1 項番,2 K_51,3 K_52,4～6 K_53(元号・年・月),7 年齢,8 K_54（行0のみ））
         '
-        SetSpread(Me.ssKumi_5, Me.ssKumi_5_Sheet1, "ssKumi_5", 0, 304, 460, 236, 13, 9)
+        SetSpread(Me.ssKumi_5, Me.ssKumi_5_Sheet1, "ssKumi_5", 0, 308, 460, 236, 13, 9)
         SetInputKeys(Me.ssKumi_5)
         SetCols(Me.ssKumi_5_Sheet1, "削除,30;番号,34;続柄,70;性別,50;元号,70;年,36;月,36;年齢,40;国保被保険者,90")
         Dim btnDel As New FarPoint.Win.Spread.CellType.ButtonCellType
@@ -304,25 +305,25 @@ Partial Class frmKumiHyo
         'fraErr（エラーリスト）
         '
         SetCtl(Me.fraErr, "fraErr", 744, 28, 275, 655, "エラーリスト")
-        SetCtl(Me.Label5, "Label5", 10, 20, 37, 12, "ｴﾗｰ ：")
-        SetCtl(Me._lblErrCnt_0, "_lblErrCnt_0", 46, 12, 44, 20)
+        SetCtl(Me.Label5, "Label5", 4, 19, 36, 17, "ｴﾗｰ：")
+        SetCtl(Me._lblErrCnt_0, "_lblErrCnt_0", 40, 14, 40, 22)
         Me.lblErrCnt.SetIndex(Me._lblErrCnt_0, CType(0, Short))
-        SetCtl(Me.Label1, "Label1", 96, 20, 61, 12, "ｴﾗｰ項目 ：")
-        SetCtl(Me._lblErrCnt_1, "_lblErrCnt_1", 156, 12, 44, 20)
+        SetCtl(Me.Label1, "Label1", 82, 19, 62, 17, "ｴﾗｰ項目：")
+        SetCtl(Me._lblErrCnt_1, "_lblErrCnt_1", 144, 14, 40, 22)
         Me.lblErrCnt.SetIndex(Me._lblErrCnt_1, CType(1, Short))
         For Each lbl As System.Windows.Forms.Label In New System.Windows.Forms.Label() {Me._lblErrCnt_0, Me._lblErrCnt_1}
             lbl.BackColor = System.Drawing.Color.White
             lbl.Font = fntB
             lbl.TextAlign = System.Drawing.ContentAlignment.TopRight
         Next
-        SetCtl(Me.cmdErrALL, "cmdErrALL", 204, 10, 66, 24, "全部選択")
+        SetCtl(Me.cmdErrALL, "cmdErrALL", 188, 10, 82, 25, "全部選択")
         Me.ToolTip1.SetToolTip(Me.cmdErrALL, "エラーリストを全部選択します")
-        SetSpread(Me.ssErrLst, Me.ssErrLst_Sheet1, "ssErrLst", 6, 36, 262, 346, ERR_LIST_ROW_CNT, 5)
+        SetSpread(Me.ssErrLst, Me.ssErrLst_Sheet1, "ssErrLst", 6, 40, 262, 342, ERR_LIST_ROW_CNT, 5)
         Me.ssErrLst.TabStop = False
         Me.ssErrLst.TextTipPolicy = FarPoint.Win.Spread.TextTipPolicy.Fixed
         Me.ssErrLst.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
         SetCols(Me.ssErrLst_Sheet1, " ,14;ｴﾗｰ番号,53;審査・処理の内容,176;エラー種別,0;構造体INDEX,0")
-        Me.ssErrLst_Sheet1.ColumnHeader.Rows.Get(0).Height = 15.0!
+        Me.ssErrLst_Sheet1.ColumnHeader.Rows.Get(0).Height = 18.0!
         Me.ssErrLst_Sheet1.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.ssErrLst_Sheet1.Columns.Get(3).Visible = False
         Me.ssErrLst_Sheet1.Columns.Get(4).Visible = False
@@ -330,12 +331,12 @@ Partial Class frmKumiHyo
         Me.ssErrLst_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.SingleSelect
         Me.ssErrLst_Sheet1.SelectionPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.Single
         Me.ssErrLst_Sheet1.SelectionUnit = FarPoint.Win.Spread.Model.SelectionUnit.Row
-        SetCtl(Me.lblErrTitle, "lblErrTitle", 6, 387, 62, 12, "エラー内容")
-        SetCtl(Me.lblErrMsg1, "lblErrMsg1", 6, 400, 263, 32)
+        SetCtl(Me.lblErrTitle, "lblErrTitle", 6, 385, 100, 17, "エラー内容")
+        SetCtl(Me.lblErrMsg1, "lblErrMsg1", 6, 403, 263, 34)
         Me.lblErrMsg1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.picErr, "picErr", 6, 433, 263, 214)
+        SetCtl(Me.picErr, "picErr", 6, 439, 263, 208)
         Me.picErr.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.vsbErrMsg, "vsbErrMsg", 244, 0, 16, 209)
+        SetCtl(Me.vsbErrMsg, "vsbErrMsg", 243, 0, 16, 204)
         Me.vsbErrMsg.LargeChange = 500
         Me.vsbErrMsg.SmallChange = 250
         Me.vsbErrMsg.Maximum = 2299
@@ -352,7 +353,7 @@ Partial Class frmKumiHyo
         Me.fraErr.Controls.Add(Me.lblErrMsg1)
         Me.fraErr.Controls.Add(Me.picErr)
         '
-        'ssSeqKumi_0～5（関連番号：各 ssKumi と同じ行・列に項目番号。K_51～K_53 は "-行"）・ssErrCntKumi_0～5（重複件数）
+        'ssSeqKumi_0～5（関連番号：各 ssKumi と同じ行・列に項目番号。K_51～K_54 は "-行"）・ssErrCntKumi_0～5（重複件数）
         '
         Dim ssSeq() As FarPoint.Win.Spread.FpSpread = {Me.ssSeqKumi_0, Me.ssSeqKumi_1, Me.ssSeqKumi_2, Me.ssSeqKumi_3, Me.ssSeqKumi_4, Me.ssSeqKumi_5}
         Dim sheetSeq() As FarPoint.Win.Spread.SheetView = {Me.ssSeqKumi_0_Sheet1, Me.ssSeqKumi_1_Sheet1, Me.ssSeqKumi_2_Sheet1, Me.ssSeqKumi_3_Sheet1, Me.ssSeqKumi_4_Sheet1, Me.ssSeqKumi_5_Sheet1}
@@ -373,7 +374,7 @@ Partial Class frmKumiHyo
         For i = 0 To 12
             SetSeq(Me.ssSeqKumi_5_Sheet1, i, ",,K51,K52,K53,K53,K53", "-" & i)
         Next
-        SetSeq(Me.ssSeqKumi_5_Sheet1, 0, ",K50,,,,,,,K54", "")
+        Me.ssSeqKumi_5_Sheet1.Cells.Get(0, 8).Value = "K54-0"
         SetCtl(Me.fraSeqKumi, "fraSeqKumi", 0, 0, 10, 10, "組合員票　項目番号")
         Me.fraSeqKumi.Visible = False
         SetCtl(Me.fraErrCntKumi, "fraErrCntKumi", 0, 0, 10, 10, "組合員票　重複エラー")
@@ -397,8 +398,7 @@ Partial Class frmKumiHyo
         '
         'frmKumiHyo
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(1018, 737)
         Me.Controls.Add(Me.ssKumi_0)

@@ -188,46 +188,46 @@ Partial Class frmSetai
         '
         'ボタン（下段）
         '
-        SetCtl(Me.cmdPrint, "cmdPrint", 3, 688, 26, 24, "印")
+        SetCtl(Me.cmdPrint, "cmdPrint", 3, 688, 40, 25, "印刷")
         Me.ToolTip1.SetToolTip(Me.cmdPrint, "調査票印刷")
-        SetCtl(Me._cmdHistory_0, "_cmdHistory_0", 27, 688, 26, 24, "←")
+        SetCtl(Me._cmdHistory_0, "_cmdHistory_0", 45, 688, 26, 25, "←")
         Me.cmdHistory.SetIndex(Me._cmdHistory_0, CType(0, Short))
         Me.ToolTip1.SetToolTip(Me._cmdHistory_0, "元に戻す")
-        SetCtl(Me._cmdHistory_1, "_cmdHistory_1", 51, 688, 26, 24, "→")
+        SetCtl(Me._cmdHistory_1, "_cmdHistory_1", 71, 688, 26, 25, "→")
         Me.cmdHistory.SetIndex(Me._cmdHistory_1, CType(1, Short))
         Me.ToolTip1.SetToolTip(Me._cmdHistory_1, "やり直し")
-        SetCtl(Me.cmdList, "cmdList", 75, 688, 26, 24, "一")
+        SetCtl(Me.cmdList, "cmdList", 99, 688, 40, 25, "一覧")
         Me.ToolTip1.SetToolTip(Me.cmdList, "調査票登録一覧画面を表示します")
-        SetCtl(Me.cmdCal, "cmdCal", 103, 688, 100, 25, "再計算")
+        SetCtl(Me.cmdCal, "cmdCal", 141, 688, 70, 25, "再計算")
         Me.ToolTip1.SetToolTip(Me.cmdCal, "合計を計算します")
-        SetCtl(Me.lblHistory, "lblHistory", 105, 690, 29, 21, "履歴")
+        SetCtl(Me.lblHistory, "lblHistory", 141, 688, 40, 25, "履歴")
         Me.lblHistory.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblHistory.Visible = False
-        SetCtl(Me._cmdPage_0, "_cmdPage_0", 208, 688, 26, 25, "◀")
+        SetCtl(Me._cmdPage_0, "_cmdPage_0", 214, 688, 26, 25, "◀")
         Me.cmdPage.SetIndex(Me._cmdPage_0, CType(0, Short))
         Me.ToolTip1.SetToolTip(Me._cmdPage_0, "前の調査票を表示します")
-        SetCtl(Me.lblBefore, "lblBefore", 236, 694, 28, 12, "前へ")
-        SetCtl(Me.lblPage, "lblPage", 267, 694, 54, 12)
+        SetCtl(Me.lblBefore, "lblBefore", 242, 692, 32, 17, "前へ")
+        SetCtl(Me.lblPage, "lblPage", 278, 692, 48, 17)
         Me.lblPage.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblPageWaku, "lblPageWaku", 264, 688, 60, 25)
+        SetCtl(Me.lblPageWaku, "lblPageWaku", 276, 688, 52, 25)
         Me.lblPageWaku.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.lblNext, "lblNext", 326, 694, 28, 12, "次へ")
-        SetCtl(Me._cmdPage_1, "_cmdPage_1", 352, 688, 26, 25, "▶")
+        SetCtl(Me.lblNext, "lblNext", 330, 692, 32, 17, "次へ")
+        SetCtl(Me._cmdPage_1, "_cmdPage_1", 362, 688, 26, 25, "▶")
         Me.cmdPage.SetIndex(Me._cmdPage_1, CType(1, Short))
         Me.ToolTip1.SetToolTip(Me._cmdPage_1, "次の調査票を表示します")
-        SetCtl(Me.cmdChk, "cmdChk", 382, 688, 110, 25, "エラーチェック")
+        SetCtl(Me.cmdChk, "cmdChk", 392, 688, 108, 25, "エラーチェック")
         Me.ToolTip1.SetToolTip(Me.cmdChk, "エラーチェックを行います")
-        SetCtl(Me.cmdSave, "cmdSave", 494, 688, 110, 25, "登　録")
+        SetCtl(Me.cmdSave, "cmdSave", 502, 688, 108, 25, "登　録")
         Me.cmdSave.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.cmdSave.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmdSave.UseVisualStyleBackColor = False
         Me.ToolTip1.SetToolTip(Me.cmdSave, "データを登録します")
-        SetCtl(Me.cmdDel, "cmdDel", 606, 688, 110, 25, "削　除")
+        SetCtl(Me.cmdDel, "cmdDel", 612, 688, 108, 25, "削　除")
         Me.cmdDel.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.cmdDel.Font = Me.cmdSave.Font
         Me.cmdDel.UseVisualStyleBackColor = False
         Me.ToolTip1.SetToolTip(Me.cmdDel, "データを削除します")
-        SetCtl(Me.cmdErrList, "cmdErrList", 718, 688, 130, 25, "エラーリスト非表示")
+        SetCtl(Me.cmdErrList, "cmdErrList", 722, 688, 140, 25, "エラーリスト非表示")
         Me.ToolTip1.SetToolTip(Me.cmdErrList, "エラーリストの表示・非表示を切り替えます")
         SetCtl(Me.cmdCancel, "cmdCancel", 885, 688, 129, 25, "戻る")
         Me.ToolTip1.SetToolTip(Me.cmdCancel, "前画面に戻ります")
@@ -238,53 +238,55 @@ Partial Class frmSetai
         Me.lblItem.AutoSize = True
         Me.lblItem.Font = fntM
         Me.lblItem.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-        SetCtl(Me.lblSagyouKbn, "lblSagyouKbn", 898, 0, 119, 19)
+        SetCtl(Me.lblSagyouKbn, "lblSagyouKbn", 898, 0, 119, 24)
         Me.lblSagyouKbn.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblSagyouKbn.Font = fntM
         Me.lblSagyouKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblTitle, "lblTitle", 0, 0, 1017, 20, "調査票登録（世帯票）")
+        SetCtl(Me.lblTitle, "lblTitle", 0, 0, 1017, 24, "調査票登録（世帯票）")
         Me.lblTitle.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblTitle.Font = fntM
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblPrefecture, "lblPrefecture", 8, 23, 80, 20)
-        SetCtl(Me.lblAssoc, "lblAssoc", 88, 23, 180, 20)
-        SetCtl(Me.lblList, "lblList", 268, 23, 114, 20, "世帯票")
+        SetCtl(Me.lblPrefecture, "lblPrefecture", 8, 26, 80, 26)
+        SetCtl(Me.lblAssoc, "lblAssoc", 88, 26, 180, 26)
+        SetCtl(Me.lblList, "lblList", 268, 26, 114, 26, "世帯票")
         Me.lblList.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
-        SetCtl(Me.lblErrKbn, "lblErrKbn", 572, 23, 158, 20)
+        SetCtl(Me.lblErrKbn, "lblErrKbn", 572, 26, 158, 26)
         For Each lbl As System.Windows.Forms.Label In New System.Windows.Forms.Label() {Me.lblPrefecture, Me.lblAssoc, Me.lblList, Me.lblErrKbn}
             lbl.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
             lbl.Font = fntB
         Next
         Me.lblList.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblErrKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 600, 53, 70, 12, "更新日：")
+        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 110, 17, "更新日：")
         Me.lblUpdateTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblUpdate, "lblUpdate", 670, 53, 70, 12)
-        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 69, 110, 12, "ナンバリング番号：")
+        SetCtl(Me.lblUpdate, "lblUpdate", 670, 54, 72, 17)
+        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 110, 17, "ナンバリング番号：")
         Me.lblBangoTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblBango, "lblBango", 670, 69, 70, 12)
+        SetCtl(Me.lblBango, "lblBango", 670, 71, 72, 17)
         '
         'ssSetai_0（都道府県番号 A_01・保険者番号 A_02、表示のみ）
         '
-        SetSpread(Me.ssSetai_0, Me.ssSetai_0_Sheet1, "ssSetai_0", 8, 45, 152, 42, 1, 2)
+        SetSpread(Me.ssSetai_0, Me.ssSetai_0_Sheet1, "ssSetai_0", 388, 26, 170, 44, 1, 2)
         Me.ssSetai_0.TabStop = False
-        SetCols(Me.ssSetai_0_Sheet1, "都道府県番号,74;保険者番号,74")
+        SetCols(Me.ssSetai_0_Sheet1, "都道府県番号,88;保険者番号,78")
         Me.ssSetai_0_Sheet1.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.ssSetai_0_Sheet1.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         '
         'picInput・fraSetai（入力欄。エラーリスト表示中は hsbCyosa で左右に送る）
         '
-        SetCtl(Me.picInput, "picInput", 4, 88, 1010, 580)
+        SetCtl(Me.picInput, "picInput", 4, 90, 1010, 578)
         Me.picInput.Controls.Add(Me.fraSetai)
-        SetCtl(Me.fraSetai, "fraSetai", 0, 0, 1010, 580)
-        SetCtl(Me.Label2, "Label2", 2, 2, 110, 12, "世帯の状況")
-        SetCtl(Me.lblSubTitle, "lblSubTitle", 120, 2, 300, 12, "（所得は")
+        SetCtl(Me.fraSetai, "fraSetai", 0, 0, 1010, 578)
+        Me.fraSetai.BackColor = System.Drawing.SystemColors.Control
+        SetCtl(Me.Label2, "Label2", 2, 0, 110, 17, "世帯の状況")
+        SetCtl(Me.lblSubTitle, "lblSubTitle", 120, 0, 300, 17, "（所得は")
         '
         'ssSetai_1（1行 x 18列：A_03,A_04,A_05,A_06,A_07,A_08,A_22,A_23,A_09,A_11,A_13,A_14,A_18,A_19,A_15,A_16,A_20,A_21）
         '
-        SetSpread(Me.ssSetai_1, Me.ssSetai_1_Sheet1, "ssSetai_1", 0, 16, 1004, 44, 1, 18)
+        SetSpread(Me.ssSetai_1, Me.ssSetai_1_Sheet1, "ssSetai_1", 0, 18, 1004, 58, 1, 18)
+        Me.ssSetai_1_Sheet1.ColumnHeader.Rows.Get(0).Height = 38.0!
         SetInputKeys(Me.ssSetai_1)
-        SetCols(Me.ssSetai_1_Sheet1, "A03,30;群別,36;抽出番号,52;擬制世帯,52;住民税,52;軽減世帯,52;A22,30;A23,84;世帯主職業,62;所得者職業,62;年 A13,64;A14,50;年 A18,64;A19,50;年 A15,64;A16,50;短期証等,52;賦課特例,52")
+        SetCols(Me.ssSetai_1_Sheet1, "A03,30;群別,34;抽出番号,50;擬制世帯,48;住民税,48;軽減世帯,48;A22,30;A23,100;世帯主職業,56;所得者職業,56;年 A13,64;A14,56;年 A18,64;A19,56;年 A15,64;A16,56;短期証等,52;賦課特例,52")
         Dim txtA03 As New FarPoint.Win.Spread.CellType.TextCellType
         txtA03.MaxLength = 2
         Me.ssSetai_1_Sheet1.Columns.Get(0).CellType = txtA03
@@ -294,17 +296,17 @@ Partial Class frmSetai
         SetCurrency(Me.ssSetai_1_Sheet1, 6, 6, 0, 99)
         SetCurrency(Me.ssSetai_1_Sheet1, 7, 7, 0, 99999999999)
         SetCurrency(Me.ssSetai_1_Sheet1, 10, 15, 0, 999999)
-        SetCtl(Me.Label3, "Label3", 2, 64, 300, 12, "保険料（税）の賦課状況")
-        SetCtl(Me.Label4, "Label4", 900, 64, 100, 12, "（単位：円）")
+        SetCtl(Me.Label3, "Label3", 2, 78, 300, 17, "保険料（税）の賦課状況")
+        SetCtl(Me.Label4, "Label4", 880, 78, 120, 17, "（単位：円）")
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         'ssSetai_2～4（3行 x 10/9/9列：B/E/C_01～、_21～、_41～。3行目は1・2行目の計、5列目は1～4列目の計）
         '
-        SetSpread(Me.ssSetai_2, Me.ssSetai_2_Sheet1, "ssSetai_2", 0, 78, 1004, 80, 3, 10)
+        SetSpread(Me.ssSetai_2, Me.ssSetai_2_Sheet1, "ssSetai_2", 0, 96, 1004, 74, 3, 10)
         SetCols(Me.ssSetai_2_Sheet1, "年度 (1),90;(2),90;(3),90;(4),90;計,90;(5),90;(6),90;(7),90;(8),90;(9)(,90")
         SetCurrency(Me.ssSetai_2_Sheet1, 9, 9, 0, 999999999999)
-        SetSpread(Me.ssSetai_3, Me.ssSetai_3_Sheet1, "ssSetai_3", 0, 160, 1004, 80, 3, 9)
-        SetSpread(Me.ssSetai_4, Me.ssSetai_4_Sheet1, "ssSetai_4", 0, 242, 1004, 80, 3, 9)
+        SetSpread(Me.ssSetai_3, Me.ssSetai_3_Sheet1, "ssSetai_3", 0, 172, 1004, 74, 3, 9)
+        SetSpread(Me.ssSetai_4, Me.ssSetai_4_Sheet1, "ssSetai_4", 0, 248, 1004, 74, 3, 9)
         For Each sheet As FarPoint.Win.Spread.SheetView In New FarPoint.Win.Spread.SheetView() {Me.ssSetai_2_Sheet1, Me.ssSetai_3_Sheet1, Me.ssSetai_4_Sheet1}
             If sheet.ColumnCount = 9 Then SetCols(sheet, "年度 (1),100;(2),100;(3),100;(4),100;計,100;(5),100;(6),100;(7),100;(8),100")
             sheet.RowHeader.Visible = True
@@ -327,16 +329,16 @@ Partial Class frmSetai
         SetInputKeys(Me.ssSetai_2)
         SetInputKeys(Me.ssSetai_3)
         SetInputKeys(Me.ssSetai_4)
-        SetCtl(Me.Label6, "Label6", 2, 326, 300, 12, "世帯員の状況（1行目は世帯主）")
-        SetCtl(Me.Label10, "Label10", 900, 326, 100, 12, "（単位：円）")
+        SetCtl(Me.Label6, "Label6", 2, 324, 300, 17, "世帯員の状況（1行目は世帯主）")
+        SetCtl(Me.Label10, "Label10", 880, 324, 120, 17, "（単位：円）")
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         'ssSetai_5（14行 x 17列：行0～12 = kj_se_private_rec(0～12)、行13 = 合計。
-        '　列 0 行削除ボタン,1 SETAI_REC_NO,2 D_02,3 D_03,4 D_04,5～7 D_05(元号・年・月),8 年齢,9 D_06,10 D_07,11 D_08,12 D_12,13 D_13,14 D_15,15 D_16,16 D_17）
+        '　列 0 行削除ボタン（行1～12）,1 SETAI_REC_NO,2 D_02,3 D_03,4 D_04,5～7 D_05(元号・年・月),8 年齢,9 D_06,10 D_07,11 D_08,12 D_12,13 D_13,14 D_15,15 D_16,16 D_17）
         '
-        SetSpread(Me.ssSetai_5, Me.ssSetai_5_Sheet1, "ssSetai_5", 0, 340, 1004, 238, 14, 17)
+        SetSpread(Me.ssSetai_5, Me.ssSetai_5_Sheet1, "ssSetai_5", 0, 342, 1004, 236, 14, 17)
         SetInputKeys(Me.ssSetai_5)
-        SetCols(Me.ssSetai_5_Sheet1, "削除,30;番号,30;被保区分,52;続柄,52;性別,40;元号,52;年,28;月,28;年齢,34;所得有無,52;所得種類,60;所得 D08,78;所得 D12,64;所得 D13,78;基礎控除,60;控除後所得,78;D17,78")
+        SetCols(Me.ssSetai_5_Sheet1, "削除,32;番号,32;被保区分,56;続柄,52;性別,40;元号,52;年,28;月,28;年齢,34;所得有無,56;所得種類,60;所得 D08,78;所得 D12,64;所得 D13,78;基礎控除,60;控除後所得,78;D17,78")
         Me.ssSetai_5_Sheet1.Rows.Default.Height = 15.0!
         Dim btnDel As New FarPoint.Win.Spread.CellType.ButtonCellType
         Me.ssSetai_5_Sheet1.Columns.Get(0).CellType = btnDel
@@ -355,7 +357,8 @@ Partial Class frmSetai
         For i = 0 To 12
             Me.ssSetai_5_Sheet1.Cells.Get(i, 1).Value = i.ToString("00")
         Next
-        Me.ssSetai_5_Sheet1.Cells.Get(13, 0).CellType = New FarPoint.Win.Spread.CellType.TextCellType
+        Me.ssSetai_5_Sheet1.Cells.Get(0, 0).CellType = txtStatic
+        Me.ssSetai_5_Sheet1.Cells.Get(13, 0).CellType = txtStatic
         Me.ssSetai_5_Sheet1.Cells.Get(13, 1).Value = "計"
         For i = 0 To 16
             Me.ssSetai_5_Sheet1.Cells.Get(13, i).Locked = True
@@ -380,25 +383,25 @@ Partial Class frmSetai
         'fraErr（エラーリスト）
         '
         SetCtl(Me.fraErr, "fraErr", 744, 28, 275, 655, "エラーリスト")
-        SetCtl(Me.Label5, "Label5", 10, 20, 37, 12, "ｴﾗｰ ：")
-        SetCtl(Me._lblErrCnt_0, "_lblErrCnt_0", 46, 12, 44, 20)
+        SetCtl(Me.Label5, "Label5", 4, 19, 36, 17, "ｴﾗｰ：")
+        SetCtl(Me._lblErrCnt_0, "_lblErrCnt_0", 40, 14, 40, 22)
         Me.lblErrCnt.SetIndex(Me._lblErrCnt_0, CType(0, Short))
-        SetCtl(Me.Label1, "Label1", 96, 20, 61, 12, "ｴﾗｰ項目 ：")
-        SetCtl(Me._lblErrCnt_1, "_lblErrCnt_1", 156, 12, 44, 20)
+        SetCtl(Me.Label1, "Label1", 82, 19, 62, 17, "ｴﾗｰ項目：")
+        SetCtl(Me._lblErrCnt_1, "_lblErrCnt_1", 144, 14, 40, 22)
         Me.lblErrCnt.SetIndex(Me._lblErrCnt_1, CType(1, Short))
         For Each lbl As System.Windows.Forms.Label In New System.Windows.Forms.Label() {Me._lblErrCnt_0, Me._lblErrCnt_1}
             lbl.BackColor = System.Drawing.Color.White
             lbl.Font = fntB
             lbl.TextAlign = System.Drawing.ContentAlignment.TopRight
         Next
-        SetCtl(Me.cmdErrALL, "cmdErrALL", 204, 10, 66, 24, "全部選択")
+        SetCtl(Me.cmdErrALL, "cmdErrALL", 188, 10, 82, 25, "全部選択")
         Me.ToolTip1.SetToolTip(Me.cmdErrALL, "エラーリストを全部選択します")
-        SetSpread(Me.ssErrLst, Me.ssErrLst_Sheet1, "ssErrLst", 6, 36, 262, 346, ERR_LIST_ROW_CNT, 5)
+        SetSpread(Me.ssErrLst, Me.ssErrLst_Sheet1, "ssErrLst", 6, 40, 262, 342, ERR_LIST_ROW_CNT, 5)
         Me.ssErrLst.TabStop = False
         Me.ssErrLst.TextTipPolicy = FarPoint.Win.Spread.TextTipPolicy.Fixed
         Me.ssErrLst.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
         SetCols(Me.ssErrLst_Sheet1, " ,14;ｴﾗｰ番号,53;審査・処理の内容,176;エラー種別,0;構造体INDEX,0")
-        Me.ssErrLst_Sheet1.ColumnHeader.Rows.Get(0).Height = 15.0!
+        Me.ssErrLst_Sheet1.ColumnHeader.Rows.Get(0).Height = 18.0!
         Me.ssErrLst_Sheet1.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.ssErrLst_Sheet1.Columns.Get(3).Visible = False
         Me.ssErrLst_Sheet1.Columns.Get(4).Visible = False
@@ -406,12 +409,12 @@ Partial Class frmSetai
         Me.ssErrLst_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.SingleSelect
         Me.ssErrLst_Sheet1.SelectionPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.Single
         Me.ssErrLst_Sheet1.SelectionUnit = FarPoint.Win.Spread.Model.SelectionUnit.Row
-        SetCtl(Me.lblErrTitle, "lblErrTitle", 6, 387, 62, 12, "エラー内容")
-        SetCtl(Me.lblErrMsg1, "lblErrMsg1", 6, 400, 263, 32)
+        SetCtl(Me.lblErrTitle, "lblErrTitle", 6, 385, 100, 17, "エラー内容")
+        SetCtl(Me.lblErrMsg1, "lblErrMsg1", 6, 403, 263, 34)
         Me.lblErrMsg1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.picErr, "picErr", 6, 433, 263, 214)
+        SetCtl(Me.picErr, "picErr", 6, 439, 263, 208)
         Me.picErr.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        SetCtl(Me.vsbErrMsg, "vsbErrMsg", 244, 0, 16, 209)
+        SetCtl(Me.vsbErrMsg, "vsbErrMsg", 243, 0, 16, 204)
         Me.vsbErrMsg.LargeChange = 500
         Me.vsbErrMsg.SmallChange = 250
         Me.vsbErrMsg.Maximum = 2299
@@ -479,8 +482,7 @@ Partial Class frmSetai
         '
         'frmSetai
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(1018, 737)
         Me.Controls.Add(Me.picInput)

@@ -22,6 +22,14 @@ Module kj_ApiCommon
         Dim dwFileDateLS As Integer
     End Structure
 
+    Public Function ShellExecute(ByVal hWnd As Integer, _
+     ByVal lpOperation As String, _
+     ByVal lpFile As String, _
+     ByVal lpParameters As String, _
+     ByVal lpDirectory As String, _
+     ByVal nShowCmd As Integer) As Integer
+        Return shell32.ShellExecute(hWnd, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
+    End Function
     Public Const SW_SHOWNORMAL As Short = 1
 
     Function kj_GetVersionName(ByVal i_FileName As String, ByRef o_Version As String) As Boolean

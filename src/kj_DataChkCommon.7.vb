@@ -75,7 +75,7 @@ Partial Module kj_DataChkCommon
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
             ' Starts at 1 so the head is skipped. Member i uses flag i - 1 and slot 123 + i.
-            For i = 1 To CShort(SeRec.D_00) - 1
+            For i = 1 To CShort(CStr(SeRec.D_00)) - 1
                 If IsNumeric(Trim(kj_se_private_rec(i).D_02)) = True Then
                     ' Members other than the head may only use D_02 "1" to "3".
                     If 1 <= CShort(Trim(kj_se_private_rec(i).D_02)) And CShort(Trim(kj_se_private_rec(i).D_02)) <= 3 Then
@@ -109,7 +109,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_126(i) = "0"
         Next
         If IsNumeric(Trim(SeRec.D_00)) = True Then
-            For i = 1 To CShort(SeRec.D_00) - 1
+            For i = 1 To CShort(CStr(SeRec.D_00)) - 1
                 If IsNumeric(Trim(kj_se_private_rec(i).D_03)) = True Then
                     ' Members other than the head must have D_03 from 1 to 4, with flags at i - 1
                     ' and slots from 137.

@@ -44,9 +44,9 @@ Partial Module kj_DataChkCommon
             ' and the item listed first is the one that is missing.
             If (CNum(.A_13) > 0) And (CNum(.A_18) = 0) Then
                 datacheck_se_errors.err_no_196 = "1" '' A13　, B42, E42, C42 
-                kj_errmsg_item_info_se(512, 0).Item_no = "A18" & vbNullChar
-                kj_errmsg_item_info_se(512, 1).Item_no = "A13" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(512).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(512, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A18" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(512, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A13" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(512).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
             '' V12.0  A13　なし　A18・O16　ありは、すでにチェック済み----- ADD END
@@ -55,9 +55,9 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_197 = "0"
             If (CNum(.A_18) > 0) And (CNum(.A_13) = 0) Then
                 datacheck_se_errors.err_no_197 = "1" '' A13　, B42, E42, C42 
-                kj_errmsg_item_info_se(513, 0).Item_no = "A13" & vbNullChar
-                kj_errmsg_item_info_se(513, 1).Item_no = "A18" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(513).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(513, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A13" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(513, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A18" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(513).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
             '' V12.0  B46　保険者数　なし　A18・O16　ありは、すでにチェック済み----- ADD END
@@ -70,26 +70,26 @@ Partial Module kj_DataChkCommon
                 '' ''V13.0 20140204 当年・過年度区分=国保以外  都道府県コード（A08）なら加入保険者数(B46)＞0  V8.2             ----- UPD START
                 If (CNum(.A_08) = 1) And (CNum(.B_46) = 0) Then
                     datacheck_se_errors.err_no_198 = "1" '' A08,B46
-                    kj_errmsg_item_info_se(514, 0).Item_no = "A08" & vbNullChar
-                    kj_errmsg_item_info_se(514, 1).Item_no = "B46" & vbNullChar
-                    kj_errmsg_item_info_se(514, 2).Item_no = "A21" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(514).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B46" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(514, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(514).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 Else
                     '' 1  都道府県コード なら 加入者数 誤り
                     If (CNum(.A_08) = 1) Then
                         datacheck_se_errors.err_no_198 = "1" '' A21, B46 is Not 国保
-                        kj_errmsg_item_info_se(514, 0).Item_no = "A08" & vbNullChar
-                        kj_errmsg_item_info_se(514, 1).Item_no = "A21" & vbNullChar
-                        kj_errmsg_info_se.Err_Renamed(514).Err_Flg = "1" & vbNullChar
+                        kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_info_se.Err_Renamed(514).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiFourth = False
                     Else
                         '' 国保以外 加入者数　０ならば エラー
                         If CNum(.B_46) = 0 Then
                             datacheck_se_errors.err_no_198 = "1" '' A21, B46 is Not 国保
-                            kj_errmsg_item_info_se(514, 0).Item_no = "B46" & vbNullChar
-                            kj_errmsg_item_info_se(514, 1).Item_no = "A21" & vbNullChar
-                            kj_errmsg_info_se.Err_Renamed(514).Err_Flg = "1" & vbNullChar
+                            kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B46" & vbNullChar).PadRight(8, Chr(0)))
+                            kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                            kj_errmsg_info_se.Err_Renamed(514).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             SE_chkSetaiFourth = False
                         End If
                     End If
@@ -115,17 +115,17 @@ Partial Module kj_DataChkCommon
                         If (CNum(.A_21) = 3) Or (CNum(.A_21) = 5) Then
                             If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
                                 datacheck_se_errors.err_no_199 = "1" '' B44,
-                                kj_errmsg_item_info_se(515, 0).Item_no = "B44" & vbNullChar
-                                kj_errmsg_item_info_se(515, 1).Item_no = "A21" & vbNullChar
-                                kj_errmsg_info_se.Err_Renamed(515).Err_Flg = "2" & vbNullChar
+                                kj_errmsg_item_info_se.Item(515, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_item_info_se.Item(515, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_info_se.Err_Renamed(515).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiFourth = False
                             End If
                             ''V13.0 20140207 退職者加入者数チェック 20140207
                             If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
                                 datacheck_se_errors.err_no_200 = "1" '' E44,
-                                kj_errmsg_item_info_se(516, 0).Item_no = "E44" & vbNullChar
-                                kj_errmsg_item_info_se(516, 1).Item_no = "A21" & vbNullChar
-                                kj_errmsg_info_se.Err_Renamed(516).Err_Flg = "2" & vbNullChar
+                                kj_errmsg_item_info_se.Item(516, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E44" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_item_info_se.Item(516, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_info_se.Err_Renamed(516).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiFourth = False
                             End If
                         End If
@@ -138,17 +138,17 @@ Partial Module kj_DataChkCommon
 
                             If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
                                 datacheck_se_errors.err_no_201 = "1" '' B44,
-                                kj_errmsg_item_info_se(517, 0).Item_no = "B44" & vbNullChar
-                                kj_errmsg_item_info_se(517, 1).Item_no = "A21" & vbNullChar
-                                kj_errmsg_info_se.Err_Renamed(517).Err_Flg = "2" & vbNullChar
+                                kj_errmsg_item_info_se.Item(517, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_item_info_se.Item(517, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_info_se.Err_Renamed(517).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiFourth = False
                             End If
                             ''V13.0 20140207 退職者加入者数チェック 20140207
                             If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
                                 datacheck_se_errors.err_no_202 = "1" '' E44,
-                                kj_errmsg_item_info_se(518, 0).Item_no = "E44" & vbNullChar
-                                kj_errmsg_item_info_se(518, 1).Item_no = "A21" & vbNullChar
-                                kj_errmsg_info_se.Err_Renamed(518).Err_Flg = "2" & vbNullChar
+                                kj_errmsg_item_info_se.Item(518, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E44" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_item_info_se.Item(518, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                                kj_errmsg_info_se.Err_Renamed(518).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                                 SE_chkSetaiFourth = False
                             End If
                         End If
@@ -164,11 +164,11 @@ Partial Module kj_DataChkCommon
                 If (CNum(.B_47) + CNum(.E_47) + CNum(.C_47)) > 0 Then
                 Else
                     datacheck_se_errors.err_no_203 = "1" '' A21,B47,E47,C47
-                    kj_errmsg_item_info_se(519, 0).Item_no = "A21" & vbNullChar
-                    kj_errmsg_item_info_se(519, 1).Item_no = "B47" & vbNullChar
-                    kj_errmsg_item_info_se(519, 2).Item_no = "E47" & vbNullChar
-                    kj_errmsg_item_info_se(519, 3).Item_no = "C47" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(519).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(519, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(519, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(519, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(519, 3).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C47" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(519).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
             End If
@@ -203,8 +203,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_205 = "0"
                 If CNum(kj_se_details_rec.B_05) > 0 Then
                     datacheck_se_errors.err_no_205 = "1" ''B05
-                    kj_errmsg_item_info_se(521, 0).Item_no = "B05" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(521).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(521, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B05" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(521).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
@@ -213,8 +213,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_206 = "0"
                 If CNum(kj_se_details_rec.E_05) > 0 Then
                     datacheck_se_errors.err_no_206 = "1" ''E05
-                    kj_errmsg_item_info_se(522, 0).Item_no = "E05" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(522).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(522, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E05" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(522).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
@@ -223,8 +223,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_207 = "0"
                 If CNum(kj_se_details_rec.C_05) > 0 Then
                     datacheck_se_errors.err_no_207 = "1" ''C05
-                    kj_errmsg_item_info_se(523, 0).Item_no = "C05" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(523).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(523, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C05" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(523).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E05-0 ２． 〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける----- ADD END
@@ -233,8 +233,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_211 = "0"
                 If CNum(kj_se_details_rec.B_09) > 0 Then
                     datacheck_se_errors.err_no_211 = "1" ''B09
-                    kj_errmsg_item_info_se(527, 0).Item_no = "B09" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(527).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(527, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B09" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(527).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD END
@@ -243,8 +243,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_212 = "0"
                 If CNum(kj_se_details_rec.E_09) > 0 Then
                     datacheck_se_errors.err_no_212 = "1" ''E09
-                    kj_errmsg_item_info_se(528, 0).Item_no = "E09" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(528).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(528, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E09" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(528).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD END
@@ -253,8 +253,8 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_213 = "0"
                 If CNum(kj_se_details_rec.C_09) > 0 Then
                     datacheck_se_errors.err_no_213 = "1" ''C09
-                    kj_errmsg_item_info_se(529, 0).Item_no = "C09" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(529).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(529, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C09" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(529).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 '' E09-0 ２.〔D02-0地位〕が「1」(本人)以外の場合、〔D05-0生年月日〕のチェックをかける ----- ADD END
@@ -266,48 +266,48 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_208 = "0"
                 If CNum(kj_se_details_rec.B_25) > 0 Then
                     datacheck_se_errors.err_no_208 = "1" '' B25
-                    kj_errmsg_item_info_se(524, 0).Item_no = "B25" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(524).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(524, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B25" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(524).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
 
                 datacheck_se_errors.err_no_209 = "0"
                 If CNum(kj_se_details_rec.E_25) > 0 Then
                     datacheck_se_errors.err_no_209 = "1" '' E25
-                    kj_errmsg_item_info_se(525, 0).Item_no = "E25" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(525).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(525, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E25" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(525).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
 
                 datacheck_se_errors.err_no_210 = "0"
                 If CNum(kj_se_details_rec.C_25) > 0 Then
                     datacheck_se_errors.err_no_210 = "1" '' C25
-                    kj_errmsg_item_info_se(526, 0).Item_no = "C25" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(526).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(526, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C25" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(526).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 ''V16.0　個人番号対応-------------------------------ADD STR
                 datacheck_se_errors.err_no_214 = "0"
                 If CNum(kj_se_details_rec.B_29) > 0 Then
                     datacheck_se_errors.err_no_214 = "1" '' B29
-                    kj_errmsg_item_info_se(530, 0).Item_no = "B29" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(530).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(530, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B29" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(530).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
 
                 datacheck_se_errors.err_no_215 = "0"
                 If CNum(kj_se_details_rec.E_29) > 0 Then
                     datacheck_se_errors.err_no_215 = "1" '' E29
-                    kj_errmsg_item_info_se(531, 0).Item_no = "E29" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(531).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(531, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E29" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(531).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
 
                 datacheck_se_errors.err_no_216 = "0"
                 If CNum(kj_se_details_rec.C_29) > 0 Then
                     datacheck_se_errors.err_no_216 = "1" '' C29
-                    kj_errmsg_item_info_se(532, 0).Item_no = "C29" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(532).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(532, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C29" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(532).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
                 ''V16.0　個人番号対応-------------------------------ADD END
@@ -318,9 +318,9 @@ Partial Module kj_DataChkCommon
         ' B_41 and E_41 must be both zero or both nonzero.
         If (CNum(kj_se_details_rec.B_41) = 0 And CNum(kj_se_details_rec.E_41) > 0) Or (CNum(kj_se_details_rec.B_41) > 0 And CNum(kj_se_details_rec.E_41) = 0) Then
             datacheck_se_errors.err_no_217 = "1" '' B41, E41
-            kj_errmsg_item_info_se(533, 0).Item_no = "B41" & vbNullChar
-            kj_errmsg_item_info_se(533, 1).Item_no = "E41" & vbNullChar
-            kj_errmsg_info_se.Err_Renamed(533).Err_Flg = "2" & vbNullChar
+            kj_errmsg_item_info_se.Item(533, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_item_info_se.Item(533, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E41" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_info_se.Err_Renamed(533).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
             SE_chkSetaiFourth = False
         End If
 
@@ -331,9 +331,9 @@ Partial Module kj_DataChkCommon
         ' when C_45 is nonzero.
         If CNum(kj_se_details_rec.B_43) = 0 Or CNum(kj_se_details_rec.E_43) = 0 Then
             datacheck_se_errors.err_no_218 = "1" '' B43, E43
-            kj_errmsg_item_info_se(534, 0).Item_no = "B43" & vbNullChar
-            kj_errmsg_item_info_se(534, 1).Item_no = "E43" & vbNullChar
-            kj_errmsg_info_se.Err_Renamed(534).Err_Flg = "1" & vbNullChar
+            kj_errmsg_item_info_se.Item(534, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B43" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_item_info_se.Item(534, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E43" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_info_se.Err_Renamed(534).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
             SE_chkSetaiFourth = False
         End If
 
@@ -341,9 +341,9 @@ Partial Module kj_DataChkCommon
         ' B_47 and E_47 must be both zero or both nonzero.
         If (CNum(kj_se_details_rec.B_47) = 0 And CNum(kj_se_details_rec.E_47) > 0) Or (CNum(kj_se_details_rec.B_47) > 0 And CNum(kj_se_details_rec.E_47) = 0) Then
             datacheck_se_errors.err_no_219 = "1" '' B47, E47
-            kj_errmsg_item_info_se(535, 0).Item_no = "B47" & vbNullChar
-            kj_errmsg_item_info_se(535, 1).Item_no = "E47" & vbNullChar
-            kj_errmsg_info_se.Err_Renamed(535).Err_Flg = "2" & vbNullChar
+            kj_errmsg_item_info_se.Item(535, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_item_info_se.Item(535, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, Chr(0)))
+            kj_errmsg_info_se.Err_Renamed(535).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
             SE_chkSetaiFourth = False
         End If
 
@@ -353,10 +353,10 @@ Partial Module kj_DataChkCommon
         If (CNum(kj_se_details_rec.C_47) > 0) Then
             If (CNum(kj_se_details_rec.B_47) = 0 Or CNum(kj_se_details_rec.E_47) = 0) Then
                 datacheck_se_errors.err_no_220 = "1" '' B47, E47
-                kj_errmsg_item_info_se(536, 0).Item_no = "B47" & vbNullChar
-                kj_errmsg_item_info_se(536, 1).Item_no = "E47" & vbNullChar
-                kj_errmsg_item_info_se(536, 2).Item_no = "C47" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(536).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(536, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(536, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(536, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C47" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(536).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -367,9 +367,9 @@ Partial Module kj_DataChkCommon
         If CNum(kj_se_details_rec.B_45) < CNum(kj_strIniValIryoFuka) Then
             If CNum(kj_se_details_rec.B_48) > 0 Then
                 datacheck_se_errors.err_no_221 = "1" '' B48, B45, CNum(kj_strIniValIryoFuka)
-                kj_errmsg_item_info_se(537, 0).Item_no = "B48" & vbNullChar
-                kj_errmsg_item_info_se(537, 1).Item_no = "B45" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(537).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(537, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B48" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(537, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B45" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(537).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -379,9 +379,9 @@ Partial Module kj_DataChkCommon
         If CNum(kj_se_details_rec.E_45) < CNum(kj_strIniValKokiFuka) Then
             If CNum(kj_se_details_rec.E_48) > 0 Then
                 datacheck_se_errors.err_no_222 = "1" '' E48, E45, CNum(kj_strIniValKokiFuka)
-                kj_errmsg_item_info_se(538, 0).Item_no = "E48" & vbNullChar
-                kj_errmsg_item_info_se(538, 1).Item_no = "E45" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(538).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(538, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E48" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(538, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E45" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(538).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -391,9 +391,9 @@ Partial Module kj_DataChkCommon
         If CNum(kj_se_details_rec.C_45) < CNum(kj_strIniValKaigoFuka) Then
             If CNum(kj_se_details_rec.C_48) > 0 Then
                 datacheck_se_errors.err_no_223 = "1" '' C48, C45, CNum(kj_strIniValKaigoFuka)
-                kj_errmsg_item_info_se(539, 0).Item_no = "C48" & vbNullChar
-                kj_errmsg_item_info_se(539, 1).Item_no = "C45" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(539).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(539, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C48" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(539, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C45" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(539).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -406,9 +406,9 @@ Partial Module kj_DataChkCommon
                 ' Only member 0 is checked here. With A_06 = 2, its D_02 must not be 4.
                 If CNum(kj_se_private_rec(0).D_02) = 4 Then
                     datacheck_se_errors.err_no_224 = "1" ''D02-0	性格
-                    kj_errmsg_item_info_se(540, 0).Item_no = "D02-0" & vbNullChar
-                    kj_errmsg_item_info_se(540, 1).Item_no = "A06" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(540).Err_Flg = "1" & vbNullChar
+                    kj_errmsg_item_info_se.Item(540, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_item_info_se.Item(540, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A06" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(540).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
             End If
@@ -444,11 +444,11 @@ Partial Module kj_DataChkCommon
                         datacheck_se_errors.err_no_225(i) = "1"
                         '' V14.0-----ADD END 総所得額をチェックする
 
-                        kj_errmsg_item_info_se(541 + i, 0).Item_no = "D08" & "-" & i & vbNullChar
-                        kj_errmsg_item_info_se(541 + i, 1).Item_no = "D12" & "-" & i & vbNullChar
-                        kj_errmsg_item_info_se(541 + i, 2).Item_no = "D13" & "-" & i & vbNullChar
-                        kj_errmsg_item_info_se(541 + i, 3).Item_no = "D15" & "-" & i & vbNullChar
-                        kj_errmsg_info_se.Err_Renamed(541 + i).Err_Flg = "1" & vbNullChar
+                        kj_errmsg_item_info_se.Item(541 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08" & "-" & i & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_item_info_se.Item(541 + i, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D12" & "-" & i & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_item_info_se.Item(541 + i, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13" & "-" & i & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_item_info_se.Item(541 + i, 3).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D15" & "-" & i & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_info_se.Err_Renamed(541 + i).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         SE_chkSetaiFourth = False
                     End If
                 End If
@@ -499,8 +499,8 @@ Partial Module kj_DataChkCommon
         If wO < 0 Then
             datacheck_se_errors.err_no_204 = "1" '' D16 
             If IsNumeric(Trim(kj_se_details_rec.D_00)) Then
-                kj_errmsg_item_info_se(520, 0).Item_no = "D16" & "-0" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(520).Err_Flg = "1" & vbNullChar
+                kj_errmsg_item_info_se.Item(520, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D16" & "-0" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(520).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -514,8 +514,8 @@ Partial Module kj_DataChkCommon
             Else
                 '' D16 
                 datacheck_se_errors.err_no_226 = "1" '' D16 
-                kj_errmsg_item_info_se(554, 0).Item_no = "D08" & "-0" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(554).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(554, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08" & "-0" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(554).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -543,8 +543,8 @@ Partial Module kj_DataChkCommon
             If i = CShort(Trim(kj_se_details_rec.D_00)) Then
                 If CNum(kj_se_details_rec.C_45) > 0 Then
                     datacheck_se_errors.err_no_227 = "1" ''
-                    kj_errmsg_item_info_se(555, 0).Item_no = "D05" & "-0" & vbNullChar
-                    kj_errmsg_info_se.Err_Renamed(555).Err_Flg = "2" & vbNullChar
+                    kj_errmsg_item_info_se.Item(555, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05" & "-0" & vbNullChar).PadRight(8, Chr(0)))
+                    kj_errmsg_info_se.Err_Renamed(555).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiFourth = False
                 End If
             End If
@@ -555,9 +555,9 @@ Partial Module kj_DataChkCommon
         If CNum(kj_se_details_rec.C_45) > 0 Then
             If CNum(kj_se_details_rec.C_43) = 0 Then
                 datacheck_se_errors.err_no_228 = "1" '' C43, C45
-                kj_errmsg_item_info_se(556, 0).Item_no = "C43" & vbNullChar
-                kj_errmsg_item_info_se(556, 1).Item_no = "C45" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(556).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(556, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C43" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_item_info_se.Item(556, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C45" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(556).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 SE_chkSetaiFourth = False
             End If
         End If
@@ -571,8 +571,8 @@ Partial Module kj_DataChkCommon
                     '' 再計算申請、再審査対象レセプトは、高額区分をＯＦＦ
                     If CNum(kj_se_details_rec.B_41) > 0 Then
                         datacheck_se_errors.err_no_229 = "1" '' B41,
-                        kj_errmsg_item_info_se(557, 0).Item_no = "B41" & vbNullChar
-                        kj_errmsg_info_se.Err_Renamed(557).Err_Flg = "2" & vbNullChar
+                        kj_errmsg_item_info_se.Item(557, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, Chr(0)))
+                        kj_errmsg_info_se.Err_Renamed(557).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         SE_chkSetaiFourth = False
                     End If
                 End If
@@ -587,8 +587,8 @@ Partial Module kj_DataChkCommon
         If wP > 20000000 Then
             If CNum(kj_se_details_rec.B_48) = 0 Then
                 datacheck_se_errors.err_no_230 = "1" '' B48, wP
-                kj_errmsg_item_info_se(558, 0).Item_no = "B48" & vbNullChar
-                kj_errmsg_info_se.Err_Renamed(558).Err_Flg = "2" & vbNullChar
+                kj_errmsg_item_info_se.Item(558, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B48" & vbNullChar).PadRight(8, Chr(0)))
+                kj_errmsg_info_se.Err_Renamed(558).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                 Return False
             End If
         End If
@@ -599,7 +599,7 @@ Partial Module kj_DataChkCommon
 ' Flags set before the error keep their values, and slot 0 records the runtime error.
 DaChk_error:
         datacheck_se_errors.err_no_000 = "1"                                    ''エラー
-        kj_errmsg_info_se.Err_Renamed(0).Err_Flg = "1" & vbNullChar
+        kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
         SE_chkSetaiFourth = False
     End Function
 

@@ -194,6 +194,8 @@ Partial Module kj_HFCommon_v08
                 Case "3"
                     kj_ki_details_rec = CType(Marshal.PtrToStructure(bufPointer, GetType(ki_details_format)), ki_details_format)
                     bufPointer = CType(bufPointer.ToInt64() + Marshal.SizeOf(GetType(ki_details_format)), IntPtr)
+                    kj_ki_private_rec = CType(Marshal.PtrToStructure(bufPointer, GetType(ki_private_format)), ki_private_format)
+                    bufPointer = CType(bufPointer.ToInt64() + Marshal.SizeOf(GetType(ki_private_format)), IntPtr)
                     ' Reads the same 12-entry count written above, so the loop bounds on both
                     ' sides must change together.
                     For intSubScript = 0 To 11

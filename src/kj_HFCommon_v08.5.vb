@@ -18,7 +18,7 @@ Partial Module kj_HFCommon_v08
         Dim useYear As Object
 
         '対象報酬人数のチェック
-        shoDataCnt = CType(kj_HFVariable_v08.kj_ki_details_rec.K_50, Double) - 1
+        shoDataCnt = CType(CStr(kj_HFVariable_v08.kj_ki_details_rec.K_50), Double) - 1
 
         'チェック用に使用月を乗せる
         useYear = Mid(kj_HFVariable_v08.kj_strIniValUsedYear, 5, 2)
@@ -79,7 +79,7 @@ Partial Module kj_HFCommon_v08
                         End If
                     Else
                         'エラーチェック　限度額区分　値チェック
-                        If (CType(.K_51, Short) < 1 Or CType(.K_51, Short) > 4) Then
+                        If (CType(CStr(.K_51), Short) < 1 Or CType(CStr(.K_51), Short) > 4) Then
                             If Mid(Trim(Left(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(32 + j).Err_Knd), InStr(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(32 + j).Err_Knd), vbNullChar) - 1)), kj_HFVariable_v08.kj_strIniUserType, 1) = "1" Then
                                 kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(32 + j).Err_Flg = Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                             Else

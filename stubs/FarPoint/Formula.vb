@@ -3,12 +3,11 @@
 ' is evaluated whenever its cell's value is read, so totals always follow their inputs.
 Namespace FarPoint.Win.Spread
     Friend Class Calc
-        Private s As String, p As Integer, a As SheetArea, depth As Integer
+        Private s As String, p As Integer, a As SheetArea
 
-        Friend Shared Function Eval(f As String, area As SheetArea, depth As Integer) As Object
-            Dim c As New Calc With {.s = f.Trim().TrimStart("="c), .a = area, .depth = depth}
+        Friend Shared Function Eval(f As String, area As SheetArea) As Object
+            Dim c As New Calc With {.s = f.Trim().TrimStart("="c), .a = area}
             Try
-                If depth > 64 Then Throw New InvalidOperationException("circular reference")
                 Dim v = c.Cmp()
                 Return If(TypeOf v Is List(Of Object), DirectCast(v, List(Of Object)).FirstOrDefault(), v)
             Catch ex As Exception
@@ -95,14 +94,14 @@ Namespace FarPoint.Win.Spread
             p = st
             Dim r1, c1, r2, c2 As Integer
             RefAt(r1, c1)
-            If Peek() <> ":"c Then Return a.Val(r1, c1, depth + 1)
+            If Peek() <> ":"c Then Return a.GetValue(r1, c1)
             p += 1
             Peek()
             RefAt(r2, c2)
             Dim l As New List(Of Object)
             For r = Math.Min(r1, r2) To Math.Max(r1, r2)
                 For c = Math.Min(c1, c2) To Math.Max(c1, c2)
-                    l.Add(a.Val(r, c, depth + 1))
+                    l.Add(a.GetValue(r, c))
                 Next
             Next
             Return l

@@ -42,7 +42,7 @@ Namespace FarPoint.Win.Spread
 
         Private ReadOnly _maps As New Dictionary(Of Integer, InputMap), _vs As New VScrollBar, _hs As New HScrollBar, _tip As New ToolTip
         Private _vPol, _hPol As ScrollBarPolicy, _top, _left As Integer, _tipAt As String
-        Private _ed As Control, _edSheet As SheetView, _edR, _edC As Integer, _edOrig As String, _ending, _quiet As Boolean
+        Private _ed As Control, _edSheet As SheetView, _edR, _edC As Integer, _edOrig As String, _ending, _quiet, _inside As Boolean
 
         Public Sub New()
             Sheets = New SheetViewCollection(Me)
@@ -266,9 +266,9 @@ Namespace FarPoint.Win.Spread
             a = If(inColHdr, If(inRowHdr, s.SheetCorner, s.ColumnHeader), If(inRowHdr, s.RowHeader, s))
             Dim area = a
             r = If(inColHdr, Enumerable.Range(0, s.ColumnHeader.NR).ToList(), VisRows()).
-                FirstOrDefault(Function(i) p.Y >= YOf(area, i) AndAlso p.Y < YOf(area, i) + area.RowH(i), -1)
+                Where(Function(i) p.Y >= YOf(area, i) AndAlso p.Y < YOf(area, i) + area.RowH(i)).DefaultIfEmpty(-1).First()
             c = If(inRowHdr, Enumerable.Range(0, s.RowHeader.NC).ToList(), VisCols()).
-                FirstOrDefault(Function(i) p.X >= XOf(area, i) AndAlso p.X < XOf(area, i) + area.ColW(i), -1)
+                Where(Function(i) p.X >= XOf(area, i) AndAlso p.X < XOf(area, i) + area.ColW(i)).DefaultIfEmpty(-1).First()
             Dim sp = a.SpanOf(r, c)
             If Not sp.IsEmpty Then r = sp.Y : c = sp.X
             Return r >= 0 AndAlso c >= 0
@@ -326,12 +326,19 @@ Namespace FarPoint.Win.Spread
             g.ResetClip()
             If hh > 0 AndAlso hw > 0 Then PaintArea(g, s.SheetCorner, Enumerable.Range(0, s.ColumnHeader.NR).ToList(), Enumerable.Range(0, s.RowHeader.NC).ToList())
             If _ed IsNot Nothing Then
-                Dim rc = CellRect(_edSheet, _edR, _edC)
+                Dim rc = EdBounds()
                 If _ed.Bounds <> rc Then _ed.Bounds = rc
                 _ed.Visible = rc.X >= hw AndAlso rc.Y >= hh AndAlso rc.Bottom <= ViewH() AndAlso rc.Right <= ViewW()
             End If
             MyBase.OnPaint(e)
         End Sub
+
+        ' The edited cell's rectangle; a text box keeps its own height, centred in the cell.
+        Private Function EdBounds() As Rectangle
+            Dim rc = CellRect(_edSheet, _edR, _edC)
+            If Not TypeOf _ed Is CellTextBox Then Return rc
+            Return New Rectangle(rc.X + 2, rc.Y + Math.Max(0, (rc.Height - _ed.Height) \ 2), rc.Width - 4, Math.Min(_ed.Height, rc.Height))
+        End Function
 
         Private Sub PaintArea(g As Graphics, a As SheetArea, rows As List(Of Integer), cols As List(Of Integer))
             Dim done As New HashSet(Of Rectangle)
@@ -352,8 +359,9 @@ Namespace FarPoint.Win.Spread
             If rc.Width <= 0 OrElse rc.Height <= 0 Then Return
             Dim back As Color = a.Eff(r, c, "BackColor"), fore As Color = a.Eff(r, c, "ForeColor"), v = a.GetValue(r, c)
             Dim ct = TryCast(a.Eff(r, c, "CellType"), BaseCellType), fnt = If(TryCast(a.Eff(r, c, "Font"), Font), Font)
-            Dim t = If(hdr, CStr(If(v, AutoText(a, r, c))), a.Txt(r, c))
+            Dim t = If(hdr, CStr(If(v, AutoText(a, r, c))), If(_ed IsNot Nothing AndAlso a Is _edSheet AndAlso r = _edR AndAlso c = _edC, "", a.Txt(r, c)))
             If back.IsEmpty Then back = If(hdr, SystemColors.Control, SystemColors.Window)
+            If back.ToArgb() = &HFF0F0000 Then back = SystemColors.Control ' Mono's FromOle(&H8000000F) loses the system-colour flag
             If fore.IsEmpty Then fore = SystemColors.WindowText
             If Not hdr AndAlso s.SelectionStyle <> SelectionStyles.None AndAlso s.IsSelected(r, c) Then
                 back = If(s.SelectionBackColor.IsEmpty, SystemColors.Highlight, s.SelectionBackColor)
@@ -376,7 +384,7 @@ Namespace FarPoint.Win.Spread
             Dim bb = TryCast(a.Eff(r, c, "Border"), BevelBorder)
             If btn IsNot Nothing OrElse bb IsNot Nothing Then ControlPaint.DrawBorder3D(g, rc, If(bb IsNot Nothing AndAlso bb.Type = BevelBorderType.Lowered, Border3DStyle.SunkenOuter, Border3DStyle.RaisedInner))
             Dim ha As CellHorizontalAlignment = a.Eff(r, c, "HorizontalAlignment"), va As CellVerticalAlignment = a.Eff(r, c, "VerticalAlignment")
-            If ha = CellHorizontalAlignment.General Then ha = If(hdr OrElse btn IsNot Nothing, CellHorizontalAlignment.Center, If(IsNumeric(v) AndAlso Not TypeOf v Is String, CellHorizontalAlignment.Right, CellHorizontalAlignment.Left))
+            If ha = CellHorizontalAlignment.General Then ha = If(hdr OrElse btn IsNot Nothing, CellHorizontalAlignment.Center, If(TypeOf ct Is NumberCellType OrElse (ct Is Nothing AndAlso IsNumeric(v) AndAlso Not TypeOf v Is String), CellHorizontalAlignment.Right, CellHorizontalAlignment.Left))
             Dim al = {StringAlignment.Near, StringAlignment.Near, StringAlignment.Center, StringAlignment.Far}
             Using sf As New StringFormat With {.Alignment = al(ha), .LineAlignment = If(va = CellVerticalAlignment.General, StringAlignment.Center, al(va)), .Trimming = StringTrimming.None},
                   b As New SolidBrush(fore)
@@ -458,8 +466,16 @@ Namespace FarPoint.Win.Spread
             If _ed IsNot Nothing Then _ed.Focus() Else If EditModePermanent Then StartEdit()
         End Sub
 
+        ' Enter is raised once when the focus comes from outside, not again as it moves between grid and editor.
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If _inside Then Return
+            _inside = True
+            MyBase.OnEnter(e)
+        End Sub
+
         Protected Overrides Sub OnLeave(e As EventArgs)
-            EndEdit(True)
+            _inside = False
+            EndEdit(True, False)
             MyBase.OnLeave(e)
         End Sub
 
@@ -599,8 +615,8 @@ Namespace FarPoint.Win.Spread
                 _ed = tb
             End If
             _ed.Font = If(TryCast(s.Eff(r, c, "Font"), Font), Font)
-            _ed.Bounds = CellRect(s, r, c)
             _edSheet = s : _edR = r : _edC = c : _edOrig = t
+            _ed.Bounds = EdBounds()
             Controls.Add(_ed)
             If ContainsFocus Then _ed.Focus()
             If TypeOf _ed Is CellTextBox AndAlso typed Is Nothing AndAlso EditModeReplace Then DirectCast(_ed, CellTextBox).SelectAll()
@@ -624,7 +640,7 @@ Namespace FarPoint.Win.Spread
             RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(New SpreadView(Me), _ed, _edR, _edC))
         End Sub
 
-        Private Sub EndEdit(save As Boolean)
+        Private Sub EndEdit(save As Boolean, Optional refocus As Boolean = True)
             If _ed Is Nothing OrElse _ending Then Return
             _ending = True
             Try
@@ -632,14 +648,14 @@ Namespace FarPoint.Win.Spread
                 RaiseEvent EditModeOff(Me, EventArgs.Empty)
             Finally
                 Dim ed = _ed
-                If ed.ContainsFocus Then
+                If refocus AndAlso ed.ContainsFocus Then
                     _quiet = True
                     Focus()
                     _quiet = False
                 End If
                 _ed = Nothing
                 Controls.Remove(ed)
-                ed.Dispose()
+                If IsHandleCreated Then BeginInvoke(New Action(AddressOf ed.Dispose)) Else ed.Dispose()
                 _ending = False
                 Invalidate()
             End Try

@@ -365,7 +365,7 @@ Namespace FarPoint.Win.Spread
     ''' header, the corner or the column footer.</summary>
     Public Class SheetArea
         Friend Sheet As SheetView, Kind As Integer ' 0 data, 1 column header, 2 row header, 3 corner, 4 footer
-        Friend ReadOnly CellBags As New Dictionary(Of Long, Bag), Spans As New List(Of Rectangle)
+        Friend ReadOnly CellBags As New Dictionary(Of Long, Bag), Spans As New List(Of Rectangle), Busy As New HashSet(Of Long)
         Friend ColSt As New Axis, RowSt As New Axis, ColGeo, RowGeo As Axis
         Friend NR As Integer = 1, NC As Integer = 1
         Public ReadOnly Property DefaultStyle As New StyleInfo
@@ -439,12 +439,16 @@ Namespace FarPoint.Win.Spread
             Return RowGeo.Size(r, 20)
         End Function
 
+        ''' <summary>The stored value, or the formula's result ("#REF!" for a circular reference).</summary>
         Public Function GetValue(row As Integer, column As Integer) As Object
-            Return Val(row, column, 0)
-        End Function
-        Friend Function Val(r As Integer, c As Integer, depth As Integer) As Object
-            Dim b = CB(r, c), f = GetV(b, "Formula")
-            Return If(f Is Nothing, GetV(b, "Value"), Calc.Eval(CStr(f), Me, depth))
+            Dim b = CB(row, column), f = GetV(b, "Formula")
+            If f Is Nothing Then Return GetV(b, "Value")
+            If Not Busy.Add(Key(row, column)) Then Return "#REF!"
+            Try
+                Return Calc.Eval(CStr(f), Me)
+            Finally
+                Busy.Remove(Key(row, column))
+            End Try
         End Function
 
         ''' <summary>The shown text: the open editor's text for the cell being edited, else the value through the cell type.</summary>
@@ -662,7 +666,7 @@ Namespace FarPoint.Win.Spread
                                 Return x.CompareTo(y)
                             End Function)
             For c = column To Math.Min(column + columnCount, NC) - 1
-                Dim moved = idx.Select(Function(r) CB(r, c)).ToArray()
+                Dim col = c, moved = idx.Select(Function(r) CB(r, col)).ToArray()
                 For i = 0 To n - 1
                     If moved(i) Is Nothing Then CellBags.Remove(Key(row + i, c)) Else CellBags(Key(row + i, c)) = moved(i)
                 Next
