@@ -42,7 +42,7 @@ Namespace FarPoint.Win.Spread
 
         Private ReadOnly _maps As New Dictionary(Of Integer, InputMap), _vs As New VScrollBar, _hs As New HScrollBar, _tip As New ToolTip
         Private _vPol, _hPol As ScrollBarPolicy, _top, _left As Integer, _tipAt As String
-        Private _ed As Control, _edSheet As SheetView, _edR, _edC As Integer, _edOrig As String, _ending, _quiet, _inside As Boolean
+        Private _ed, _old As Control, _edSheet As SheetView, _edR, _edC As Integer, _edOrig As String, _ending, _quiet, _inside As Boolean
 
         Public Sub New()
             Sheets = New SheetViewCollection(Me)
@@ -63,7 +63,7 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing Then _tip.Dispose()
+            If disposing Then _tip.Dispose() : _old?.Dispose()
             MyBase.Dispose(disposing)
         End Sub
 
@@ -276,19 +276,30 @@ Namespace FarPoint.Win.Spread
 
         Private Sub ScrollTo(t As Integer, l As Integer)
             Dim s = ActiveSheet
-            t = Math.Max(0, Math.Min(t, s.NR - 1)) : l = Math.Max(Frozen(), Math.Min(l, s.NC - 1))
+            t = Math.Max(0, Math.Min(t, MaxTop())) : l = Math.Max(Frozen(), Math.Min(l, s.NC - 1))
             If t = _top AndAlso l = _left Then Return
             _top = t : _left = l
             Invalidate()
         End Sub
+
+        ' The last top row that still fills the view.
+        Private Function MaxTop() As Integer
+            Dim s = ActiveSheet, h = ViewH() - HdrH(), t = s.NR
+            While t > 0 AndAlso h >= s.RowH(t - 1)
+                h -= s.RowH(t - 1)
+                t -= 1
+            End While
+            Return Math.Min(t, Math.Max(0, s.NR - 1))
+        End Function
 
         Private Sub UpdateBars()
             Dim s = ActiveSheet, w = SystemInformation.VerticalScrollBarWidth, h = SystemInformation.HorizontalScrollBarHeight
             Dim totH = HdrH() + Enumerable.Range(0, s.NR).Sum(Function(i) s.RowH(i)), totW = HdrW() + Enumerable.Range(0, s.NC).Sum(Function(i) s.ColW(i))
             Dim vOn = Need(_vPol, totH > ClientSize.Height), hOn = Need(_hPol, totW > ClientSize.Width - If(vOn, w, 0))
             If hOn AndAlso Not vOn Then vOn = Need(_vPol, totH > ClientSize.Height - h)
-            Place(_vs, vOn, New Rectangle(ClientSize.Width - w, 0, w, ClientSize.Height - If(hOn, h, 0)), s.NR - 1, VisRows().Count - 1, _top)
+            Place(_vs, vOn, New Rectangle(ClientSize.Width - w, 0, w, ClientSize.Height - If(hOn, h, 0)), s.NR - 1, s.NR - MaxTop(), _top)
             Place(_hs, hOn, New Rectangle(0, ClientSize.Height - h, ClientSize.Width - If(vOn, w, 0), h), s.NC - Frozen() - 1, VisCols().Count - Frozen() - 1, _left - Frozen())
+            _top = Math.Max(0, Math.Min(_top, MaxTop())) ' after a resize or a smaller RowCount
         End Sub
         Private Shared Function Need(p As ScrollBarPolicy, over As Boolean) As Boolean
             Return p = ScrollBarPolicy.Always OrElse (p = ScrollBarPolicy.AsNeeded AndAlso over)
@@ -480,7 +491,10 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Protected Overrides Function IsInputKey(k As Keys) As Boolean
-            Return (k And Keys.Alt) = 0 OrElse MyBase.IsInputKey(k)
+            Select Case k And Not Keys.Shift
+                Case Keys.Left, Keys.Right, Keys.Up, Keys.Down, Keys.Tab, Keys.Enter : Return True
+            End Select
+            Return MyBase.IsInputKey(k)
         End Function
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
@@ -535,7 +549,7 @@ Namespace FarPoint.Win.Spread
             Dim s = ActiveSheet, page = Math.Max(1, VisRows().Count - 1)
             Select Case True
                 Case a Is SpreadActions.None
-                    If (k And Keys.KeyCode) = Keys.Tab Then Parent?.SelectNextControl(Me, (k And Keys.Shift) = 0, True, True, True)
+                    If (k And Keys.KeyCode) = Keys.Tab Then FindForm()?.SelectNextControl(Me, (k And Keys.Shift) = 0, True, True, True)
                 Case a Is SpreadActions.MoveToNextColumn, a Is SpreadActions.MoveToNextColumnVisual : Nav(0, 1, False)
                 Case a Is SpreadActions.MoveToPreviousColumn, a Is SpreadActions.MoveToPreviousColumnVisual : Nav(0, -1, False)
                 Case a Is SpreadActions.MoveToNextColumnWrap : Nav(0, 1, True)
@@ -655,7 +669,8 @@ Namespace FarPoint.Win.Spread
                 End If
                 _ed = Nothing
                 Controls.Remove(ed)
-                If IsHandleCreated Then BeginInvoke(New Action(AddressOf ed.Dispose)) Else ed.Dispose()
+                _old?.Dispose() ' an editor is disposed one edit later, never inside its own key handler
+                _old = ed
                 _ending = False
                 Invalidate()
             End Try

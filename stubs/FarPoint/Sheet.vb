@@ -127,8 +127,13 @@ Namespace FarPoint.Win.Spread
 
     Public Class StyleInfo
         Inherits GrapeCity.Spreadsheet.Win.BaseStyleInfo
+        Friend Area As SheetArea
         Public Sub New()
             Bag = New Bag
+        End Sub
+        Friend Overrides Sub S(v As Object, <CallerMemberName> Optional n As String = Nothing)
+            MyBase.S(v, n)
+            Area?.Sheet?.Changed()
         End Sub
         Public Property Parent As String
         Public Property Renderer As Object
@@ -378,6 +383,7 @@ Namespace FarPoint.Win.Spread
         Friend Sub New(sheet As SheetView, kind As Integer)
             Me.Sheet = If(sheet, TryCast(Me, SheetView))
             Me.Kind = kind
+            DefaultStyle.Area = Me
             ColGeo = ColSt : RowGeo = RowSt
             Cells = New FarPoint.Win.Spread.Cells(Me)
             Columns = New AxisCollection(Of Column)(Me, True)
