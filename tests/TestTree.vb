@@ -1,0 +1,82 @@
+Imports System.Reflection
+
+''' <summary>
+''' What every test shares: the program's data tree beside the test build (out/KJ, made by the build from src/KJ),
+''' put back to its shipped state before each test, and answers for the dialogs the program opens.
+''' </summary>
+Friend Module TestTree
+    ''' <summary>The BIN folder of the test copy of the data tree, where the program, KJ_HF.ini and the tests live.</summary>
+    Public ReadOnly Bin As String = Path.GetDirectoryName(GetType(TestTree).Assembly.Location)
+    Public ReadOnly Root As String = Path.GetDirectoryName(Bin)
+
+    ''' <summary>Shipped KJ_HF.ini back in place, run-time folders emptied, the program started as Start.Main does.</summary>
+    Public Sub Reset(Optional iniChanges As String = "")
+        File.Copy(Path.Combine(Root, "..", "..", "..", "src", "KJ", "BIN", "KJ_HF.ini"), Path.Combine(Bin, "KJ_HF.ini"), True)
+        For Each d In {"LOG", "DATA", "IN_DATA", "OUT_DATA"}
+            If Directory.Exists(Path.Combine(Root, d)) Then Directory.Delete(Path.Combine(Root, d), True)
+        Next
+        For Each kv In iniChanges.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
+            Dim p = kv.Split("="c)
+            SetIni(p(0).Split("."c)(0), p(0).Split("."c)(1), p(1))
+        Next
+        Dialogs.Shown.Clear()
+        Start.Main()
+    End Sub
+
+    Public Sub SetIni(section As String, key As String, value As String)
+        Dim com As New gl_Common32.GL_CommonVB6
+        com.WriteIniVB6(Path.Combine(Bin, "KJ_HF.ini"), section, key, value)
+    End Sub
+
+    Public Function GetIni(section As String, key As String) As String
+        Dim com As New gl_Common32.GL_CommonVB6, v As String = ""
+        com.GetIniVB6(Path.Combine(Bin, "KJ_HF.ini"), section, key, v)
+        Return v
+    End Function
+
+    Public Function ReadCP932(relPath As String) As String
+        Return File.ReadAllText(Path.Combine(Root, relPath), Text.Encoding.GetEncoding(932))
+    End Function
+
+    ''' <summary>Lets pending window messages run, so that handlers and timers fire.</summary>
+    Public Sub Pump(Optional ms As Integer = 100)
+        Dim t = Environment.TickCount
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Environment.TickCount - t < ms
+    End Sub
+End Module
+
+''' <summary>
+''' Answers the modal dialogs the program opens (its coded message boxes, print dialogs): each one that shows is
+''' recorded with its text and closed by pressing the button of the next queued answer (OK when none is queued).
+''' </summary>
+Friend Class Dialogs
+    Public Shared ReadOnly Shown As New List(Of String)
+    Private Shared ReadOnly Queue As New Queue(Of DialogResult)
+    Private Shared WithEvents Timer As New Timer With {.Interval = 50, .Enabled = True}
+
+    Public Shared Sub Answer(ParamArray results As DialogResult())
+        For Each r In results
+            Queue.Enqueue(r)
+        Next
+    End Sub
+
+    Private Shared Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
+            Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
+            Shown.Add(text)
+            Dim btn = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want)
+            If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
+            Return
+        Next
+    End Sub
+
+    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+End Class
