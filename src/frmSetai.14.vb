@@ -167,8 +167,6 @@ Partial Class frmSetai
             ' Each row is cloned so the removal changes only that cell's list, not an instance
             ' other cells may share.
             objCombo1_temp = objComboCache1.Clone
-            ' An empty list gives index -1. That raises an error, which goes to SetCmb_Err and is
-            ' logged.
             objCombo1_temp.RemoveItem(objCombo1_temp.Items.Length - 1)
             Me.ssSetai_5.ActiveSheet.Cells(r - 1, 2).CellType = objCombo1_temp
         Next

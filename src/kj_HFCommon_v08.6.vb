@@ -39,7 +39,7 @@ Partial Module kj_HFCommon_v08
 
         ki_kyoutuu_value = Mid(kj_strIniValUsedYear, 5, 2)
 
-        If kj_GetAge(Mid(kj_ki_private_rec.K_53, 1, 1) & Mid(kj_ki_private_rec.K_53, 2, 2) & Mid(kj_ki_private_rec.K_53, 4, 2) & "01", kj_strIniValNengo & Format(kj_strIniValNendoW, "00") & Format(ki_kyoutuu_value, "00") & "30", clinic_age_flg) = False Then
+        If kj_GetAge(Mid(kj_ki_private_rec.K_53, 1, 1) & Mid(kj_ki_private_rec.K_53, 2, 2) & Mid(kj_ki_private_rec.K_53, 4, 2) & "01", kj_strIniValNengo & Format(Val(kj_strIniValNendoW), "00") & Format(Val(ki_kyoutuu_value), "00") & "30", clinic_age_flg) = False Then
             clinic_age_flg = "?"
         End If
         If clinic_age_flg = "?" Then
@@ -93,7 +93,7 @@ Partial Module kj_HFCommon_v08
 
         ' On failure the age becomes "?" and flag 134 is not assigned here, so it keeps its
         ' previous value.
-        If kj_GetAge(Mid(kj_ki_private_rec.K_53, 1, 1) & Mid(kj_ki_private_rec.K_53, 2, 2) & Mid(kj_ki_private_rec.K_53, 4, 2) & "01", kj_strIniValNengo & Format(kj_strIniValNendoW, "00") & Format(ki_kyoutuu_value, "00") & "30", chk_kyoutuu_flg) = False Then
+        If kj_GetAge(Mid(kj_ki_private_rec.K_53, 1, 1) & Mid(kj_ki_private_rec.K_53, 2, 2) & Mid(kj_ki_private_rec.K_53, 4, 2) & "01", kj_strIniValNengo & Format(Val(kj_strIniValNendoW), "00") & Format(Val(ki_kyoutuu_value), "00") & "30", chk_kyoutuu_flg) = False Then
             chk_kyoutuu_flg = "?"
         End If
 
@@ -116,7 +116,7 @@ Partial Module kj_HFCommon_v08
             schen_ki_year = Mid(kj_strIniValUsedYear, 5, 2)
 
             schen_ki_seireki = Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01"
-            If kj_GetAge(Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01", kj_strIniValNengo & Format(kj_strIniValNendoW, "00") & Format(schen_ki_year, "00") & "30", _
+            If kj_GetAge(Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01", kj_strIniValNengo & Format(Val(kj_strIniValNendoW), "00") & Format(Val(schen_ki_year), "00") & "30", _
                             schen_ki_age) = False Then
                 schen_ki_age = "?"
             End If
@@ -135,7 +135,7 @@ Partial Module kj_HFCommon_v08
         For i = 0 To CShort(kyoutuu_flg_kumiai - 1)
             With kj_ki_private_rec2(i)
                 schen_ki_seireki = Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01"
-                If kj_GetAge(Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01", kj_strIniValNengo & Format(kj_strIniValNendoW, "00") & Format(schen_ki_year, "00") & "30", _
+                If kj_GetAge(Mid(.K_53, 1, 1) & Mid(.K_53, 2, 2) & Mid(.K_53, 4, 2) & "01", kj_strIniValNengo & Format(Val(kj_strIniValNendoW), "00") & Format(Val(schen_ki_year), "00") & "30", _
                                 schen_ki_age) = False Then
                     ' schen_ki_age carries over between entries. Resetting it to "?" stops an
                     ' earlier member's age from being reused when this date fails.

@@ -87,6 +87,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property AutoSearch As Integer
         Public Property AllowEditorVerticalAlign As Boolean
         Public Sub RemoveItem(index As Integer)
+            If index < 0 OrElse index >= Items.Length Then Return ' out of range: nothing to remove
             Dim l = Items.ToList()
             l.RemoveAt(index)
             Items = l.ToArray()
