@@ -344,7 +344,7 @@ Friend Class frmNohinList
 					kj_strMsgZ = "保存調査票枚数 = " & lblCnt.Text & "枚"
 					'メッセージの表示
 					Call kj_DispMsgBox()
-					Me.Close()
+					Me.Enabled = True : Me.Close() ' Mono does not close a disabled form
 					Exit Sub
 				End If
 			ElseIf kj_strMsgCd = "" Then
