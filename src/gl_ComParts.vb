@@ -81,6 +81,12 @@ Module gl_ComParts
 				'処理なし
 				
 		End Select
+		' Mono's VB runtime writes Output and Append files as UTF-8; the program's lists and logs are Shift-JIS.
+		If i_strOpenMode = GL_B_FileOpen_MODE_OUTPUT Or i_strOpenMode = GL_B_FileOpen_MODE_APPEND Then
+			Dim vf As Object = GetType(FileSystem).GetMethod("GetStream", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(System.Reflection.Assembly), GetType(Integer)}, Nothing).Invoke(Nothing, {GetType(gl_ComParts).Assembly, CInt(intNewFileNo)})
+			Dim sw As FieldInfo = vf.GetType().GetField("m_sw", BindingFlags.Instance Or BindingFlags.NonPublic)
+			sw.SetValue(vf, New StreamWriter(sw.GetValue(vf).BaseStream, System.Text.Encoding.GetEncoding(932)) With {.AutoFlush = True, .NewLine = vbCrLf})
+		End If
 		
 		'戻り変数(ファイル番号)にファイル番号（呼出し元指定引数)をセット
 		intFileNo = intNewFileNo

@@ -574,6 +574,8 @@ Err_Renamed:
     ''' </summary>
     Private Sub PrtDocument_PrintPage(ByVal sender As Object, ByVal e As Drawing.Printing.PrintPageEventArgs)
         Dim _Result As Boolean
+        ' Layouts are in points: Mono's printer graphics places text in points whatever the page unit.
+        e.Graphics.PageUnit = GraphicsUnit.Point
 
         Select Case g_SelectForm
             Case "kj_PrintCyosahyo_HS"
