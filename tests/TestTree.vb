@@ -70,9 +70,9 @@ Friend Class Dialogs
             Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
             Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
             Shown.Add(text)
-            ' Mono's print dialog has plain OK/Cancel buttons: its accept and cancel buttons.
-            Dim btn = If(AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want),
-                         If(want = DialogResult.OK, f.AcceptButton, If(want = DialogResult.Cancel, f.CancelButton, Nothing)))
+            Dim btn As IButtonControl = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want)
+            ' Mono's common dialogs (the print dialog) have plain OK/Cancel buttons: the form's accept and cancel buttons.
+            If btn Is Nothing AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then btn = If(want = DialogResult.OK, f.AcceptButton, f.CancelButton)
             If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
             Return
         Next
