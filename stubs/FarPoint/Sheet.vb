@@ -664,6 +664,8 @@ Namespace FarPoint.Win.Spread
             Dim keys = sortInfo.Where(Function(k) k IsNot Nothing).ToArray()
             Array.Sort(idx, Function(x, y)
                                 For Each k In keys
+                                    Dim ea = CStr(GetValue(x, k.Index)) = "", eb = CStr(GetValue(y, k.Index)) = ""
+                                    If ea <> eb Then Return If(ea, 1, -1) ' blank cells last, ascending or descending
                                     Dim a = If(GetValue(x, k.Index), ""), b = If(GetValue(y, k.Index), "")
                                     If a.GetType() IsNot b.GetType() Then a = CStr(a) : b = CStr(b)
                                     Dim d = If(k.Comparer, System.Collections.Comparer.Default).Compare(a, b)

@@ -1,5 +1,5 @@
 ' Stand-in for Windows Notepad.exe, which the program starts with Shell(Environ("windir") &
-' "\Notepad.exe ""<file>""") to show a log or list: a window showing the text file (CP932), read-only.
+' "\Notepad.exe ""<file>""") to show a log or list: a window showing the text file (UTF-8 or CP932), read-only.
 Imports System.IO
 Imports System.Text
 
@@ -9,7 +9,13 @@ Module Notepad
         Dim box As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
             .Dock = DockStyle.Fill, .BackColor = SystemColors.Window, .Font = New Font(FontFamily.GenericMonospace, 10)}
         Try
-            If name <> "" Then box.Text = File.ReadAllText(name, Encoding.GetEncoding(932)).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
+            Dim raw = If(name <> "", File.ReadAllBytes(name), New Byte() {}), text As String
+            Try ' UTF-8 when the bytes are valid UTF-8 (as Notepad detects it; Mono's FileOpen writes it), else CP932
+                text = New UTF8Encoding(False, True).GetString(raw)
+            Catch ex As DecoderFallbackException
+                text = Encoding.GetEncoding(932).GetString(raw)
+            End Try
+            box.Text = text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         Catch ex As Exception
             box.Text = ex.Message
         End Try
