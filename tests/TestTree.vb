@@ -93,7 +93,7 @@ Friend Class Dialogs
             Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
             Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
             Shown.Add(text)
-            Dim btn As IButtonControl = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want)
+            Dim btn As IButtonControl = AllControls(f).OfType(Of Button).LastOrDefault(Function(b) b.DialogResult = want)
             ' Mono's common dialogs (the print dialog) have plain OK/Cancel buttons: the form's accept and cancel buttons.
             If btn Is Nothing AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then btn = If(want = DialogResult.OK, f.AcceptButton, f.CancelButton)
             If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
