@@ -803,21 +803,21 @@ L0:
 				' second underscore is kept: "<sys>_<old era><old year>_rest" becomes "<sys>_<new
 				' era code><new year>_rest". The two names below follow the same rule.
 				kj_HFVariable_v08.kj_strIniCyosaDatHS = kj_HFVariable_v08.kj_strIniSysName & "_" & kj_HFVariable_v08.kj_strIniValNengoName & kj_HFVariable_v08.kj_strIniValNendoW & "_" & Mid(kj_HFVariable_v08.kj_strIniCyosaDatHS, InStr(Len(kj_HFVariable_v08.kj_strIniSysName) + 2, kj_HFVariable_v08.kj_strIniCyosaDatHS, "_") + 1)
-				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_INSUR", kj_HFVariable_v08.kj_strIniCyosaDatHS) Then
+				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_HS", kj_HFVariable_v08.kj_strIniCyosaDatHS) Then
 					kj_HFVariable_v08.kj_strMsgY = "gl_Com.WriteIniVB6"
 					kj_HFVariable_v08.kj_strMsgZ = "[VAL]VAL_YEAR"
 					GoTo L1
 				End If
 				
 				kj_HFVariable_v08.kj_strIniCyosaDatKI = kj_HFVariable_v08.kj_strIniSysName & "_" & kj_HFVariable_v08.kj_strIniValNengoName & kj_HFVariable_v08.kj_strIniValNendoW & "_" & Mid(kj_HFVariable_v08.kj_strIniCyosaDatKI, InStr(Len(kj_HFVariable_v08.kj_strIniSysName) + 2, kj_HFVariable_v08.kj_strIniCyosaDatKI, "_") + 1)
-				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_HOSHLD", kj_HFVariable_v08.kj_strIniCyosaDatKI) Then
+				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_KI", kj_HFVariable_v08.kj_strIniCyosaDatKI) Then
 					kj_HFVariable_v08.kj_strMsgY = "gl_Com.WriteIniVB6"
 					kj_HFVariable_v08.kj_strMsgZ = "[VAL]VAL_YEAR"
 					GoTo L1
 				End If
 				
 				kj_HFVariable_v08.kj_strIniCyosaDatSE = kj_HFVariable_v08.kj_strIniSysName & "_" & kj_HFVariable_v08.kj_strIniValNengoName & kj_HFVariable_v08.kj_strIniValNendoW & "_" & Mid(kj_HFVariable_v08.kj_strIniCyosaDatSE, InStr(Len(kj_HFVariable_v08.kj_strIniSysName) + 2, kj_HFVariable_v08.kj_strIniCyosaDatSE, "_") + 1)
-				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_SETAI", kj_HFVariable_v08.kj_strIniCyosaDatSE) Then
+				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "NAME", "CYOSA_DATA_SE", kj_HFVariable_v08.kj_strIniCyosaDatSE) Then
 					kj_HFVariable_v08.kj_strMsgY = "gl_Com.WriteIniVB6"
 					kj_HFVariable_v08.kj_strMsgZ = "[VAL]VAL_YEAR"
 					GoTo L1
