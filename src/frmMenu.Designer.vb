@@ -414,7 +414,6 @@ Partial Class frmMenu
         '
         '_lblCnt_4
         '
-        Me._lblCnt_4.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_4.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_4.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_4.ForeColor = System.Drawing.Color.Red
@@ -422,14 +421,13 @@ Partial Class frmMenu
         Me._lblCnt_4.Location = New System.Drawing.Point(242, 110)
         Me._lblCnt_4.Name = "_lblCnt_4"
         Me._lblCnt_4.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_4.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_4.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_4.TabIndex = 26
         Me._lblCnt_4.Text = "999"
         Me._lblCnt_4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_lblCnt_0
         '
-        Me._lblCnt_0.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_0.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_0.ForeColor = System.Drawing.Color.Red
@@ -437,14 +435,13 @@ Partial Class frmMenu
         Me._lblCnt_0.Location = New System.Drawing.Point(242, 83)
         Me._lblCnt_0.Name = "_lblCnt_0"
         Me._lblCnt_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_0.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_0.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_0.TabIndex = 25
         Me._lblCnt_0.Text = "999"
         Me._lblCnt_0.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_lblCnt_2
         '
-        Me._lblCnt_2.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_2.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_2.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_2.ForeColor = System.Drawing.Color.Red
@@ -452,14 +449,13 @@ Partial Class frmMenu
         Me._lblCnt_2.Location = New System.Drawing.Point(242, 96)
         Me._lblCnt_2.Name = "_lblCnt_2"
         Me._lblCnt_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_2.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_2.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_2.TabIndex = 24
         Me._lblCnt_2.Text = "999"
         Me._lblCnt_2.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_lblCnt_1
         '
-        Me._lblCnt_1.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_1.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_1.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_1.ForeColor = System.Drawing.Color.Black
@@ -467,14 +463,13 @@ Partial Class frmMenu
         Me._lblCnt_1.Location = New System.Drawing.Point(292, 83)
         Me._lblCnt_1.Name = "_lblCnt_1"
         Me._lblCnt_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_1.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_1.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_1.TabIndex = 23
         Me._lblCnt_1.Text = "999"
         Me._lblCnt_1.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_lblCnt_3
         '
-        Me._lblCnt_3.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_3.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_3.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_3.ForeColor = System.Drawing.Color.Black
@@ -482,14 +477,13 @@ Partial Class frmMenu
         Me._lblCnt_3.Location = New System.Drawing.Point(292, 96)
         Me._lblCnt_3.Name = "_lblCnt_3"
         Me._lblCnt_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_3.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_3.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_3.TabIndex = 22
         Me._lblCnt_3.Text = "999"
         Me._lblCnt_3.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_lblCnt_5
         '
-        Me._lblCnt_5.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me._lblCnt_5.BackColor = System.Drawing.Color.Transparent
         Me._lblCnt_5.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblCnt_5.ForeColor = System.Drawing.Color.Black
@@ -497,7 +491,7 @@ Partial Class frmMenu
         Me._lblCnt_5.Location = New System.Drawing.Point(292, 110)
         Me._lblCnt_5.Name = "_lblCnt_5"
         Me._lblCnt_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblCnt_5.Size = New System.Drawing.Size(43, 12)
+        Me._lblCnt_5.Size = New System.Drawing.Size(43, 15)
         Me._lblCnt_5.TabIndex = 21
         Me._lblCnt_5.Text = "999"
         Me._lblCnt_5.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -511,7 +505,7 @@ Partial Class frmMenu
         Me._lblMakeDate_0.Location = New System.Drawing.Point(250, 141)
         Me._lblMakeDate_0.Name = "_lblMakeDate_0"
         Me._lblMakeDate_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblMakeDate_0.Size = New System.Drawing.Size(65, 12)
+        Me._lblMakeDate_0.Size = New System.Drawing.Size(65, 15)
         Me._lblMakeDate_0.TabIndex = 20
         Me._lblMakeDate_0.Text = "-"
         Me._lblMakeDate_0.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -555,7 +549,7 @@ Partial Class frmMenu
         Me._lblMakeDate_1.Location = New System.Drawing.Point(250, 154)
         Me._lblMakeDate_1.Name = "_lblMakeDate_1"
         Me._lblMakeDate_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblMakeDate_1.Size = New System.Drawing.Size(65, 12)
+        Me._lblMakeDate_1.Size = New System.Drawing.Size(65, 15)
         Me._lblMakeDate_1.TabIndex = 17
         Me._lblMakeDate_1.Text = "-"
         Me._lblMakeDate_1.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -569,7 +563,7 @@ Partial Class frmMenu
         Me._lblMakeDate_2.Location = New System.Drawing.Point(250, 168)
         Me._lblMakeDate_2.Name = "_lblMakeDate_2"
         Me._lblMakeDate_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblMakeDate_2.Size = New System.Drawing.Size(65, 12)
+        Me._lblMakeDate_2.Size = New System.Drawing.Size(65, 15)
         Me._lblMakeDate_2.TabIndex = 16
         Me._lblMakeDate_2.Text = "-"
         Me._lblMakeDate_2.TextAlign = System.Drawing.ContentAlignment.TopCenter
