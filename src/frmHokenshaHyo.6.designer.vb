@@ -112,6 +112,7 @@ Partial Class frmHokenshaHyo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdCancel
+        Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.None ' 戻る closes the form itself (Mono closes a modal form as soon as a DialogResult button is pressed)
         Me.ClientSize = New System.Drawing.Size(1018, 737)
         Me.Controls.Add(Me.StatusBar1)
         Me.Controls.Add(Me.fraHokensha)

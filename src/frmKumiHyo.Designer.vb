@@ -400,6 +400,7 @@ Partial Class frmKumiHyo
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.cmdCancel
+        Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.None ' 戻る closes the form itself (Mono closes a modal form as soon as a DialogResult button is pressed)
         Me.ClientSize = New System.Drawing.Size(1018, 737)
         Me.Controls.Add(Me.ssKumi_0)
         Me.Controls.Add(Me.fraKUMI)

@@ -484,6 +484,7 @@ Partial Class frmSetai
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.cmdCancel
+        Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.None ' 戻る closes the form itself (Mono closes a modal form as soon as a DialogResult button is pressed)
         Me.ClientSize = New System.Drawing.Size(1018, 737)
         Me.Controls.Add(Me.picInput)
         Me.Controls.Add(Me.hsbCyosa)

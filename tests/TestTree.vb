@@ -19,7 +19,7 @@ Friend Module TestTree
             Dim p = kv.Split("="c)
             SetIni(p(0).Split("."c)(0), p(0).Split("."c)(1), p(1))
         Next
-        Dialogs.Shown.Clear()
+        Dialogs.Shown.Clear() : Dialogs.Drivers.Clear()
         Start.Main()
     End Sub
 
@@ -57,6 +57,15 @@ Friend Class Dialogs
     Private Shared ReadOnly Queue As New Queue(Of DialogResult)
     Private Shared WithEvents Timer As New Timer With {.Interval = 50, .Enabled = True}
 
+    Friend Shared ReadOnly Drivers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private Shared ReadOnly Driven As New HashSet(Of Form)
+
+    ''' <summary>What the user does on the next modal form of type T (instead of closing it); the form is closed
+    ''' with OK afterwards if the action leaves it open. An exception in the action is recorded in Shown.</summary>
+    Public Shared Sub Drive(Of T As Form)(act As Action(Of T))
+        Drivers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(DirectCast(f, T))))
+    End Sub
+
     Public Shared Sub Answer(ParamArray results As DialogResult())
         For Each r In results
             Queue.Enqueue(r)
@@ -64,16 +73,32 @@ Friend Class Dialogs
     End Sub
 
     Private Shared Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible Then Continue For
-            Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
-            Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
-            Shown.Add(text)
-            Dim btn = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want)
-            If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
-            Return
-        Next
+        ' Only the innermost modal form (the last one opened) takes input. It is handled from its own message loop, so
+        ' that the dialogs a queued action opens are answered too.
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+        If f Is Nothing OrElse Driven.Contains(f) Then Return
+        Dim d = Drivers.FindIndex(Function(x) x.Key Is f.GetType())
+        Dim act As Action(Of Form) = If(d >= 0, Drivers(d).Value, AddressOf Close)
+        If d >= 0 Then Drivers.RemoveAt(d)
+        Driven.Add(f)
+        f.BeginInvoke(Sub()
+                          Try
+                              act(f)
+                          Catch ex As Exception
+                              Shown.Add(ex.ToString())
+                          End Try
+                          Driven.Remove(f)
+                      End Sub)
+    End Sub
+
+    ''' <summary>Records the form's text and presses the button of the next queued answer (OK when none is queued).</summary>
+    Private Shared Sub Close(f As Form)
+        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
+        Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
+        Shown.Add(text)
+        Dim btn = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = want)
+        If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
     End Sub
 
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
