@@ -9,9 +9,7 @@ Public Class EntryTests
                                              Type(f.ssHokensha_1, 0, 1, "120")   ' 0～4歳 一般
                                              Type(f.ssHokensha_1, 1, 2, "35")    ' 5～9歳 退職
                                              Type(f.ssHokensha_2, 0, 0, "4567")  ' 所得 一般
-                                             f.cmdChk.PerformClick()
-                                             Dialogs.Answer(DialogResult.Yes)
-                                             f.cmdSave.PerformClick()             ' closes the screen
+                                             SaveForm(f)                          ' closes the screen
                                          End Sub)
         Run(0, 0)
         Dim r = Rec("HS", 0)

@@ -60,8 +60,8 @@ Friend Class Dialogs
     Friend Shared ReadOnly Drivers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Shared ReadOnly Driven As New HashSet(Of Form)
 
-    ''' <summary>What the user does on the next modal form of type T (instead of closing it); the form is closed
-    ''' with OK afterwards if the action leaves it open. An exception in the action is recorded in Shown.</summary>
+    ''' <summary>What the user does on the next modal form of type T instead of answering it (a form the action leaves
+    ''' open is then answered like a dialog). An exception in the action is recorded in Shown.</summary>
     Public Shared Sub Drive(Of T As Form)(act As Action(Of T))
         Drivers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(DirectCast(f, T))))
     End Sub
