@@ -60,8 +60,8 @@ Friend Class Dialogs
     Friend Shared ReadOnly Drivers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Shared ReadOnly Driven As New HashSet(Of Form)
 
-    ''' <summary>What the user does on the next modal form of type T (instead of closing it); the form is closed
-    ''' with OK afterwards if the action leaves it open. An exception in the action is recorded in Shown.</summary>
+    ''' <summary>What the user does on the next modal form of type T instead of answering it (a form the action leaves
+    ''' open is then answered like a dialog). An exception in the action is recorded in Shown.</summary>
     Public Shared Sub Drive(Of T As Form)(act As Action(Of T))
         Drivers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(DirectCast(f, T))))
     End Sub
@@ -73,32 +73,34 @@ Friend Class Dialogs
     End Sub
 
     Private Shared Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Driven.Contains(f) Then Continue For
-            Dim d = Drivers.FindIndex(Function(x) x.Key Is f.GetType())
-            If d >= 0 Then ' run from the form's own loop, so that the dialogs it opens get answered
-                Dim act = Drivers(d).Value
-                Drivers.RemoveAt(d) : Driven.Add(f)
-                f.BeginInvoke(Sub()
-                                  Try
-                                      act(f)
-                                  Catch ex As Exception
-                                      Shown.Add(ex.ToString())
-                                  End Try
-                                  Driven.Remove(f)
-                              End Sub)
-                Return
-            End If
-            Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
-            Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
-            Shown.Add(text)
-            Dim btn As IButtonControl = AllControls(f).OfType(Of Button).LastOrDefault(Function(b) b.DialogResult = want)
-            ' Mono's common dialogs (the print dialog) have plain OK/Cancel buttons: the form's accept and cancel buttons.
-            If btn Is Nothing AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then btn = If(want = DialogResult.OK, f.AcceptButton, f.CancelButton)
-            If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
-            Return
-        Next
+        ' Only the innermost modal form (the last one opened) takes input. It is handled from its own message loop, so
+        ' that the dialogs a queued action opens are answered too.
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+        If f Is Nothing OrElse Driven.Contains(f) Then Return
+        Dim d = Drivers.FindIndex(Function(x) x.Key Is f.GetType())
+        Dim act As Action(Of Form) = If(d >= 0, Drivers(d).Value, AddressOf Close)
+        If d >= 0 Then Drivers.RemoveAt(d)
+        Driven.Add(f)
+        f.BeginInvoke(Sub()
+                          Try
+                              act(f)
+                          Catch ex As Exception
+                              Shown.Add(ex.ToString())
+                          End Try
+                          Driven.Remove(f)
+                      End Sub)
+    End Sub
+
+    ''' <summary>Records the form's text and presses the button of the next queued answer (OK when none is queued).</summary>
+    Private Shared Sub Close(f As Form)
+        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim text = If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text)
+        Dim want = If(Queue.Count > 0, Queue.Dequeue(), DialogResult.OK)
+        Shown.Add(text)
+        Dim btn As IButtonControl = AllControls(f).OfType(Of Button).LastOrDefault(Function(b) b.DialogResult = want)
+        ' Mono's common dialogs (the print dialog) have plain OK/Cancel buttons: the form's accept and cancel buttons.
+        If btn Is Nothing AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then btn = If(want = DialogResult.OK, f.AcceptButton, f.CancelButton)
+        If btn IsNot Nothing Then btn.PerformClick() Else f.DialogResult = want
     End Sub
 
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
