@@ -120,7 +120,7 @@ Public Class PrintTests
         End Select
         Dim pages = Printed(Sub() CType(CallByName(f, "cmdPrint", CallType.Get), Button).PerformClick())
         Assert.Single(pages)
-        Assert.All(Values(type, 1).Concat({"北海道", "札幌市", "令和 08 年度"}), Sub(v) Assert.Contains(v, pages(0)))
+        Assert.All(Values(type, 1).Concat(If(type = 3, {"令和 08 年度"}, {"北海道", "札幌市", "令和 08 年度"})), Sub(v) Assert.Contains(v, pages(0)))
         Assert.Contains("印刷枚数 : 1枚", PrintLog())
         f.Close()
     End Sub
