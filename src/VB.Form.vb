@@ -444,10 +444,10 @@ Partial Friend Class frmHokenshaHyo
 			.ActiveSheet.SheetCorner.Cells(0, 0).Text = "年齢階級別"
 
 			'項目列の背景色の設定
-			.ActiveSheet.SheetCorner.Columns(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-			.ActiveSheet.RowHeader.Columns(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-			.ActiveSheet.RowHeader.Columns(1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-			.ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			.ActiveSheet.SheetCorner.Columns(0).BackColor = System.Drawing.SystemColors.Control
+			.ActiveSheet.RowHeader.Columns(0).BackColor = System.Drawing.SystemColors.Control
+			.ActiveSheet.RowHeader.Columns(1).BackColor = System.Drawing.SystemColors.Control
+			.ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control
 
 			If kj_lngSagyouKbn >= 3 Then
 				.ButtonDrawMode = FarPoint.Win.Spread.ButtonDrawModes.CurrentCell
@@ -461,7 +461,7 @@ Partial Friend Class frmHokenshaHyo
 			.EditModePermanent = True
 			.EditModeReplace = True
 			.SetCursor(FarPoint.Win.Spread.CursorType.Normal, System.Windows.Forms.Cursors.Arrow)
-			.ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			.ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control
 			If kj_lngSagyouKbn >= 3 Then
 				.ButtonDrawMode = FarPoint.Win.Spread.ButtonDrawModes.CurrentCell
 				.ActiveSheet.OperationMode = FarPoint.Win.Spread.OperationMode.[ReadOnly]
@@ -486,11 +486,11 @@ Partial Friend Class frmHokenshaHyo
 
 		ssTitle.ActiveSheet.ColumnHeader.Columns(0).Label = nengoKanji & CStr(ym) & "年所得"
 		ssTitle.ActiveSheet.ColumnHeader.Columns(0).Width = 600
-		ssTitle.ActiveSheet.ColumnHeader.Columns(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+		ssTitle.ActiveSheet.ColumnHeader.Columns(0).BackColor = System.Drawing.SystemColors.Control
 		ssTitle.SelectionBlockOptions = FarPoint.Win.Spread.SelectionBlockOptions.Columns
 		ssHeader.ActiveSheet.ColumnHeader.Columns(0).Label = "年齢階級別被保険者等数"
 		ssHeader.ActiveSheet.ColumnHeader.Columns(0).Width = 600
-		ssHeader.ActiveSheet.ColumnHeader.Columns(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+		ssHeader.ActiveSheet.ColumnHeader.Columns(0).BackColor = System.Drawing.SystemColors.Control
 		ssHeader.SelectionBlockOptions = FarPoint.Win.Spread.SelectionBlockOptions.Columns
 
 		'データの初期処理( 表示クリア処理 )

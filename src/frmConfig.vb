@@ -1073,8 +1073,8 @@ L1:
 					txtHokensyaName.Enabled = False
 					cmbHokensyaKbn.Enabled = True
 					cmdHokensya.BackColor = System.Drawing.Color.White
-					txtHokensyaNo.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-					txtHokensyaName.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+					txtHokensyaNo.BackColor = System.Drawing.SystemColors.Control
+					txtHokensyaName.BackColor = System.Drawing.SystemColors.Control
 					cmbHokensyaKbn.BackColor = System.Drawing.Color.White
 					If cmbTodoufuken.Text = "" Then
 						cmdHokensya.Enabled = False
@@ -1083,10 +1083,10 @@ L1:
 					End If
 					If Trim(txtHokensyaNo.Text) = "" Then
 						cmbGun.Enabled = False
-						cmbGun.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+						cmbGun.BackColor = System.Drawing.SystemColors.Control
 					Else
 						cmbGun.Enabled = False
-						cmbGun.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+						cmbGun.BackColor = System.Drawing.SystemColors.Control
 					End If
 				Else
 					' For other users all insurer fields and target flags are emptied. These
@@ -1099,13 +1099,13 @@ L1:
 					txtHokensyaName.Enabled = False
 					cmbHokensyaKbn.Enabled = False
 					cmbHokensyaKbn.SelectedIndex = -1
-					cmdHokensya.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-					txtHokensyaNo.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-					txtHokensyaName.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-					cmbHokensyaKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+					cmdHokensya.BackColor = System.Drawing.SystemColors.Control
+					txtHokensyaNo.BackColor = System.Drawing.SystemColors.Control
+					txtHokensyaName.BackColor = System.Drawing.SystemColors.Control
+					cmbHokensyaKbn.BackColor = System.Drawing.SystemColors.Control
 					cmbGun.Enabled = False
 					cmbGun.SelectedIndex = -1
-					cmbGun.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+					cmbGun.BackColor = System.Drawing.SystemColors.Control
 					lblHS.Text = "" 'ADD 2016.08.16
 					lblKI.Text = "" 'ADD 2016.08.16
 					lblSE.Text = "" 'ADD 2016.08.16

@@ -43,7 +43,7 @@ Partial Friend Class frmHokenshaHyo
             ' list never keeps old rows.
             .ActiveSheet.RowCount = ERR_LIST_ROW_CNT
             .ActiveSheet.ClearRange(0, 0, .ActiveSheet.RowCount, .ActiveSheet.ColumnCount, True)
-            .ActiveSheet.Cells.Item(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells.Item(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
             Call .ResumeLayout()
         End With
 
@@ -136,7 +136,7 @@ Partial Friend Class frmHokenshaHyo
                 End If
                 ' This runs after the row count change, so any added rows get the same system
                 ' background as the rest.
-                .ActiveSheet.Cells.Item(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                .ActiveSheet.Cells.Item(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
                 .ActiveSheet.Cells.Item(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).ForeColor = System.Drawing.Color.Black
                 .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, 0).ForeColor = System.Drawing.Color.Red
                 Call .ResumeLayout()
@@ -186,7 +186,7 @@ Partial Friend Class frmHokenshaHyo
                         lblErrKbn.Text = strCode
                     End If
                     lblErrKbn.ForeColor = System.Drawing.Color.Black
-                    lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                    lblErrKbn.BackColor = System.Drawing.SystemColors.Control
                     kj_header_rec.H_Err_Flg = CStr("0")
                 End If
             End If

@@ -91,7 +91,7 @@ Partial Friend Class frmHokenshaHyo
             Case Else
                 ' Any flag other than "1" or "2", blank included, uses the OLE system colour
                 ' &H8000000F, the button-face colour.
-                lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblErrKbn.BackColor = System.Drawing.SystemColors.Control
                 lblErrKbn.ForeColor = System.Drawing.Color.Black
         End Select
         

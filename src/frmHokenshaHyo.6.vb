@@ -30,7 +30,7 @@ Partial Friend Class frmHokenshaHyo
         lblErrCnt(1).ForeColor = System.Drawing.Color.Black
         lblErrKbn.Text = ""                     'エラー・警告区分
         lblErrKbn.ForeColor = System.Drawing.Color.Black
-        lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+        lblErrKbn.BackColor = System.Drawing.SystemColors.Control
 
         ' When i_blnSSAllClear is False, the prefecture and insurer labels keep their current
         ' text, and the defaults below are not written into ssHokensha_0.
@@ -50,7 +50,7 @@ Partial Friend Class frmHokenshaHyo
             ' exactly those rows.
             .RowCount = ERR_LIST_ROW_CNT
             .ClearRange(0, 0, .RowCount, .ColumnCount, True)
-            .Cells(0, 0, .RowCount - 1, .ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .Cells(0, 0, .RowCount - 1, .ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
             ssErrLst.ResumeLayout()             '再描画をオン
         End With
 
@@ -91,7 +91,7 @@ Partial Friend Class frmHokenshaHyo
             End If
 
             '保険者拠出金
-            .ActiveSheet.Cells(14, 2, 14, 2).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells(14, 2, 14, 2).BackColor = System.Drawing.SystemColors.Control
             .ActiveSheet.Cells(14, 2, 14, 2).CellType = New FarPoint.Win.Spread.CellType.CurrencyCellType 'カンマ設定
             Dim w_cell_type1 As New FarPoint.Win.Spread.CellType.CurrencyCellType
             ' Reads back the CurrencyCellType assigned just above, so the cast relies on that
@@ -107,7 +107,7 @@ Partial Friend Class frmHokenshaHyo
             .ActiveSheet.Cells(14, 2, 14, 2).Locked = True
 
             '保険料負担額 (現物給付・現金給付)
-            .ActiveSheet.Cells(16, 1, 19, 2).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells(16, 1, 19, 2).BackColor = System.Drawing.SystemColors.Control
             .ActiveSheet.Cells(16, 1, 19, 2).CellType = New FarPoint.Win.Spread.CellType.CurrencyCellType 'カンマ設定
             w_cell_type1 = .ActiveSheet.Cells(16, 1, 19, 2).CellType
             w_cell_type1.Separator = ","

@@ -452,7 +452,7 @@ ERR_CLS:
                 With .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1)
                     ' Every cell is reset to the plain background first, so only the clicked row
                     ' stays highlighted.
-                    .BackColor = ColorTranslator.FromOle(&H8000000F)
+                    .BackColor = SystemColors.Control
                 End With
                 With .ActiveSheet.Cells(e.Row, 0, e.Row, .ActiveSheet.ColumnCount - 1)
                     .BackColor = ColorTranslator.FromOle(&HC0FFC0)

@@ -77,7 +77,7 @@ Partial Friend Class frmHokensyaList
 		' The same name, color and kind 4 are set before the insured-person list opens. Keep both
 		' places in step.
 		kj_strSagyouName = "照　会"
-		kj_lngSagyouColor = &H8000000F
+		kj_lngSagyouColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.SystemColors.Control)
 		kj_lngSagyouKbn = 4
 
 		frmOutCsvCiSe.ShowDialog()
@@ -134,7 +134,7 @@ Partial Friend Class frmHokensyaList
 
 					'照会指定
 					kj_strSagyouName = "照　会"
-					kj_lngSagyouColor = &H8000000F
+					kj_lngSagyouColor = System.Drawing.ColorTranslator.ToOle(System.Drawing.SystemColors.Control)
 					kj_lngSagyouKbn = 4
 					
 					Call BtnCtrl(False)

@@ -106,8 +106,8 @@ Partial Friend Class frmKumiHyo
 
                         ' Grid 5 keeps its header-like columns in the system colour. &H8000000F is
                         ' an OLE system-colour reference, so the shade follows the Windows theme.
-                        .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = ColorTranslator.FromOle(&H8000000F)
-                        .ActiveSheet.Cells(1, .ActiveSheet.ColumnCount - 1, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = ColorTranslator.FromOle(&H8000000F)
+                        .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = SystemColors.Control
+                        .ActiveSheet.Cells(1, .ActiveSheet.ColumnCount - 1, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = SystemColors.Control
                         ' This runs after the previous line so the top cell of the last column
                         ' ends up white, not grey.
                         .ActiveSheet.Cells(0, .ActiveSheet.ColumnCount - 1, 0, .ActiveSheet.ColumnCount - 1).BackColor = Color.White

@@ -63,7 +63,7 @@ Partial Friend Class frmKumiHyo
 
                 ' Every row gets the default back color before the chosen row is marked, so
                 ' only one row stays highlighted.
-                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
                 .ActiveSheet.Cells(e.Row, 0, e.Row, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&HC0FFC0)
 
                 lblErrMsg1.Text = buf

@@ -100,7 +100,7 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)  '薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control  '薄いグレー
                     End With
                     '組票２のスプレッドの表示形式を設定
                 Case 1
@@ -121,10 +121,10 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         Else
                             Dim cell As New ButtonCellType
-                            cell.ButtonColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                            cell.ButtonColor = System.Drawing.SystemColors.Control
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)	'薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control	'薄いグレー
                     End With
                     '組票３のスプレッドの表示形式を設定
                 Case 2
@@ -142,10 +142,10 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         Else
                             Dim cell As New ButtonCellType
-                            cell.ButtonColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                            cell.ButtonColor = System.Drawing.SystemColors.Control
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)  '薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control  '薄いグレー
                     End With
                     '組票４のスプレッドの表示形式を設定   
                 Case 3
@@ -163,10 +163,10 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         Else
                             Dim cell As New ButtonCellType
-                            cell.ButtonColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                            cell.ButtonColor = System.Drawing.SystemColors.Control
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)  '薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control  '薄いグレー
                     End With
                     '組票５のスプレッドの表示形式を設定
                 Case 4
@@ -184,10 +184,10 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         Else
                             Dim cell As New ButtonCellType
-                            cell.ButtonColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                            cell.ButtonColor = System.Drawing.SystemColors.Control
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)  '薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control  '薄いグレー
                     End With
                     '組票６のスプレッドの表示形式を設定
                 Case 5
@@ -205,16 +205,16 @@ Partial Class frmKumiHyo
                             .ActiveSheet.OperationMode = 1
                         Else
                             Dim cell As New ButtonCellType
-                            cell.ButtonColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                            cell.ButtonColor = System.Drawing.SystemColors.Control
                         End If
                         .TextTipPolicy = 2
-                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)  '薄いグレー
+                        .ActiveSheet.ColumnHeader.Rows(0).BackColor = System.Drawing.SystemColors.Control  '薄いグレー
                         ' The row headers, cell (0,0) and the sheet corner of ssKumi_5 are greyed
                         ' here. DispErrList skips column 0, so this colouring survives an error
                         ' reset.
-                        .ActiveSheet.RowHeader.Rows(0, .ActiveSheet.RowCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '薄いグレー
-                        .ActiveSheet.Cells(0, 0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                        .ActiveSheet.SheetCorner.Cells(0, 0).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                        .ActiveSheet.RowHeader.Rows(0, .ActiveSheet.RowCount - 1).BackColor = System.Drawing.SystemColors.Control '薄いグレー
+                        .ActiveSheet.Cells(0, 0).BackColor = System.Drawing.SystemColors.Control
+                        .ActiveSheet.SheetCorner.Cells(0, 0).BackColor = System.Drawing.SystemColors.Control
                     End With
             End Select
         Next
@@ -277,7 +277,7 @@ Partial Class frmKumiHyo
             .ActiveSheet.ClearRange(0, 0, .ActiveSheet.RowCount, .ActiveSheet.ColumnCount, True)
 
             '表示設定
-            .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
 
             .ResumeLayout()
 
@@ -419,7 +419,7 @@ Partial Class frmKumiHyo
                 End If
 
                 '表示設定
-                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
                 .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).ForeColor = System.Drawing.Color.Black
                 ' Colours are applied after the final row count, so rows added by the resize are
                 ' coloured too. Column 0 holds the "!" mark, which is drawn in red.
@@ -494,7 +494,7 @@ Partial Class frmKumiHyo
                 End If
 
                 lblErrKbn.ForeColor = Color.Black
-                lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblErrKbn.BackColor = System.Drawing.SystemColors.Control
                 kj_header_rec.H_Err_Flg = "0"
             End If
         End If

@@ -108,7 +108,7 @@ Partial Friend Class frmKumiHyo
                 lblErrKbn.BackColor = Color.Yellow
                 lblErrKbn.ForeColor = Color.Black
             Else
-                lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblErrKbn.BackColor = System.Drawing.SystemColors.Control
                 lblErrKbn.ForeColor = Color.Black
             End If
 

@@ -142,7 +142,7 @@ Friend Class frmMenu
                     ' &H8000000F is the system button-face color.
                     optList(i).BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0FF)
                 Else
-                    optList(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                    optList(i).BackColor = System.Drawing.SystemColors.Control
                 End If
             Next i
 

@@ -629,7 +629,7 @@ PROC_ERR:
                         ' selected button. &H8000000F is the system button-face color.
                         optList(i).BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0FF)
                     Else
-                        optList(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                        optList(i).BackColor = System.Drawing.SystemColors.Control
                     End If
                 Next
                 'ラベルクリア

@@ -52,7 +52,7 @@ Friend Class frmSelect
             cmdSearch.Enabled = False
             ' The high bit marks an OLE system colour, and index 15 is the button face, so the
             ' disabled combo looks like the form background.
-            cmbErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            cmbErrKbn.BackColor = System.Drawing.SystemColors.Control
             cmbErrKbn.Enabled = False
             ' In work modes 2 and 3 with a clean list (no rows shown in blue or magenta), the
             ' first row is opened straight away as if clicked.

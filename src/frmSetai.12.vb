@@ -34,7 +34,7 @@ Partial Friend Class frmSetai
         lblErrKbn.Text = ""         'エラー区分
         lblErrKbn.ForeColor = Color.Black
         ' Uses the same OLE colour value as the error-list rows and ssSetai_5 column 1.
-        lblErrKbn.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+        lblErrKbn.BackColor = System.Drawing.SystemColors.Control
 
         ' The prefecture and insurer names are blanked only on a full clear. Every other label
         ' above is reset on every call.
@@ -64,7 +64,7 @@ Partial Friend Class frmSetai
             ' Cells(r1, c1, r2, c2) takes inclusive end indices, hence the -1. This differs from
             ' ClearRange above, which takes counts.
             .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor =
-                System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                System.Drawing.SystemColors.Control
             .ResumeLayout()
         End With
 #End Region
@@ -556,7 +556,7 @@ Partial Friend Class frmSetai
 
                         ' Column 1 gets the same grey as the error list, and columns 2 onward are
                         ' reset to white. Column 0 is left as it is.
-                        .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                        .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = System.Drawing.SystemColors.Control
                         .ActiveSheet.Cells(0, 2, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.Color.White
 
                         ' The clear starts at column 2, so columns 0 and 1 keep their contents.

@@ -298,7 +298,7 @@ ErrorHandler:
 			
 			With ss1.ActiveSheet
 				' All rows are reset first, so only the clicked row keeps the highlight.
-				.Cells(0, 0, ss1.ActiveSheet.RowCount - 1, ss1.ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				.Cells(0, 0, ss1.ActiveSheet.RowCount - 1, ss1.ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
 				ss1.ActiveSheet.Cells(e.Row, 0, e.Row, ss1.ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&HC0FFC0)
 				
 				lblErrMsg1.Text = vntErrCd

@@ -231,7 +231,7 @@ Partial Friend Class frmSetai
                             ' the last row are not recoloured.
                             bkc = DirectCast(.ActiveSheet.Cells(s, lngCol, e, lngRow).CellType, FarPoint.Win.Spread.CellType.ButtonCellType)
                             'ボタンの色を描画色と同じにする
-                            bkc.ButtonColor = ColorTranslator.FromOle(&H8000000F)
+                            bkc.ButtonColor = SystemColors.Control
                             .ActiveSheet.Cells(s, lngCol, e, lngRow).CellType = bkc
 
 
@@ -300,7 +300,7 @@ Partial Friend Class frmSetai
         With Me.ssSetai_5
             ' Column 1 of sheet 5 is filled grey. DispErrList never whitens column 1, so it stays
             ' grey.
-            .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).BackColor = SystemColors.Control
         End With
 
         'スプレッドの再描画を開始する
@@ -349,7 +349,7 @@ Partial Friend Class frmSetai
             ' it will be shown.
             .ActiveSheet.RowCount = ERR_LIST_ROW_CNT
             .ActiveSheet.ClearRange(0, 0, .ActiveSheet.RowCount, .ActiveSheet.ColumnCount, True)
-            .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
 
             '修正 2006/09/26
             'スプレッドの再描画を開始する
@@ -483,7 +483,7 @@ Partial Friend Class frmSetai
                 ' Colours are reapplied over the whole resized range, because rows added after the
                 ' clear above did not get the grey fill. Column 0 holds the "!" marker for errors
                 ' and shows it in red.
-                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.SystemColors.Control
                 .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).ForeColor = Color.Black
                 .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, 0).ForeColor = Color.Red
 
@@ -543,7 +543,7 @@ Partial Friend Class frmSetai
                     End If
 
                     Me.lblErrKbn.ForeColor = Color.Black
-                    Me.lblErrKbn.BackColor = ColorTranslator.FromOle(&H8000000F)
+                    Me.lblErrKbn.BackColor = SystemColors.Control
                     '【検診ヘッダー】エラーフラグセット
                     kj_header_rec.H_Err_Flg = "0"
                 End If

@@ -508,14 +508,14 @@ ErrorHandle:
 								' An OLE value with the high bit set is read as a system color
 								' index, so &H8000000F gives the button-face color. The color is
 								' restored only when enabling; locking keeps the current color.
-								.Controls(Ix).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+								.Controls(Ix).BackColor = System.Drawing.SystemColors.Control
 							End If
 						End If
 
 					ElseIf TypeName(.Controls(Ix)) = "CheckBox" Then
 						.Controls(Ix).Enabled = i_blnEnabled
 						If i_blnEnabled Then
-							.Controls(Ix).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+							.Controls(Ix).BackColor = System.Drawing.SystemColors.Control
 						End If
 					ElseIf TypeName(.Controls(Ix)) = "vaSpread" Or TypeName(.Controls(Ix)) = "FpSpread" Then
 						If .Controls(Ix).Name <> "ssErrLst" Then
@@ -536,7 +536,7 @@ ErrorHandle:
 					If .Controls(Ix).Name = "picInput" Then
 
 						If i_blnEnabled Then
-							.Controls(Ix).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+							.Controls(Ix).BackColor = System.Drawing.SystemColors.Control
 						End If
 
 					End If

@@ -340,26 +340,26 @@ L1:
             For RowIndex = 0 To ssCtrl.ActiveSheet.SheetCorner.RowCount - 1
                 ' All header parts use the same OLE colour value so that the corner, column header
                 ' and row header look alike.
-                ssCtrl.ActiveSheet.SheetCorner.Rows(RowIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.SheetCorner.Rows(RowIndex).BackColor = System.Drawing.SystemColors.Control
             Next
 
             For ColIndex = 0 To ssCtrl.ActiveSheet.SheetCorner.ColumnCount - 1
-                ssCtrl.ActiveSheet.SheetCorner.Columns(ColIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.SheetCorner.Columns(ColIndex).BackColor = System.Drawing.SystemColors.Control
             Next
 
             For RowIndex = 0 To ssCtrl.ActiveSheet.ColumnHeader.RowCount - 1
-                ssCtrl.ActiveSheet.ColumnHeader.Rows(RowIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.ColumnHeader.Rows(RowIndex).BackColor = System.Drawing.SystemColors.Control
             Next
 
             For ColIndex = 0 To ssCtrl.ActiveSheet.ColumnHeader.Columns.Count - 1
-                ssCtrl.ActiveSheet.ColumnHeader.Columns(ColIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.ColumnHeader.Columns(ColIndex).BackColor = System.Drawing.SystemColors.Control
             Next
 
             For ColIndex = 0 To ssCtrl.ActiveSheet.RowHeader.ColumnCount - 1
-                ssCtrl.ActiveSheet.RowHeader.Columns(ColIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.RowHeader.Columns(ColIndex).BackColor = System.Drawing.SystemColors.Control
             Next
             For RowIndex = 0 To ssCtrl.ActiveSheet.RowHeader.Rows.Count - 1
-                ssCtrl.ActiveSheet.RowHeader.Rows(RowIndex).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                ssCtrl.ActiveSheet.RowHeader.Rows(RowIndex).BackColor = System.Drawing.SystemColors.Control
             Next
 
             '------------------------------------------------------------
@@ -370,7 +370,7 @@ L1:
             '見出しでのマウスオーバー時の背景色
 
             headerRenderer = New FarPoint.Win.Spread.CellType.FlatColumnHeaderRenderer()
-            headerRenderer.ActiveMouseOverBackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            headerRenderer.ActiveMouseOverBackColor = System.Drawing.SystemColors.Control
 
             ' One renderer instance is shared by the column and row headers, so changing it
             ' affects both.

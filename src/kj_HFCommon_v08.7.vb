@@ -57,7 +57,7 @@ Partial Module kj_HFCommon_v08
             If (kj_strCyousa_Cd = "2" And intSheet = 5) Then
                 ' For survey code "2", sheet 5 is reset except for its last row, and column 1 gets
                 ' a different colour from the columns after it.
-                obSpread.ActiveSheet.Cells(0, 1, obSpread.ActiveSheet.RowCount - 2, 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                obSpread.ActiveSheet.Cells(0, 1, obSpread.ActiveSheet.RowCount - 2, 1).BackColor = System.Drawing.SystemColors.Control
                 obSpread.ActiveSheet.Cells(0, 2, obSpread.ActiveSheet.RowCount - 2, obSpread.ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.Color.White
             Else
                 '2006/04/07 口腔の一般注意喚起ﾃﾞｰﾀの場合ｾﾙ内容がうまくクリアされない為

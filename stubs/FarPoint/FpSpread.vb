@@ -372,7 +372,6 @@ Namespace FarPoint.Win.Spread
             Dim ct = TryCast(a.Eff(r, c, "CellType"), BaseCellType), fnt = If(TryCast(a.Eff(r, c, "Font"), Font), Font)
             Dim t = If(hdr, CStr(If(v, AutoText(a, r, c))), If(_ed IsNot Nothing AndAlso a Is _edSheet AndAlso r = _edR AndAlso c = _edC, "", a.Txt(r, c)))
             If back.IsEmpty Then back = If(hdr, SystemColors.Control, SystemColors.Window)
-            If back.ToArgb() = &HFF0F0000 Then back = SystemColors.Control ' Mono's FromOle(&H8000000F) loses the system-colour flag
             If fore.IsEmpty Then fore = SystemColors.WindowText
             If Not hdr AndAlso s.SelectionStyle <> SelectionStyles.None AndAlso s.IsSelected(r, c) Then
                 back = If(s.SelectionBackColor.IsEmpty, SystemColors.Highlight, s.SelectionBackColor)
