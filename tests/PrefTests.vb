@@ -117,7 +117,7 @@ Public Class PrefTests
     End Sub
 
     <Fact>
-    Public Sub ListCountsTheFilesReadAndAnInsurersFormOpensReadOnly()
+    Public Sub ListCountsTheFilesReadAndAnInsurersFormOpensReadOnlyAndPrints()
         MakeSubmissions()
         ReadIn()
         Dim rows As New List(Of String), kei = "", cnt = "", shown = ""
@@ -129,8 +129,10 @@ Public Class PrefTests
                                               Dialogs.Drive(Of frmSelect)(Sub(s)
                                                                               s.cmbList.SelectedIndex = 0
                                                                               cnt = s.lblCnt.Text
+                                                                              s.cmdPrint.PerformClick()
                                                                               Dialogs.Drive(Of frmHokenshaHyo)(Sub(e)
                                                                                                                    shown = String.Join("|", e.cmdSave.Visible, e.cmdChk.Visible, e.cmdDel.Visible, e.ssHokensha_1.ActiveSheet.GetText(0, 0))
+                                                                                                                   e.cmdPrint.PerformClick()
                                                                                                                    e.cmdCancel.PerformClick()
                                                                                                                End Sub)
                                                                               ClickCell(s.ssList, 0, 1)
@@ -139,7 +141,10 @@ Public Class PrefTests
                                               ClickCell(f.ssList, 0, 2)
                                               f.cmdCancel.PerformClick()
                                           End Sub)
-        Menu(1)
+        ' The inquired form is printed from the list (調査票印刷) and from its read-only screen.
+        Dim pages = PrintTests.Printed(Sub() Menu(1), 2)
+        Assert.Equal(2, pages.Length)
+        Assert.All(pages, Sub(p) Assert.Contains("12,345", p))
         Assert.Equal({"001|札幌市|1 市町村|1 A群|1|0|2|0|1 A群|3|0|1 A群", "002|函館市|1 市町村|2 B群||||||||", "301|北海道医師国民健康保険組合|2 国保組合|1 A群||||||||"}, rows)
         Assert.Equal("全保険者 ： 3 （ 提出済 ： 1 / 未提出 ： 2 ）|||||1|0|2|0||3|0", kei)
         Assert.Equal("1", cnt)

@@ -6,26 +6,27 @@ Imports System.Text
 ''' registration list, attachments. Each checks the text of the PDF pages, the print log and its Notepad window.
 ''' </summary>
 Public Class PrintTests
-    Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Friend Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
     Private Const PrefUser = "VAL.VAL_USER_KBN=2;VAL.VAL_HOKENSYA_NO=NOT FOUND;VAL.VAL_HOKENSYA_NAME=NOT FOUND;VAL.VAL_HOKENSYA_KBN=NOT FOUND;VAL.VAL_HIHOKENSYA_KIBO=NOT FOUND"
 
-    ''' <summary>Runs the action; returns the pages (text) of the PDF the printer wrote meanwhile, none if it wrote none.</summary>
-    Private Shared Function Printed(action As Action, Optional wait As Integer = 20000) As String()
+    ''' <summary>Runs the action; returns the pages (text) of the PDFs (count of them) the printer wrote meanwhile,
+    ''' none if it wrote fewer.</summary>
+    Friend Shared Function Printed(action As Action, Optional count As Integer = 1, Optional wait As Integer = 20000) As String()
         Directory.CreateDirectory(PdfDir)
         Dim before = Directory.GetFiles(PdfDir)
         action()
-        Dim t = Environment.TickCount
-        Do While Environment.TickCount - t < wait
-            For Each pdf In Directory.GetFiles(PdfDir).Except(before)
+        Dim t = Environment.TickCount, pages As New List(Of String), done As New HashSet(Of String)
+        Do While Environment.TickCount - t < wait AndAlso done.Count < count
+            For Each pdf In Directory.GetFiles(PdfDir).Except(before).Except(done).OrderBy(Function(x) File.GetLastWriteTime(x)).ToList()
                 Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {
                     .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = Encoding.UTF8})
                 Dim text = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
-                If p.ExitCode = 0 Then Return text.Split(ChrW(12)).Take(text.Split(ChrW(12)).Length - 1).ToArray()
+                If p.ExitCode = 0 Then done.Add(pdf) : pages.AddRange(text.Split(ChrW(12)).Take(text.Split(ChrW(12)).Length - 1))
             Next
             Pump(200)
         Loop
-        Return {}
+        Return If(done.Count < count, {}, pages.ToArray())
     End Function
 
     ''' <summary>The print log, after checking that Notepad (a child of this process) shows it; the window is closed.</summary>
