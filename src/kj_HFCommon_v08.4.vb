@@ -330,7 +330,6 @@ Partial Module kj_HFCommon_v08
             hGCHandle = Runtime.InteropServices.GCHandle.Alloc(strBufWork, Runtime.InteropServices.GCHandleType.Pinned)
             lngPtr = hGCHandle.AddrOfPinnedObject()
             lngAdr = lngPtr
-            hGCHandle.Free()
 
 
             Select Case i_strCyosaKbn
@@ -401,6 +400,7 @@ Partial Module kj_HFCommon_v08
                     o_lngErrCnt = SE_getSetaiErrCnt()
                     kj_DataCheck = True
             End Select
+            hGCHandle.Free()
 
             ' Return code 5 from the native check is treated as failure and goes to the
             ' message-box path with Err.Number zero.
