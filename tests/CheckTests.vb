@@ -48,13 +48,6 @@ Public Class CheckTests
         Next
     End Sub
 
-    ''' <summary>A left click on a cell (the grid's OnMouseDown).</summary>
-    Private Shared Sub ClickCell(ss As FpSpread, r As Integer, c As Integer)
-        Dim rc = ss.GetCellRectangle(0, 0, r, c)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ss, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 3, rc.Y + 3, 0)})
-        Pump()
-    End Sub
-
     ''' <summary>The error list: "!" for an error, then the number and the message.</summary>
     Private Shared Function Listed(ss As FpSpread) As String()
         Return Enumerable.Range(0, ss.ActiveSheet.RowCount).Where(Function(r) ss.ActiveSheet.GetText(r, 1) <> "").
@@ -79,7 +72,7 @@ Public Class CheckTests
                       "!H043 H06 はH07以上で入力してください", "H047 H06÷K16が200未満です"}, Listed(f.ssErrLst))
         Assert.Equal({"4", "8", "エラー"}, {f.lblErrCnt(0).Text, f.lblErrCnt(1).Text, f.lblErrKbn.Text})
         Assert.Equal({Red, Twice, Twice, Red, Color.White}, {Back(f.ssHokensha_0, 0, 2), Back(f.ssHokensha_1, 16, 0), Back(f.ssHokensha_2, 0, 2), Back(f.ssHokensha_2, 0, 3), Back(f.ssHokensha_1, 0, 1)})
-        ClickCell(f.ssErrLst, 2, 2)
+        ClickCell(f.ssErrLst, 2, 2) : Pump()
         Assert.Equal({"H06 はH07以上で入力してください", ReadCP932("ERR_MSG\H043.txt"), "2"}, {f.lblErrMsg1.Text, f.lblErrMsg2.Text, f.lblErrCnt(1).Text})
         Assert.Equal({Red, Color.White}, {Back(f.ssHokensha_2, 0, 3), Back(f.ssHokensha_0, 0, 2)})
         Assert.Equal({0, 3}, {f.ssHokensha_2.ActiveSheet.ActiveRowIndex, f.ssHokensha_2.ActiveSheet.ActiveColumnIndex})
@@ -139,7 +132,7 @@ Public Class CheckTests
         Assert.False(f.fraErr.Visible)
         f.cmdErrList.PerformClick()
         Assert.Equal({True, "エラーリスト非表示"}, {f.fraErr.Visible, f.cmdErrList.Text})
-        ClickCell(f.ssErrLst, 5, 2)
+        ClickCell(f.ssErrLst, 5, 2) : Pump()
         Assert.Equal({"D04-1 続柄1の世帯員が世帯主と同じ性別です", ReadCP932("ERR_MSG\S131.txt"), "1"}, {f.lblErrMsg1.Text, f.lblErrMsg2.Text, f.lblErrCnt(1).Text})
         Assert.Equal({Red, Color.White}, {Back(f.ssSetai_5, 1, 4), Back(f.ssSetai_1, 0, 3)})
         Assert.Equal({1, 4}, {f.ssSetai_5.ActiveSheet.ActiveRowIndex, f.ssSetai_5.ActiveSheet.ActiveColumnIndex})
@@ -215,7 +208,7 @@ Public Class CheckTests
                       "!K066-2 K53-2 生年月が正しくないため年齢が計算できません", "K136 40～64歳の者がいないのにK33が入力されています"}, Listed(f.ssErrLst))
         Assert.Equal({"4", "エラー", "?"}, {f.lblErrCnt(0).Text, f.lblErrKbn.Text, f.ssKumi_5.ActiveSheet.GetText(2, 7)})
         Assert.Equal({Red, Yellow, Red, Twice, Color.White}, {Back(f.ssKumi_0, 0, 3), Back(f.ssKumi_3, 0, 2), Back(f.ssKumi_5, 1, 2), Back(f.ssKumi_5, 2, 4), Back(f.ssKumi_5, 1, 3)})
-        ClickCell(f.ssErrLst, 0, 2)
+        ClickCell(f.ssErrLst, 0, 2) : Pump()
         Assert.Equal({"K04 は必須です。数字で入力してください", ReadCP932("ERR_MSG\K004.txt")}, {f.lblErrMsg1.Text, f.lblErrMsg2.Text})
         Assert.Equal({Red, Color.White}, {Back(f.ssKumi_0, 0, 3), Back(f.ssKumi_5, 1, 2)})
 

@@ -16,11 +16,6 @@ Public Class ConfigTests
         Start.Main()
     End Sub
 
-    Private Shared Sub ClickCell(sp As Control, r As Integer, c As Integer)
-        Dim rc As Drawing.Rectangle = CObj(sp).GetCellRectangle(0, 0, r, c)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sp, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2, 0)})
-    End Sub
-
     <Fact>
     Public Sub InsurerPickedInTheListLandsOnConfig()
         Reset()

@@ -140,13 +140,6 @@ Friend Module EntryJobs
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
-    ''' <summary>A mouse click on a cell; row -1 is the column header.</summary>
-    Sub Click(s As FpSpread, r As Integer, c As Integer)
-        Dim rc = s.GetCellRectangle(0, 0, Math.Max(r, 0), c)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, If(r < 0, rc.Y - 3, rc.Y + 2), 0)
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, {e})
-    End Sub
-
     ''' <summary>The records of the survey file DATA\KJ_R08_01001_{kind}.txt, one a line.</summary>
     Function Recs(kind As String) As String()
         Return ReadCP932("DATA\KJ_R08_01001_" & kind & ".txt").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)

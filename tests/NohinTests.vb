@@ -65,7 +65,7 @@ Public Class NohinTests
                 f.cmdInsert.PerformClick() : Pump()
             Next
             Assert.Equal("5", f.lblCnt.Text)
-            Survey.ClickCell(f.ssFile, 2, 0)
+            ClickCell(f.ssFile, 2, 0) : Pump()
             f.cmdDel.PerformClick() : Pump()
             Assert.Equal("3", f.lblCnt.Text)
             Survey.PickNext(Path.Combine(Root, "IN_DATA"))
@@ -96,7 +96,7 @@ Public Class NohinTests
         Assert.True(f.lblWarning.Visible)
         Assert.Equal("※青文字 = 都道府県又は保険者又は群別が基本情報と一致していません", f.lblWarning.Text)
         Assert.False(f.cmdNohin.Enabled)
-        Survey.ClickCell(f.ssFile, 1, 0)
+        ClickCell(f.ssFile, 1, 0) : Pump()
         f.cmdDel.PerformClick() : Pump()
         Assert.True(f.cmdNohin.Enabled)
         ' A listed file that has become another insurer's by the time of 作成 is refused by the delivery-file maker.
@@ -174,13 +174,6 @@ Friend Module Survey
     Sub Quit(menu As frmMenu)
         If menu IsNot Nothing Then menu.Close()
         Global.kj_HokensyaMenu_v20.My.MyProject.Forms.frmConfig = Nothing
-    End Sub
-
-    ''' <summary>A user's click on a cell of a grid.</summary>
-    Sub ClickCell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
-        Dim rc = s.GetCellRectangle(0, 0, r, c)
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 3, rc.Y + 3, 0)})
-        Pump()
     End Sub
 
     ''' <summary>The next frmFileSelect the program opens: a user opens the folders of target from the root and picks

@@ -6,19 +6,6 @@ Imports kj_HokensyaMenu_v20.kj_HFVariable_v08
 Public Class PrefTests
     Private Shared ReadOnly Submit As String = Path.Combine(Root, "SUBMIT"), Out As String = Path.Combine(Root, "OUT")
 
-    ''' <summary>Record structure with every fixed-length field blank but the "field=value;..." ones.</summary>
-    Private Shared Function Rec(Of T)(vals As String) As T
-        Dim o As ValueType = Activator.CreateInstance(GetType(T))
-        For Each f In GetType(T).GetFields()
-            f.SetValue(o, Space(f.GetCustomAttribute(Of VBFixedStringAttribute)().Length).ToCharArray())
-        Next
-        For Each kv In vals.Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
-            Dim f = GetType(T).GetField(kv.Split("="c)(0))
-            f.SetValue(o, kv.Split("="c)(1).PadRight(f.GetCustomAttribute(Of VBFixedStringAttribute)().Length).ToCharArray())
-        Next
-        Return CType(CObj(o), T)
-    End Function
-
     ''' <summary>
     ''' Insurer 01001 saves 1 insurer, 2 household (1 and 2 members) and 3 member forms as the entry screens do,
     ''' makes its three delivery files (kept in Root\SUBMIT), and the tree is reset for a prefecture user.
@@ -33,12 +20,12 @@ Public Class PrefTests
         Dim rtn As Integer
         For kind = 1 To 3
             For n = 1 To kind
-                kj_header_rec = Rec(Of header_rec)("H_Year=" & kj_strIniValNendoS & ";H_Record=" & n.ToString("D10") & ";H_Chosa_knd=" & kind & ";H_Make_kbn=2;H_Err_Flg=0")
-                kj_hs_details_rec = Rec(Of hs_details_format)("H_01=01;H_02=001;K_01=0012345")
-                kj_se_details_rec = Rec(Of se_details_format)("A_01=01;A_02=001;A_04=1;A_05=00000" & n & ";D_00=0" & n)
+                kj_header_rec = Rec(Of header_rec)("H_Year=" & kj_strIniValNendoS & " H_Record=" & n.ToString("D10") & " H_Chosa_knd=" & kind & " H_Make_kbn=2 H_Err_Flg=0")
+                kj_hs_details_rec = Rec(Of hs_details_format)("H_01=01 H_02=001 K_01=0012345")
+                kj_se_details_rec = Rec(Of se_details_format)("A_01=01 A_02=001 A_04=1 A_05=00000" & n & " D_00=0" & n)
                 ReDim kj_se_private_rec(12)
-                For i = 0 To 12 : kj_se_private_rec(i) = Rec(Of se_private_format)(If(i < n, "SETAI_REC_NO=0" & i & ";D_02=1;D_03=" & i, "")) : Next
-                kj_ki_details_rec = Rec(Of ki_details_format)("K_01=01;K_02=001;K_03=1;K_04=0000" & n)
+                For i = 0 To 12 : kj_se_private_rec(i) = Rec(Of se_private_format)(If(i < n, "SETAI_REC_NO=0" & i & " D_02=1 D_03=" & i, "")) : Next
+                kj_ki_details_rec = Rec(Of ki_details_format)("K_01=01 K_02=001 K_03=1 K_04=0000" & n)
                 kj_ki_private_rec = Rec(Of ki_private_format)("")
                 ReDim kj_ki_private_rec2(11)
                 For i = 0 To 11 : kj_ki_private_rec2(i) = Rec(Of ki_private_format2)("") : Next
@@ -81,11 +68,6 @@ Public Class PrefTests
                                             s.dirSelect.SelectedIndex = s.dirSelect.Items.Cast(Of String).ToList().FindIndex(Function(x) x.Trim() = Path.GetFileName(dir))
                                             s.cmdOk.PerformClick()
                                         End Sub)
-    End Sub
-
-    Private Shared Sub ClickCell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
-        Dim rc = s.GetCellRectangle(0, 0, r, c)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 3, rc.Y + 3, 0)})
     End Sub
 
     ''' <summary>Lines of a text file the program wrote: UTF-8 (Mono's FileOpen) or CP932.</summary>

@@ -29,7 +29,7 @@ Public Class SelectTests
                                         rows = Enumerable.Range(0, 4).Select(Function(r) s.GetText(r, 0) & " " & s.GetText(r, 1)).ToArray()
                                         blue = Enumerable.Range(0, 3).Select(Function(r) s.Cells(r, 0).ForeColor = Drawing.Color.Blue).ToArray()
                                         warn = If(f.lblWarning.Visible, f.lblWarning.Text, "")
-                                        Click(f.ssList, -1, 1) : Click(f.ssList, -1, 1)  ' 抽出番号 header twice: descending
+                                        ClickCell(f.ssList, -1, 1) : ClickCell(f.ssList, -1, 1)  ' 抽出番号 header twice: descending
                                         sorted = s.GetText(0, 1)
                                         f.cmdCancel.PerformClick()
                                     End Sub)
@@ -65,7 +65,7 @@ Public Class SelectTests
         Start.Main()
         Dim shown = "", paged = ""
         Dialogs.Drive(Of frmSelect)(Sub(f)
-                                        Click(f.ssList, 0, 1)
+                                        ClickCell(f.ssList, 0, 1)
                                         f.cmdCancel.PerformClick()
                                     End Sub)
         Dialogs.Drive(Of frmSetai)(Sub(f)
@@ -98,7 +98,7 @@ Public Class SelectTests
         Run(2, 0)
         Dim listed = 0, readOnlyForm = False
         Dialogs.Drive(Of frmSelect)(Sub(f)
-                                        Click(f.ssList, 0, 1)
+                                        ClickCell(f.ssList, 0, 1)
                                         f.cmdSearch.PerformClick()                       ' 最新
                                         listed = f.ssList.ActiveSheet.NonEmptyRowCount
                                         f.cmdCancel.PerformClick()

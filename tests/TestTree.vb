@@ -46,6 +46,12 @@ Friend Module TestTree
             Threading.Thread.Sleep(10)
         Loop While Environment.TickCount - t < ms
     End Sub
+    ''' <summary>A mouse click on a cell of a grid; row -1 is the column header.</summary>
+    Public Sub ClickCell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
+        Dim rc = s.GetCellRectangle(0, 0, Math.Max(r, 0), c)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, If(r < 0, rc.Y - 3, rc.Y + 2), 0)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s, {e})
+    End Sub
 End Module
 
 ''' <summary>
