@@ -527,8 +527,9 @@ Err_Renamed:
                 End If
             Next
             .Margins = New Drawing.Printing.Margins(CInt(CSng(_table("MarginLeft"))), CInt(CSng(_table("MarginRight"))), CInt(CSng(_table("MarginTop"))), CInt(CSng(_table("MarginBottom"))))
-            ' A True PageDirection prints landscape.
-            .Landscape = CBool(_table("PageDirection"))
+            ' A True PageDirection prints landscape, given as the paper's shape: Mono lays a Landscape page out
+            ' landscape and also asks CUPS to turn it, which turns every page after the first.
+            If CBool(_table("PageDirection")) Then .PaperSize = New Drawing.Printing.PaperSize(.PaperSize.PaperName, .PaperSize.Height, .PaperSize.Width)
         End With
 
         prtDocument.DefaultPageSettings = _PageSettings

@@ -29,6 +29,15 @@ Public Class PrintTests
         Return If(done.Count < count, {}, pages.ToArray())
     End Function
 
+    ''' <summary>Size (points) and rotation of each page of the newest PDF, as "841x595 rot 0".</summary>
+    Private Shared Function PageShapes() As String()
+        Dim pdf = Directory.GetFiles(PdfDir).OrderBy(Function(x) File.GetLastWriteTime(x)).Last()
+        Dim p = Process.Start(New ProcessStartInfo("pdfinfo", "-l 99 """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim info = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return RegularExpressions.Regex.Matches(info, "size: +(\d+)\S* x (\d+)\S*.*\n.*rot: +(\d+)").Cast(Of RegularExpressions.Match).Select(Function(m) m.Groups(1).Value & "x" & m.Groups(2).Value & " rot " & m.Groups(3).Value).ToArray()
+    End Function
+
     ''' <summary>The print log, after checking that Notepad (a child of this process) shows it; the window is closed.</summary>
     Private Shared Function PrintLog() As String
         Dim shown = False
@@ -126,7 +135,7 @@ Public Class PrintTests
         f.Close()
     End Sub
 
-    ''' <summary>Issue 17: frmSelect in mode 5 prints the listed forms, one page each in screen order (kinds 1-3).</summary>
+    ''' <summary>Issue 17: frmSelect in mode 5 prints the listed forms, one page each in screen order and in the layout's orientation (kinds 1-3).</summary>
     <Theory, InlineData(1), InlineData(2), InlineData(3)>
     Public Sub BulkPrintGivesAPagePerListedForm(type As Integer)
         Reset()
@@ -138,6 +147,7 @@ Public Class PrintTests
             Dim order = Enumerable.Range(0, 3).Select(Function(r) CInt(f.ssList.ActiveSheet.GetText(r, 0))).ToArray()
             Dim pages = Printed(Sub() f.cmdPrint.PerformClick())
             Assert.Equal(3, pages.Length)
+            Assert.Equal(Enumerable.Repeat(If(type = 2, "841x595 rot 0", "595x841 rot 0"), 3), PageShapes())
             For i = 0 To 2
                 Assert.All(Values(type, order(i)), Sub(v) Assert.Contains(v, pages(i)))
             Next
