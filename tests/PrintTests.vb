@@ -111,7 +111,7 @@ Public Class PrintTests
         ss.EditMode = False
     End Sub
 
-    ''' <summary>Issue 17: 印刷 in the entry form prints the form on screen (kinds 1-3).</summary>
+    ''' <summary>印刷 in the entry form prints the form on screen (kinds 1-3), the insurer form under its screen's headings.</summary>
     <Theory, InlineData(1), InlineData(2), InlineData(3)>
     Public Sub EntryFormPrintsTheFormOnScreen(type As Integer)
         Menu(type - 1)
@@ -131,6 +131,10 @@ Public Class PrintTests
         Dim pages = Printed(Sub() CType(CallByName(f, "cmdPrint", CallType.Get), Button).PerformClick())
         Assert.Single(pages)
         Assert.All(Values(type, 1).Concat(If(type = 3, {"令和 08 年度"}, {"北海道", "札幌市", "令和 08 年度"})), Sub(v) Assert.Contains(v, pages(0)))
+        If type = 1 Then
+            Assert.All({"年齢階級別被保険者等数", "一般被保険者数", "退職被保険者等数", "（別掲）後期高齢被保険者で", "所得（旧ただし書き方式による課税標準額）の状況", "退職被保険者等分", "（再掲）介護保険"}, Sub(v) Assert.Contains(v, pages(0)))
+            Assert.Matches("０歳 ～\s+４歳 +1,021 +1,021", pages(0))
+        End If
         Assert.Contains("印刷枚数 : 1枚", PrintLog())
         f.Close()
     End Sub
@@ -192,7 +196,7 @@ Public Class PrintTests
         Assert.Contains("正常終了", PrintLog())
     End Sub
 
-    ''' <summary>Issue 20: frmAppendSe shows the insurer's data and count, takes the current number and prints them (kinds 5, 6).</summary>
+    ''' <summary>frmAppendSe shows the insurer's data and count, takes the current number and prints them under the attachment's title (kinds 5, 6).</summary>
     <Theory, InlineData(2), InlineData(3)>
     Public Sub AttachmentShowsCountsAndPrintsTheTypedNumber(type As Integer)
         Reset()
@@ -206,8 +210,8 @@ Public Class PrintTests
             Dim pages = Printed(Sub() f.cmdPrint.PerformClick())
             Assert.Single(pages)
             Assert.Matches("A +4,567 +3", pages(0))
-            Assert.Contains("01 北海道", pages(0))
-            Assert.Contains("札幌市", pages(0))
+            Assert.Contains("国民健康保険実態調査添付書（" & If(type = 2, "世帯", "組合員") & "調査用）", pages(0))
+            Assert.Matches("01 北海道 +001 +札幌市", pages(0))
         End Using
         Assert.Contains("正常終了", PrintLog())
     End Sub
