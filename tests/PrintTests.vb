@@ -139,7 +139,7 @@ Public Class PrintTests
         f.Close()
     End Sub
 
-    ''' <summary>Issue 17: frmSelect in mode 5 prints the listed forms, one page each in screen order and in the layout's orientation (kinds 1-3).</summary>
+    ''' <summary>frmSelect in mode 5 prints the listed forms, one page each in screen order and in the layout's orientation (kinds 1-3).</summary>
     <Theory, InlineData(1), InlineData(2), InlineData(3)>
     Public Sub BulkPrintGivesAPagePerListedForm(type As Integer)
         Reset()
@@ -161,7 +161,7 @@ Public Class PrintTests
         Assert.Contains("正常終了", log)
     End Sub
 
-    ''' <summary>Issue 11: cancelling the print dialog prints nothing and the print log says the user stopped it.</summary>
+    ''' <summary>Cancelling the print dialog prints nothing and the print log says the user stopped it.</summary>
     <Fact>
     Public Sub CancellingThePrintDialogPrintsNothing()
         Menu(1)
@@ -174,7 +174,7 @@ Public Class PrintTests
         Assert.Contains("印刷中断 : ユーザーによって印刷処理が中断されました", PrintLog())
     End Sub
 
-    ''' <summary>Issue 18: frmList lists the registered forms, sorts on a header click and prints the rows in that order (kinds 7, 8).</summary>
+    ''' <summary>frmList lists the registered forms, sorts on a header click and prints the rows in that order (kinds 7, 8).</summary>
     <Theory, InlineData(2), InlineData(3)>
     Public Sub RegistrationListShowsSortsAndPrintsTheForms(type As Integer)
         Reset()
@@ -216,7 +216,7 @@ Public Class PrintTests
         Assert.Contains("正常終了", PrintLog())
     End Sub
 
-    ''' <summary>Issue 25: frmAppendKmIdSe shows the counts of the files read in, refuses a number past its limit, prints (kind 4).</summary>
+    ''' <summary>frmAppendKmIdSe shows the counts of the files read in, refuses a number past its limit, prints (kind 4).</summary>
     <Fact>
     Public Sub PrefectureAttachmentChecksAndPrintsTheNumbers()
         Reset(PrefUser)
