@@ -52,7 +52,7 @@ Partial Module kj_PRCommon
         '-----------------------------------------------------------
         'タイトル１
         '-----------------------------------------------------------
-        strTitle = "〔  " & strReso & "  " & strNendo & "度  〕"
+        strTitle = "〔  " & strReso & "  " & strNendo & "年度  〕"
         '初期値取得
         udtDataFormat = g_DataDisplayFormatData("TITLE_NENDO")
         '項目編集

@@ -240,6 +240,7 @@ Public Class PrintTests
             TypeIn(f.ssList_3, 0, 1, "149")
             Dim pages = Printed(Sub() f.cmdPrint.PerformClick())
             Assert.Single(pages)
+            Assert.Matches("〔 +令和 +08年度 +〕", pages(0))
             Assert.Matches("35 +30 +5", pages(0))
             Assert.Matches("A群 +1 +149 +2", pages(0))
             Assert.Matches("A群 +1 +60 +1", pages(0))
