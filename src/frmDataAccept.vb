@@ -323,7 +323,7 @@ Err_cmdDataAccept_Click:
                 kj_strRec_No = "0000000001"
                 ''保険者票１件取得
                 If kj_KJLH_CyosaDataGet(kj_strCyousa_Cd, _
-                                          kj_strIniDatDir & "\" & kj_strTargetCyosaDat, _
+                                          kj_strTargetCyosaDat, _
                                           kj_strRec_No, _
                                           kj_lngDllRtn) = True Then
                     ''保険者票のデータチェック
@@ -374,7 +374,7 @@ Err_cmdDataAccept_Click:
                         kj_strRec_No = Strings.Right("000000000" & CStr(shoriNum + 1), 10)
 
                         If kj_KJLH_CyosaDataGet(kj_strCyousa_Cd, _
-                                               kj_strIniDatDir & "\" & kj_strTargetCyosaDat, _
+                                               kj_strTargetCyosaDat, _
                                                kj_strRec_No, _
                                                kj_lngDllRtn) = False Then
                         End If
@@ -446,7 +446,7 @@ Err_cmdDataAccept_Click:
                         kj_strRec_No = Strings.Right("000000000" & CStr(shoriNum + 1), 10)
 
                         If kj_KJLH_CyosaDataGet(kj_strCyousa_Cd, _
-                                                kj_strIniDatDir & "\" & kj_strTargetCyosaDat, _
+                                                kj_strTargetCyosaDat, _
                                                 kj_strRec_No, _
                                                 kj_lngDllRtn) = False Then
                         End If

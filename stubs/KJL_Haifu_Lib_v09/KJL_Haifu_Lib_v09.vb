@@ -86,7 +86,7 @@ Public Module KJL_Haifu_Lib_v09
         Dim kind = Marshal.ReadInt32(keyAddr, 0), hkn = Txt(keyAddr + 4, 4), errKbn = Txt(keyAddr + 8, 2).Trim()
         Dim num = Marshal.ReadInt32(keyAddr, 12), n = 0
         Marshal.WriteInt32(keyAddr, 16, 0)
-        Dim recs = ReadRecs(Resolve(file))
+        Dim recs = ReadRecs(Norm(file))
         If recs Is Nothing Then Return -1
         If kind < 1 Or kind > 3 Then Return -3
         For Each r In recs
@@ -112,7 +112,7 @@ Public Module KJL_Haifu_Lib_v09
 
     ' Copies the record numbered recNo (deleted or not) into the caller's buffer; -1 when absent.
     Public Function KJLH_CyosaDataGet(ByVal kind As Integer, ByVal file As String, ByVal recNo As String, ByVal addr As IntPtr) As Integer
-        Dim recs = ReadRecs(Resolve(file))
+        Dim recs = ReadRecs(Norm(file))
         If recs Is Nothing Or kind < 1 Or kind > 3 Then Return -1
         Dim i = FindRec(recs, Norm(recNo), RecLen(kind))
         If i < 0 Then Return -1
@@ -158,7 +158,7 @@ Public Module KJL_Haifu_Lib_v09
     Public Function KJLH_NohinFilMake(ByVal kind As Integer, ByVal kbn As Integer, ByVal file As String) As Integer
         If kind < 1 Or kind > 3 Then Return -2
         Dim outFile = Path.Combine(DirOf("OUT_DATA"), NohinName(kind, Ini("VAL", "VAL_TODOUFUKEN_NO") & Ini("VAL", "VAL_HOKENSYA_NO")))
-        Dim recs = ReadRecs(Resolve(file))
+        Dim recs = ReadRecs(Norm(file))
         If recs Is Nothing Then Return -1
         Dim outRecs = If(kbn = 0 Or kbn = 1, Nothing, ReadRecs(outFile))
         If outRecs Is Nothing Then outRecs = New List(Of Byte())
@@ -234,14 +234,6 @@ Public Module KJL_Haifu_Lib_v09
     Private Function SurveyFile(ByVal kind As Integer, ByVal cod As String) As String
         If User1() Then Return Path.Combine(DirOf("DATA"), Ini("NAME", "CYOSA_DATA_" & Kinds(kind)))
         Return Path.Combine(DirOf("IN_DATA"), NohinName(kind, cod))
-    End Function
-
-    ' The file as given, else the same name in DATA (insurer) / IN_DATA (prefecture): some callers
-    ' pass a full path to a wrapper that adds the folder again.
-    Private Function Resolve(ByVal file As String) As String
-        Dim f = Norm(file)
-        Dim alt = Path.Combine(DirOf(If(User1(), "DATA", "IN_DATA")), Path.GetFileName(f))
-        Return If(IO.File.Exists(f) OrElse Not IO.File.Exists(alt), f, alt)
     End Function
 
     ' Insurers the counts are for: the basic-settings insurer (insurer user), or the prefecture's
