@@ -10,7 +10,7 @@ Module Notepad
             .Dock = DockStyle.Fill, .BackColor = SystemColors.Window, .Font = New Font(FontFamily.GenericMonospace, 10)}
         Try
             Dim raw = If(name <> "", File.ReadAllBytes(name), New Byte() {}), text As String
-            Try ' UTF-8 when the bytes are valid UTF-8 (as Notepad detects it; Mono's FileOpen writes it), else CP932
+            Try ' UTF-8 when the bytes are valid UTF-8 (as Notepad detects it), else CP932
                 text = New UTF8Encoding(False, True).GetString(raw)
             Catch ex As DecoderFallbackException
                 text = Encoding.GetEncoding(932).GetString(raw)
