@@ -140,6 +140,17 @@ Friend Module EntryJobs
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
+    ''' <summary>A click on the open editor of the active cell, then the text typed into it key by key.</summary>
+    Sub ClickAndType(s As FpSpread, text As String)
+        Dim ed = s.EditingControl, e As New MouseEventArgs(MouseButtons.Left, 1, ed.Width - 2, ed.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ed, {e})
+        Next
+        For Each ch In text ' WM_CHAR
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ed, {Message.Create(ed.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>The records of the survey file DATA\KJ_R08_01001_{kind}.txt, one a line.</summary>
     Function Recs(kind As String) As String()
         Return ReadCP932("DATA\KJ_R08_01001_" & kind & ".txt").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -165,18 +176,19 @@ Friend Module EntryJobs
         Next
     End Sub
 
-    ''' <summary>A union-member form: 抽出番号 (K04), K11, K43 and two members (本人, 配偶者).</summary>
+    ''' <summary>A union-member form: 抽出番号 (K04), K11, K43 and two members (本人, 配偶者), whose rows are gone
+    ''' through from 本人's 続柄 with Tab, each list opened to pick its item (Nothing: a cell passed over).</summary>
     Sub KiForm(f As frmKumiHyo, cyu As String, k11 As String)
         Type(f.ssKumi_0, 0, 3, cyu)
         Type(f.ssKumi_1, 0, 0, k11)
         Type(f.ssKumi_4, 0, 2, "345")
-        Dim members = {({"0 組合員本人", "1 男", "3 昭和", "50", "4"}), ({"1 配偶者", "2 女", "4 平成", "3", "7"})}
-        For r = 0 To 1
-            For c = 0 To 4
-                Type(f.ssKumi_5, r, c + 2, members(r)(c))
-            Next
+        ClickCell(f.ssKumi_5, 0, 2)
+        For Each v In {"0 組合員本人", "1 男", "3 昭和", "50", "4", Nothing, "1 被保険者である", Nothing, Nothing, "1 配偶者", "2 女", "4 平成", "3", "7"}
+            Dim ed = f.ssKumi_5.EditingControl
+            If TypeOf ed Is FarPoint.Win.FpCombo Then DirectCast(ed, FarPoint.Win.FpCombo).DroppedDown = True
+            If v IsNot Nothing Then ed.Text = v
+            Key(If(ed, f.ssKumi_5), Keys.Tab)
         Next
-        Type(f.ssKumi_5, 0, 8, "1 被保険者である")
     End Sub
 
     ''' <summary>エラーチェック (登録 stays off until it ran), then 登録 answered Yes.</summary>

@@ -160,7 +160,10 @@ Public Class SelectTests
                                          End Sub)
         Run(0, 0)
         Dialogs.Drive(Of frmHokenshaHyo)(Sub(f)
-                                             Type(f.ssHokensha_1, 0, 1, "150") : SaveForm(f)
+                                             ClickCell(f.ssHokensha_1, 0, 1)
+                                             ClickAndType(f.ssHokensha_1, "150")      ' clicked once more, typed over 120
+                                             Key(f.ssHokensha_1.EditingControl, Keys.Tab)
+                                             SaveForm(f)
                                          End Sub)
         Dialogs.Drive(Of frmSelect)(Sub(f) f.cmdCancel.PerformClick())
         Run(0, 1)

@@ -165,6 +165,7 @@ Namespace FarPoint.Win
         End Function
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             MyBase.OnKeyDown(e)
+            If e.KeyCode = Keys.Tab AndAlso DroppedDown Then DroppedDown = False ' Tab takes the item and moves on, as with the list closed
             If Not DroppedDown Then Util.EdKey(Me, e)
         End Sub
     End Class
@@ -187,6 +188,12 @@ Namespace FarPoint.Win.Spread
     ''' <summary>The editor of text and number cells.</summary>
     Friend Class CellTextBox
         Inherits TextBox
+        ' A click on the text being edited selects it again where the grid replaces on typing (EditModeReplace),
+        ' as entering the cell does; a drag still selects part of it.
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            If SelectionLength = 0 AndAlso If(TryCast(Parent, FpSpread)?.EditModeReplace, False) Then SelectAll()
+        End Sub
         Protected Overrides Function IsInputKey(k As Keys) As Boolean
             Return Util.EdInputKey(k) OrElse MyBase.IsInputKey(k)
         End Function
