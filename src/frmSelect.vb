@@ -78,6 +78,9 @@ Friend Class frmSelect
         Else
             cmbErrKbn.Focus()
         End If
+        ' Mono raises Activated only when a window manager reports the activation, so the first one
+        ' is also run from the dialog's message loop once the form is shown.
+        BeginInvoke(New EventHandler(AddressOf frmSelect_Activated), Me, EventArgs.Empty)
 
     End Sub
 

@@ -155,6 +155,11 @@ Public Class SelectTests
     <Fact>
     Public Sub TheOnlyInsurerFormOpensDirectlyToModifyAndDelete()
         Reset()
+        Dim leftOpen = 0
+        Dim selectLeftOpen = Sub(f As frmSelect)                         ' frmSelect is to close with the insurer form
+                                 leftOpen += 1
+                                 f.cmdCancel.PerformClick()
+                             End Sub
         Dialogs.Drive(Of frmHokenshaHyo)(Sub(f)
                                              Type(f.ssHokensha_1, 0, 1, "120") : SaveForm(f)
                                          End Sub)
@@ -162,17 +167,17 @@ Public Class SelectTests
         Dialogs.Drive(Of frmHokenshaHyo)(Sub(f)
                                              Type(f.ssHokensha_1, 0, 1, "150") : SaveForm(f)
                                          End Sub)
-        Dialogs.Drive(Of frmSelect)(Sub(f) f.cmdCancel.PerformClick())
+        Dialogs.Drive(Of frmSelect)(selectLeftOpen)
         Run(0, 1)
         Assert.Equal("    150", SavedRecord("HS", 0).Substring(197, 7))        ' I_01
         Dialogs.Drive(Of frmHokenshaHyo)(Sub(f)
                                              Dialogs.Answer(DialogResult.Yes)
                                              f.cmdDel.PerformClick()
                                          End Sub)
-        Dialogs.Drive(Of frmSelect)(Sub(f) f.cmdCancel.PerformClick())
+        Dialogs.Drive(Of frmSelect)(selectLeftOpen)
         Run(0, 2)
         Assert.Equal("1", SavedRecord("HS", 0).Substring(35, 1))
         Dim m = Run(0, -1)
-        Assert.Equal((0, True), (m.Count, m.CanAdd))
+        Assert.Equal((0, True, 0), (m.Count, m.CanAdd, leftOpen))
     End Sub
 End Class
