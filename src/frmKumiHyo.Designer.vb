@@ -241,12 +241,12 @@ Partial Class frmKumiHyo
         Next
         Me.lblList.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblErrKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 110, 17, "更新日：")
+        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 102, 17, "更新日：")
         Me.lblUpdateTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblUpdate, "lblUpdate", 670, 54, 72, 17)
-        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 110, 17, "ナンバリング番号：")
+        SetCtl(Me.lblUpdate, "lblUpdate", 662, 54, 82, 17)
+        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 102, 17, "ナンバリング番号：")
         Me.lblBangoTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblBango, "lblBango", 670, 71, 72, 17)
+        SetCtl(Me.lblBango, "lblBango", 662, 71, 82, 17)
         '
         'ssKumi_0（1行 x 4列：K_01 都道府県番号,K_02 保険者番号,K_03 群別,K_04）
         '

@@ -498,6 +498,7 @@ Partial Class frmMenu
         '
         '_lblMakeDate_0
         '
+        Me._lblMakeDate_0.AutoSize = True
         Me._lblMakeDate_0.BackColor = System.Drawing.Color.Transparent
         Me._lblMakeDate_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblMakeDate_0.ForeColor = System.Drawing.Color.Black
@@ -542,6 +543,7 @@ Partial Class frmMenu
         '
         '_lblMakeDate_1
         '
+        Me._lblMakeDate_1.AutoSize = True
         Me._lblMakeDate_1.BackColor = System.Drawing.Color.Transparent
         Me._lblMakeDate_1.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblMakeDate_1.ForeColor = System.Drawing.Color.Black
@@ -556,6 +558,7 @@ Partial Class frmMenu
         '
         '_lblMakeDate_2
         '
+        Me._lblMakeDate_2.AutoSize = True
         Me._lblMakeDate_2.BackColor = System.Drawing.Color.Transparent
         Me._lblMakeDate_2.Cursor = System.Windows.Forms.Cursors.Default
         Me._lblMakeDate_2.ForeColor = System.Drawing.Color.Black

@@ -122,10 +122,10 @@ Partial Class frmSagyoKbn
         'frmSagyoKbn
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' Not scaled, as on Windows: Mono scales by the wider IPA font 7/6 and rounds the buttons 1 px past the right edge
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdCancel
-        Me.ClientSize = New System.Drawing.Size(134, 138)
         Me.ControlBox = False
         Me.Controls.Add(Me._cmdSagyo_3)
         Me.Controls.Add(Me._cmdSagyo_2)
@@ -142,6 +142,8 @@ Partial Class frmSagyoKbn
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.Text = "作業区分"
+        ' After Text: Mono keeps the size, not the client size, when the caption of a form without a control box appears
+        Me.ClientSize = New System.Drawing.Size(134, 138)
         CType(Me.cmdSagyo, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

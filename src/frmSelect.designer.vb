@@ -528,6 +528,7 @@ Partial Class frmSelect
 		'
 		'lblWarning
 		'
+		Me.lblWarning.AutoSize = True
 		Me.lblWarning.BackColor = System.Drawing.Color.Transparent
 		Me.lblWarning.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblWarning.ForeColor = System.Drawing.Color.Blue

@@ -239,7 +239,6 @@ Partial Class frmSelectHokensya
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.SystemColors.Control
 		Me.CancelButton = Me.cmdCancel
-		Me.ClientSize = New System.Drawing.Size(389, 277)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.ssList)
 		Me.Controls.Add(Me.cmdOk)
@@ -254,6 +253,8 @@ Partial Class frmSelectHokensya
 		Me.ShowInTaskbar = False
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
 		Me.Text = "保険者選択"
+		' After Text: Mono keeps the size, not the client size, when the caption of a form without a control box appears
+		Me.ClientSize = New System.Drawing.Size(389, 277)
 		CType(Me.ssList, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.ssList_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
 		Me.ResumeLayout(False)

@@ -257,12 +257,12 @@ Partial Class frmSetai
         Next
         Me.lblList.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblErrKbn.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 110, 17, "更新日：")
+        SetCtl(Me.lblUpdateTitle, "lblUpdateTitle", 560, 54, 102, 17, "更新日：")
         Me.lblUpdateTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblUpdate, "lblUpdate", 670, 54, 72, 17)
-        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 110, 17, "ナンバリング番号：")
+        SetCtl(Me.lblUpdate, "lblUpdate", 662, 54, 82, 17)
+        SetCtl(Me.lblBangoTitle, "lblBangoTitle", 560, 71, 102, 17, "ナンバリング番号：")
         Me.lblBangoTitle.TextAlign = System.Drawing.ContentAlignment.TopRight
-        SetCtl(Me.lblBango, "lblBango", 670, 71, 72, 17)
+        SetCtl(Me.lblBango, "lblBango", 662, 71, 82, 17)
         '
         'ssSetai_0（都道府県番号 A_01・保険者番号 A_02、表示のみ）
         '

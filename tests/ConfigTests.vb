@@ -21,14 +21,15 @@ Public Class ConfigTests
         Reset()
         Using f = Config()
             Dim sel = Global.kj_HokensyaMenu_v20.My.MyProject.Forms.frmSelectHokensya
-            Dim listed = ""
+            Dim listed = "", cut = ""
             AddHandler sel.Shown, Sub() sel.BeginInvoke(Sub()
                                                             listed = sel.ssList.ActiveSheet.GetText(1, 1)
+                                                            cut = NotWhole(sel.cmdOk, sel.cmdCancel)
                                                             ClickCell(sel.ssList, 1, 1)
                                                             sel.cmdOk.PerformClick()
                                                         End Sub)
             f.cmdHokensya.PerformClick() : Pump()
-            Assert.Equal("函館市", listed)
+            Assert.Equal(("函館市", ""), (listed, cut))
             Assert.Equal({"002", "函館市", "2 B群", "2", "2", "1"}, {f.txtHokensyaNo.Text, f.txtHokensyaName.Text, f.cmbGun.Text, f.lblHS.Text, f.lblSE.Text, f.lblKI.Text})
             Assert.True(f.cmdUpdate.Enabled)
         End Using

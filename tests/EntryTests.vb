@@ -21,6 +21,7 @@ Public Class EntryTests
         Dim m = Run(0, -1)
         Assert.Equal(1, m.Count)
         Assert.False(m.CanAdd)                                           ' one insurer form only
+        Assert.Equal("", m.Cut)
     End Sub
 
     <Fact>
@@ -105,10 +106,10 @@ Friend Module EntryJobs
     ''' Runs a job from the start as the user does: the basic settings screen, 処理メニュー, the form type (0 保険者票,
     ''' 1 世帯票, 2 組合員票), 調査票登録 and a work (0 新規, 1 修正, 2 削除, -1 none); what the user does on the screens
     ''' that then open is queued beforehand with Dialogs.Drive. Returns the menu's form count for the type
-    ''' afterwards and whether 新規 was on.
+    ''' afterwards, whether 新規 was on and the 作業区分 buttons not shown whole.
     ''' </summary>
-    Function Run(type As Integer, work As Integer) As (Count As Integer, CanAdd As Boolean)
-        Dim res As (Count As Integer, CanAdd As Boolean)
+    Function Run(type As Integer, work As Integer) As (Count As Integer, CanAdd As Boolean, Cut As String)
+        Dim res As (Count As Integer, CanAdd As Boolean, Cut As String)
         Dialogs.Drive(Of frmMenu)(Sub(m)
                                       m.optList(type).Checked = True
                                       m.cmdMenu(0).PerformClick()
@@ -118,6 +119,7 @@ Friend Module EntryJobs
         Dialogs.Drive(Of frmSagyoKbn)(Sub(s)
                                           If work >= 0 Then s.cmdSagyo(work).PerformClick()
                                           res.CanAdd = s.cmdSagyo(0).Enabled
+                                          res.Cut = NotWhole(s.Controls.Cast(Of Control).ToArray())
                                           s.cmdCancel.PerformClick()
                                       End Sub)
         Using c As New frmConfig

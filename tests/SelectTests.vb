@@ -23,12 +23,13 @@ Public Class SelectTests
     <Fact>
     Public Sub SearchListsFormsWithMismatchesBlueAndSorts()
         TwoMismatchedOfThree()
-        Dim rows As String() = Nothing, blue As Boolean() = Nothing, warn = "", sorted = ""
+        Dim rows As String() = Nothing, blue As Boolean() = Nothing, warn = "", sorted = "", cut = ""
         Dialogs.Drive(Of frmSelect)(Sub(f)
                                         Dim s = f.ssList.ActiveSheet
                                         rows = Enumerable.Range(0, 4).Select(Function(r) s.GetText(r, 0) & " " & s.GetText(r, 1)).ToArray()
                                         blue = Enumerable.Range(0, 3).Select(Function(r) s.Cells(r, 0).ForeColor = Drawing.Color.Blue).ToArray()
                                         warn = If(f.lblWarning.Visible, f.lblWarning.Text, "")
+                                        cut = NotWhole(f.lblWarning)
                                         ClickCell(f.ssList, -1, 1) : ClickCell(f.ssList, -1, 1)  ' 抽出番号 header twice: descending
                                         sorted = s.GetText(0, 1)
                                         f.cmdCancel.PerformClick()
@@ -37,6 +38,7 @@ Public Class SelectTests
         Assert.Equal({"0000000001 000101", "0000000002 000102", "0000000003 000103", " "}, rows)
         Assert.Equal({True, True, False}, blue)
         Assert.Equal("※青文字 = 都道府県又は保険者又は群別が基本情報と一致していません", warn)
+        Assert.Equal("", cut)
         Assert.Equal("000103", sorted)
     End Sub
 
@@ -63,13 +65,14 @@ Public Class SelectTests
         SetIni("VAL", "VAL_NOHIN_DATE_HOSHLD", "2026/12/01")     ' as after the delivery file was made
         File.WriteAllText(Path.Combine(Root, "OUT_DATA", "KJ_R08_01001_SE.txt"), "")
         Start.Main()
-        Dim shown = "", paged = ""
+        Dim shown = "", paged = "", cut = ""
         Dialogs.Drive(Of frmSelect)(Sub(f)
                                         ClickCell(f.ssList, 0, 1)
                                         f.cmdCancel.PerformClick()
                                     End Sub)
         Dialogs.Drive(Of frmSetai)(Sub(f)
                                        shown = f.lblBango.Text & " " & f.ssSetai_1.ActiveSheet.GetText(0, 2) & " " & f.ssSetai_2.ActiveSheet.GetText(0, 0)
+                                       cut = NotWhole(f.lblBango, f.lblUpdate)
                                        Type(f.ssSetai_2, 0, 0, "5555")
                                        Dialogs.Answer(DialogResult.Yes)                 ' 変更箇所があります。｢登録｣処理を行いますか？
                                        f.cmdPage(1).PerformClick()                       ' 次
@@ -79,6 +82,7 @@ Public Class SelectTests
                                    End Sub)
         Run(1, 1)
         Assert.Equal("0000000001 000101 1,010", shown)
+        Assert.Equal("", cut)
         Assert.Equal("0000000002 000102", paged)
         Assert.Equal("       5555", SavedRecord("SE", 0).Substring(109, 11))    ' B_01
         Assert.Equal("2", SavedRecord("SE", 1).Substring(65, 1))                ' A_07 住民税

@@ -46,6 +46,16 @@ Friend Module TestTree
             Threading.Thread.Sleep(10)
         Loop While Environment.TickCount - t < ms
     End Sub
+    ''' <summary>The controls a user doesn't see whole: outside their parent's client area, or labels whose text, as Mono
+    ''' draws it (wrapped at the label's width, lines that don't fit left out), is taller than the label.</summary>
+    Public Function NotWhole(ParamArray cs As Control()) As String
+        Return String.Join(" ", cs.Where(Function(c)
+                                             Using g = c.CreateGraphics()
+                                                 Return Not c.Parent.ClientRectangle.Contains(c.Bounds) OrElse
+                                                     (TypeOf c Is Label AndAlso g.MeasureString(c.Text, c.Font, c.Width).Height > c.Height)
+                                             End Using
+                                         End Function).Select(Function(c) c.Name))
+    End Function
     ''' <summary>A mouse click on a cell of a grid; row -1 is the column header.</summary>
     Public Sub ClickCell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
         Dim rc = s.GetCellRectangle(0, 0, Math.Max(r, 0), c)
