@@ -196,6 +196,12 @@ Partial Friend Class frmAppendKmIdSe
         '////////////////////////////////////////////////////////////
 DispData_Err:
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmAppendKmIdSe.DispData", "データ表示", "DispData", Err.Number, Err.Description)
+        If intFileNo <> 0 Then FileClose(intFileNo)
+        ssList_0.ResumeLayout()
+        ssList_1.ResumeLayout()
+        ssList_2.ResumeLayout()
+        ssList_3.ResumeLayout()
+        ssList_4.ResumeLayout()
     End Function
 
     '--------------------------------------------------------------------------------
