@@ -124,6 +124,7 @@ Partial Friend Class frmAppendSe
         If gl_ComParts.FileCloseVB6(fnum) = False Then
             GoTo PrtRtn
         End If
+        fnum = 0
 
         '▼チェックリストの内容を印刷する
         If kj_ChkLstFile("添付書（" & strTitle & "調査用）リスト", kj_strIniOutDatDir & "\" & strOutFileName) = True Then
@@ -145,6 +146,7 @@ PrtRtn:
 
 ErrCmdPrint:
         gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmAppendSe.cmdPrint_Click", "添付書（" & strTitle & "調査用）リスト", "cmdPrint_Click", Err.Number, Err.Description)
+        If fnum <> 0 Then FileClose(fnum)
         ' The error path also resets blnPrint. Otherwise the form could never be closed again.
         blnPrint = False
         BtnCtrl()
