@@ -997,7 +997,7 @@ Partial Class frmHokenshaHyo
         Me._Frame2_5.Location = New System.Drawing.Point(347, 554)
         Me._Frame2_5.Name = "_Frame2_5"
         Me._Frame2_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._Frame2_5.Size = New System.Drawing.Size(ERR_LIST_ROW_CNT, 11)
+        Me._Frame2_5.Size = New System.Drawing.Size(22, 11)
         Me._Frame2_5.TabIndex = 56
         '
         '_Label3_5
