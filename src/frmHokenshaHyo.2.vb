@@ -280,6 +280,7 @@ NG_EVENT:
                         kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn)
                         Call kj_DispMsgBox()
                     End If
+                    Exit Sub
                 Else
                     'ﾀｰｹﾞｯﾄ納品ﾌｧｲﾙ作成日時が入っていれば初期化
                     If kj_HFVariable_v08.kj_strTargetNohinDate <> "―" Then
