@@ -51,6 +51,7 @@ Partial Friend Class frmHokenshaHyo
         'SPREADクリア
         With ssHokensha_0
             Call .SuspendLayout()
+            Call .ResumeLayout()
         End With
 
         With ssHokensha_1
@@ -60,11 +61,13 @@ Partial Friend Class frmHokenshaHyo
             .ActiveSheet.Cells(0, 1, 15, 1).BackColor = System.Drawing.Color.White
             .ActiveSheet.Cells(0, 2, 12, 2).BackColor = System.Drawing.Color.White
             .ActiveSheet.Cells(15, 2, 15, 2).BackColor = System.Drawing.Color.White
+            Call .ResumeLayout()
         End With
 
         With ssHokensha_2
             Call .SuspendLayout()
             .ActiveSheet.Cells(0, 0, .ActiveSheet.RowCount - 1, .ActiveSheet.ColumnCount - 1).BackColor = System.Drawing.Color.White
+            Call .ResumeLayout()
         End With
         'ADD-E 2015/07/09
 
