@@ -28,8 +28,8 @@ Partial Friend Class frmHokenshaHyo
         
         DispData = False
 		
-		' Grid drawing is suspended while cells are filled and is resumed only after the last cell
-		' is set.
+		' Grid drawing is suspended while cells are filled and is resumed after the last cell
+		' is set, or in the error handler.
 		Call SSReDraw(False)
 		
 		' The last argument True clears only cell data, so cell formatting is kept. ssHokensha_0
@@ -195,6 +195,7 @@ Partial Friend Class frmHokenshaHyo
 DspErr: 
 		' The log path joins the INI log directory and the system log name with a backslash.
 		Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmHokenshaHyo.DispData", "データ表示", "DispData", Err.Number, Err.Description)
+		Call SSReDraw(True)
 		
 	End Function
 End Class
