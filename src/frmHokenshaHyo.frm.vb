@@ -40,6 +40,7 @@ Partial Friend Class frmHokenshaHyo
         '履歴格納
         If kj_lngMaxSeq = 99 Then           '履歴の最大数をすでに超えていたら
             kj_lngMaxSeq = 0
+            kj_lngNowIdx = 0
             ' When kj_lngSagyouKbn is not 1, the current header and details are first copied into
             ' the _ini_rec records before the history is cleared.
             If kj_lngSagyouKbn <> 1 Then      '新規入力時以外は
@@ -253,6 +254,7 @@ EXT_CLS:
         '保険者台帳更新データのセット
         System.Runtime.InteropServices.Marshal.StructureToPtr(kj_hs_details_rec, intPtr, False)
         intPtr = intPtr + System.Runtime.InteropServices.Marshal.SizeOf(GetType(kj_HFVariable_v08.hs_details_format))
+        w_cO.Free()
 
         '都道府県名項目があった場合に表示
         strPrn = VB.Left(System.Text.Encoding.UTF8.GetString(System.Text.Encoding.GetEncoding("UNICODE").GetBytes(strPrn)), 462)
@@ -475,6 +477,8 @@ ERR_CLS:
                     kj_strMsgX = "チェックエラー詳細"
                     kj_strMsgZ = w_ErrMsgFl
                     Call kj_DispMsgBox()
+                    Call .ResumeLayout()
+                    e.Cancel = True
                     Exit Sub
                 End If
 
