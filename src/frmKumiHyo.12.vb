@@ -46,7 +46,7 @@ Partial Friend Class frmKumiHyo
             ' Row 0 keeps only item 0 of the relationship list.
             cmb = .ActiveSheet.Cells(0, 2).CellType
             c_cmb = cmb.Clone
-            For i = 1 To cmb.Items.Length
+            For i = 1 To cmb.Items.Length - 1
                 c_cmb.RemoveItem(1)
             Next
 

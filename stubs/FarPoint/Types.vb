@@ -86,9 +86,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property ListWidth As Integer
         Public Property AutoSearch As Integer
         Public Property AllowEditorVerticalAlign As Boolean
-        ''' <summary>An index past the list's end removes nothing (the program removes one past it).</summary>
         Public Sub RemoveItem(index As Integer)
-            If index < 0 OrElse index >= Items.Length Then Return
             Dim l = Items.ToList()
             l.RemoveAt(index)
             Items = l.ToArray()
