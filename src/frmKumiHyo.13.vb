@@ -490,8 +490,6 @@ Partial Friend Class frmKumiHyo
                                                     End If
                                                 End If
 
-                                                m = ssSeqKumi_5.ActiveSheet.GetText(k - 1, l - 1)
-                                                ssSeqKumi_5.ActiveSheet.SetText(k - 1, l - 1, m + 1)
                                                 m = ssErrCntKumi_5.ActiveSheet.GetText(k - 1, l - 1)
                                                 ssErrCntKumi_5.ActiveSheet.SetText(k - 1, l - 1, m + 1)
                                                 If lngErrMax < m + 1 Then
