@@ -120,6 +120,7 @@ Partial Friend Class frmKumiHyo
         '最大を超えたら先頭に戻る
         If kj_lngMaxSeq = 99 Then
             kj_lngMaxSeq = 0
+            kj_lngNowIdx = 0
             ' Outside work mode 1, the state at the restart also becomes the new initial snapshot.
             If kj_lngSagyouKbn <> 1 Then
                 kj_header_ini_rec = kj_header_rec
@@ -492,6 +493,7 @@ cmdHistory_Click_exit:
         Marshal.StructureToPtr(kj_ki_private_rec2(lngIdx), pnt, False)
         pnt = pnt + Marshal.SizeOf(kj_ki_private_rec2(lngIdx))
       Next lngIdx
+      kj_header_pnt.Free()
 
       ' The UTF-16 bytes of the buffer are taken raw and read back as UTF-8 text, then cut to 287
       ' characters. The conversion comes before the cut, so the cut counts decoded characters, not
