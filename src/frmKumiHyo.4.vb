@@ -83,8 +83,11 @@ Partial Friend Class frmKumiHyo
                     kj_strMsgX = "チェックエラー詳細"
                     kj_strMsgZ = ErrMsgDesc
                     kj_DispMsgBox()
-                    ' This exit skips ResumeLayout, e.Cancel and the kj_lngTargetSs reset at
-                    ' the end of the With block.
+                    ' This exit repeats ResumeLayout, e.Cancel and the kj_lngTargetSs reset
+                    ' from the end of the With block.
+                    .ResumeLayout()
+                    e.Cancel = True
+                    kj_lngTargetSs = 99
                     Exit Sub
                 End If
 
