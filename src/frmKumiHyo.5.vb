@@ -212,10 +212,10 @@ Partial Friend Class frmKumiHyo
 
 									'算定年月日をセット
 									strEnd = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(CStr(intYear), "00") & "30"
-									' A failed age calculation writes "0" here, while mode 1
-									' writes "?".
+									' A failed age calculation writes "?" here, as mode 1
+									' does.
 									If kj_HFCommon_v08.kj_GetAge(CType(strStart, String), CType(strEnd, String), strTemp) = False Then
-										strTemp = CStr("0")
+										strTemp = CStr("?")
 									End If
 
 									'算定年齢の設定
