@@ -506,6 +506,7 @@ Partial Class frmKumiHyo
         '----- ERROR ROUTIN ----------------------------------------------------------
 DispErrList_Err:
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmKumiHyo.DispErrList", "エラーリスト表示", "DispErrList", Err.Number, Err.Description)
+        ssErrLst.ResumeLayout()
 
     End Function
 
