@@ -21,8 +21,8 @@ Partial Friend Class frmKumiHyo
         ' The result stays False unless every step completes. The error path logs the error and
         ' returns with False.
         DispData = False
-        ' Redraw stays off while all grids are filled and is turned back on only at the end of the
-        ' normal path.
+        ' Redraw stays off while all grids are filled and is turned back on at the end of both the
+        ' normal path and the error path.
         Call SSReDraw(False)
 
         'spreadの内容をクリア
@@ -330,6 +330,7 @@ Partial Friend Class frmKumiHyo
 
 DISPDATA_ERR:
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmKumiHyo.DispData", "データ表示", "DispData", Err.Number, Err.Description)
+        Call SSReDraw(True)
 
     End Function
 End Class
