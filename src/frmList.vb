@@ -522,7 +522,7 @@ ErrHandle:
 				.ActiveSheet.SortRange(0, 0, .ActiveSheet.NonEmptyRowCount, .ActiveSheet.ColumnCount, True, New SortInfo() {New SortInfo(0, True, System.Collections.Comparer.Default), New SortInfo(1, True, System.Collections.Comparer.Default), New SortInfo(2, True, System.Collections.Comparer.Default), New SortInfo(3, True, System.Collections.Comparer.Default), New SortInfo(4, True, System.Collections.Comparer.Default)})
 				.ActiveSheet.SetActiveCell(0, 0)
 				
-                .ShowCell(0, 0, .ActiveSheet.ActiveRowIndex - 1, .ActiveSheet.ActiveColumnIndex - 1, VerticalPosition.Top, HorizontalPosition.Left)
+                .ShowCell(0, 0, .ActiveSheet.ActiveRowIndex, .ActiveSheet.ActiveColumnIndex, VerticalPosition.Top, HorizontalPosition.Left)
 			End With
 			
             ssList.ResumeLayout()
@@ -531,7 +531,7 @@ ErrHandle:
 			lblCnt.Text = VB6.Format(ssList.ActiveSheet.NonEmptyRowCount, "#,###")
 			
 			If ssList.ActiveSheet.NonEmptyRowCount > ERR_LIST_ROW_CNT Then
-				ssList.VerticalScrollBarPolicy = ScrollBarPolicy.Never
+				ssList.VerticalScrollBarPolicy = ScrollBarPolicy.Always
 			End If
 			
 			DispData = True
