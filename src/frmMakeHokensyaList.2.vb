@@ -184,7 +184,6 @@ Friend Class frmMakeHokensyaList
                     i_strMsg = i_strMsg & gl_kanma _
                                 & gl_kanma _
                                 & gl_kanma _
-                                & gl_kanma _
                                 & gl_kanma
                 End If
 
@@ -192,7 +191,6 @@ Friend Class frmMakeHokensyaList
                 ' of being filled with zeros.
                 If .regist_cnt = 0 Then
                     i_strMsg = i_strMsg & gl_kanma _
-                                 & gl_kanma _
                                  & gl_kanma _
                                  & gl_kanma _
                                  & gl_kanma _
@@ -244,6 +242,7 @@ Friend Class frmMakeHokensyaList
         If FileCloseVB6(file_no) = False Then
             GoTo ProcEndTrn
         End If
+        file_no = 0
 
         i_strData = "保険者一覧リスト"
         '　一覧リスト起動
@@ -262,6 +261,7 @@ ProcEndTrn:
 ' logged and the buttons are re-enabled.
 ErrorHandler:
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmMakeHokensyaList.cmdOutCsv_Click", "保険者一覧リスト", "cmdOutCsv_Click", Err.Number, Err.Description)
+        If file_no <> 0 Then Call FileCloseVB6(file_no)
         ''エラー時もボタン可に戻す
         BtnCtrl(True)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
