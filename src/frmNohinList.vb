@@ -507,7 +507,7 @@ Friend Class frmNohinList
                 Dim CellType1 As New FarPoint.Win.Spread.CellType.TextCellType
                 CellType1.Static = True '編集不能に設定
                 '列のセルタイプをテキストタイプに変更
-                .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).CellType = New FarPoint.Win.Spread.CellType.TextCellType
+                .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).CellType = CellType1
                 '列指定のセルを右寄せ
                 .ActiveSheet.Cells(0, 1, .ActiveSheet.RowCount - 1, 1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
             ElseIf kj_strCyousa_Cd = "1" Then '基本ファイル
@@ -598,6 +598,7 @@ InitDisp_Error:
 		'ユーザの都道府県は他県と一致するか
 		'一覧に一致しない場合は警告を表示
 		lblWarning.Text = "※青文字 = 都道府県又は保険者が基本情報と一致していません"
+		lblWarning.ForeColor = Color.Blue
         Select Case kj_strCyousa_Cd
             Case "1" 'HS
                 w_cyosya_kbn = "1"
@@ -637,6 +638,14 @@ InitDisp_Error:
             ' The count was blanked at the start of this call, so it is rebuilt from the rows
             ' already listed.
             lblCnt.Text = VB6.Format(ssList.ActiveSheet.NonEmptyRowCount, "#,###")
+            If Not blnErr Is Nothing Then
+                For w_lngRowCnt = 1 To UBound(blnErr)
+                    If blnErr(w_lngRowCnt) = True Then
+                        lblWarning.Visible = True
+                        Exit For
+                    End If
+                Next
+            End If
             GoTo DispData_Error
         End If
 
