@@ -601,6 +601,11 @@ PROC_ERR:
             End If
         End If
 
+        ' Closes any CSV file left open by the failed export.
+        On Error Resume Next
+        If intFileNo1 <> 0 Then FileClose(intFileNo1)
+        If intFileNo2 <> 0 Then FileClose(intFileNo2)
+
         ' Unlocks the form after a failed export.
         blnPrint = False
         Call BtnCtrl()
