@@ -730,6 +730,7 @@ cmdPrint_Click_Exit:
         '一括削除後検索
         blnIkkatu = True
         cmdSearch_Click(cmdSearch, New System.EventArgs())
+        blnIkkatu = False
 
         ' The completion message is shown after the re-search, so the grid is already current when
         ' it appears.
