@@ -224,7 +224,7 @@ T_KIAN:
 							' instead. For example, 40 rows with a match at k = 30 puts row 27 at
 							' the top, and the active cell is row 27, not the match.
 							If k + (SSLIST_ROW_CNT - 1) > .NonEmptyRowCount Then
-								.SetActiveCell(.NonEmptyRowCount - (SSLIST_ROW_CNT - 2), 0)
+								.SetActiveCell(System.Math.Max(0, .NonEmptyRowCount - (SSLIST_ROW_CNT - 2)), 0)
 								ssList.ShowCell(0, 0, .ActiveRowIndex, .ActiveColumnIndex, FarPoint.Win.Spread.VerticalPosition.Top, FarPoint.Win.Spread.HorizontalPosition.Left)
 							Else
 								.SetActiveCell(k - 1, 0)
