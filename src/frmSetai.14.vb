@@ -211,7 +211,7 @@ Partial Class frmSetai
         objCombo3_temp = objComboCache3.Clone
         ' The loop count is read from the untrimmed cache, so it does not shrink while the clone
         ' is being cut down.
-        For r = 1 To objComboCache3.Items.Length
+        For r = 1 To objComboCache3.Items.Length - 1
             objCombo3_temp.RemoveItem(1)
         Next
         Me.ssSetai_5.ActiveSheet.Cells(0, 3).CellType = objCombo3_temp
