@@ -477,6 +477,7 @@ EventExitSub:
                     kj_strMsgY = "KJLH_CyosaDataRenewal"
                     kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn)
                     kj_DispMsgBox()
+                    Exit Sub
 
                 End If
 
@@ -497,7 +498,7 @@ EventExitSub:
 
 EventExitSub:
 
-        ' blnCancel is set on every path that closes the form here, including a failed save.
+        ' blnCancel is set on every path that closes the form here.
         blnCancel = True
 
         Me.Close()
