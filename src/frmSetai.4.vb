@@ -218,6 +218,7 @@ Partial Friend Class frmSetai
 		' The buffer now holds the structure bytes inside the string's UTF-16 storage. Those bytes
 		' are read back and decoded as UTF-8, then cut to the 1855-character record length.
 		strOutPrt = Strings.Left(System.Text.Encoding.UTF8.GetString(System.Text.Encoding.GetEncoding("UNICODE").GetBytes(strOutPrt)), 1855)
+		buf.Free()
 		strOutPrt = strOutPrt & Space(10)
 		
 		Dim strPrefecture As String
