@@ -757,6 +757,7 @@ DispData_Next:
 DispData_Err:
 
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmSetai.DispData", "データ表示", "DispData", Err.Number, Err.Description)
+        Call SSReDraw(True)
 
     End Function
 #End Region
