@@ -51,8 +51,10 @@ Module kj_ApiCommon
 
             Dim b(0 To lngBuf - 1) As Byte
             p = GetFileVersionInfo(i_FileName, 0&, lngBuf, b(0))
+            If p = 0 Then Exit Function
             ' "\" selects the root fixed-info block.
             p = VerQueryValue(b(0), "\", pBufAddress, lenBuf)
+            If p = 0 Then Exit Function
 
             Dim fi As tagVS_FIXEDFILEINFO
             fi = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(pBufAddress, GetType(tagVS_FIXEDFILEINFO)), tagVS_FIXEDFILEINFO)
