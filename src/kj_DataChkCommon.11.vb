@@ -110,6 +110,7 @@ Partial Module kj_DataChkCommon
 					' sjudan is 0.5.
 					sjudan = no * wriritu - CDec(Trim(.B_46))
 				End If
+				no = 0
 				If IsNumeric(Trim(.E_43)) = True Then           '「公費4分子診療実日数」
 					no = Trim(.E_43)
 				End If
@@ -119,6 +120,7 @@ Partial Module kj_DataChkCommon
 				If IsNumeric(Trim(.E_46)) = True Then           '「一部負担金」
 					hjudan = no * wriritu - CDec(Trim(.E_46))
 				End If
+				no = 0
 				If IsNumeric(Trim(.C_43)) = True Then           '「公費4分子診療実日数」
 					no = Trim(.C_43)
 				End If
@@ -294,9 +296,9 @@ Partial Module kj_DataChkCommon
 						kj_errmsg_item_info_se.Item(577, 21).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-7").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(577, 22).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-8").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_item_info_se.Item(577, 23).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-9").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
-						kj_errmsg_item_info_se.Item(577, 24).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-0").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
-						kj_errmsg_item_info_se.Item(577, 25).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-1").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
-						kj_errmsg_item_info_se.Item(577, 26).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-2").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
+						kj_errmsg_item_info_se.Item(577, 24).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-10").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
+						kj_errmsg_item_info_se.Item(577, 25).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-11").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
+						kj_errmsg_item_info_se.Item(577, 26).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D13-12").PadRight(8, Microsoft.VisualBasic.ChrW(0))) '項目NO列に項目名（半角）
 						kj_errmsg_info_se.Err_Renamed(577).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
 						SE_chkSetaiSeventh = False
 					End If
