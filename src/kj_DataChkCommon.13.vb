@@ -215,7 +215,7 @@ Partial Module kj_DataChkCommon
                 .C_29 = Mid(New String(ptypBuff_Detail.strBuff), 831, 9)
                 .C_41 = Mid(New String(ptypBuff_Detail.strBuff), 840, 11)
                 .C_42 = Mid(New String(ptypBuff_Detail.strBuff), 851, 11)
-                .C_43 = Mid(New String(ptypBuff_Detail.strBuff), 863, 9)
+                .C_43 = Mid(New String(ptypBuff_Detail.strBuff), 862, 9)
                 .C_44 = Mid(New String(ptypBuff_Detail.strBuff), 871, 9)
                 .C_45 = Mid(New String(ptypBuff_Detail.strBuff), 880, 12)
                 .C_46 = Mid(New String(ptypBuff_Detail.strBuff), 892, 8)
