@@ -31,18 +31,18 @@ Partial Module kj_DataChkCommon
             Case "2"
                 Exit Function
             Case "3"
-                If IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= 64) Then
+                If IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= 64) Then
                 Else
                     Exit Function
                 End If
             Case "4"
-                If IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= 31) Then
+                If IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= 31) Then
                 Else
                     Exit Function
                 End If
             Case "5"
                 ' Era "5" years are capped by kj_strIniValNendoW, not by a fixed number.
-                If IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= CShort(kj_strIniValNendoW)) Then
+                If IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= CShort(kj_strIniValNendoW)) Then
                 Else
                     Exit Function
                 End If
@@ -104,7 +104,7 @@ Partial Module kj_DataChkCommon
                 Exit Function
             End If
         Else
-            If IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 12) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 12) Then
             Else
                 Exit Function
             End If
