@@ -1839,7 +1839,7 @@ Partial Module kj_DataChkCommon
             ' including "0". Example: H02 "350" with K18 "0" skips the checks. H02 "350" with all
             ' four blank runs them, and so does H02 "120". The same condition guards checks 48 and
             ' 49 below, so all three copies have to change together.
-            If CDec(Trim(.H_02)) >= 300 And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
+            If (IsNumeric(Trim(.H_02)) AndAlso CDec(Trim(.H_02)) >= 300) And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
                 'H02:保険者番号=300番以降　パターンコードが入力されている
             Else
                 ' The i > 0 guard keeps a zero, negative, blank or non-numeric K16 out of the
@@ -1908,7 +1908,7 @@ Partial Module kj_DataChkCommon
 
             ' Same exemption as for checks 46 and 47: insurer number 300 or more with any of K17
             ' to K20 filled in.
-            If CDec(Trim(.H_02)) >= 300 And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
+            If (IsNumeric(Trim(.H_02)) AndAlso CDec(Trim(.H_02)) >= 300) And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
                 'H02:保険者番号=300番以降　パターンコードが入力されている
             Else
                 ' T16, I16 and H04 are all divisors and must each be above zero, otherwise check
@@ -1952,7 +1952,7 @@ Partial Module kj_DataChkCommon
 
             ' Same exemption as for checks 46 to 48: insurer number 300 or more with any of K17 to
             ' K20 filled in.
-            If CDec(Trim(.H_02)) >= 300 And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
+            If (IsNumeric(Trim(.H_02)) AndAlso CDec(Trim(.H_02)) >= 300) And (Trim(.K_17) <> "" Or Trim(.K_18) <> "" Or Trim(.K_19) <> "" Or Trim(.K_20) <> "") Then
                 'H02:保険者番号=300番以降　パターンコードが入力されている
             Else
                 ' Check 49 runs only when H07 is not blank. A non-blank H07 that is not numeric
