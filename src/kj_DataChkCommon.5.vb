@@ -61,7 +61,7 @@ Partial Module kj_DataChkCommon
             End If
 
             '---------------------------------------- '-----------------------------------
-            If Len(.A_02) = 3 And (300 > CShort(CStr(.A_02)) Or 400 <= CShort(CStr(.A_02))) Then
+            If Len(.A_02) = 3 AndAlso IsNumeric(CStr(.A_02)) AndAlso (300 > CShort(CStr(.A_02)) Or 400 <= CShort(CStr(.A_02))) Then
                 datacheck_se_errors.err_no_002 = "0"
             Else
                 ' A_02 must be exactly three characters long, untrimmed, and its value must lie
@@ -146,7 +146,7 @@ Partial Module kj_DataChkCommon
                 ' Rule 9 accepts a blank A_13. A filled A_13 must be numeric and lie between 0 and
                 ' kj_strIniValIryoFukaLast inclusive. That setting is converted with CDec on every
                 ' call.
-                If IsNumeric(Trim(.A_13)) And 0 <= CDec(Trim(.A_13)) And CDec(Trim(.A_13)) <= CDec(kj_strIniValIryoFukaLast) Then
+                If IsNumeric(Trim(.A_13)) AndAlso 0 <= CDec(Trim(.A_13)) AndAlso CDec(Trim(.A_13)) <= CDec(kj_strIniValIryoFukaLast) Then
                     datacheck_se_errors.err_no_009 = "0"
                 Else
                     datacheck_se_errors.err_no_009 = "1"
@@ -200,7 +200,7 @@ Partial Module kj_DataChkCommon
                 datacheck_se_errors.err_no_012 = "0"
             Else
                 ' Rule 12 mirrors rule 9 for A_18, bounded by kj_strIniValKokiFukaLast.
-                If IsNumeric(Trim(.A_18)) And 0 <= CDec(Trim(.A_18)) And CDec(Trim(.A_18)) <= CDec(kj_strIniValKokiFukaLast) Then
+                If IsNumeric(Trim(.A_18)) AndAlso 0 <= CDec(Trim(.A_18)) AndAlso CDec(Trim(.A_18)) <= CDec(kj_strIniValKokiFukaLast) Then
                     datacheck_se_errors.err_no_012 = "0"
                 Else
                     datacheck_se_errors.err_no_012 = "1"
@@ -227,9 +227,9 @@ Partial Module kj_DataChkCommon
 
             '---------------------------------------- '-----------------------------------
             datacheck_se_errors.err_no_014 = "0"
-            ' Rule 14 mirrors rule 11 for A_18 and A_19. It gates on both fields being non-blank
-            ' rather than on IsNumeric.
-            If Trim(.A_18) <> "" And Trim(.A_19) <> "" Then
+            ' Rule 14 mirrors rule 11 for A_18 and A_19. It gates on both fields being numeric,
+            ' so a blank field skips the rule.
+            If IsNumeric(Trim(.A_18)) And IsNumeric(Trim(.A_19)) Then
                 If 0 < CDec(Trim(.A_18)) Then
                     If 0 <= CDec(Trim(.A_19)) And CDec(Trim(.A_19)) <= CDec(Trim(.A_18)) Then
                     Else
@@ -247,7 +247,7 @@ Partial Module kj_DataChkCommon
             If Trim(.A_15) = "" Then
             Else
                 ' Rule 15 mirrors rule 9 for A_15, bounded by kj_strIniValKaigoFukaLast.
-                If IsNumeric(Trim(.A_15)) And 0 <= CDec(Trim(.A_15)) And CDec(Trim(.A_15)) <= CDec(kj_strIniValKaigoFukaLast) Then
+                If IsNumeric(Trim(.A_15)) AndAlso 0 <= CDec(Trim(.A_15)) AndAlso CDec(Trim(.A_15)) <= CDec(kj_strIniValKaigoFukaLast) Then
                 Else
                     datacheck_se_errors.err_no_015 = "1"
                     kj_errmsg_item_info_se.Item(15, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("A15".PadRight(8, ControlChars.NullChar))
@@ -318,7 +318,7 @@ Partial Module kj_DataChkCommon
             ' IsNumeric accepts fractions, so "1.5" passes.
             If Trim(.B_01) = "" Then
             Else
-                If IsNumeric(Trim(.B_01)) And 0 <= CDec(Trim(.B_01)) Then
+                If IsNumeric(Trim(.B_01)) AndAlso 0 <= CDec(Trim(.B_01)) Then
                 Else
                     datacheck_se_errors.err_no_020 = "1"
                     kj_errmsg_item_info_se.Item(20, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B01".PadRight(8, ControlChars.NullChar))
@@ -331,7 +331,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_021 = "0"
             If Trim(.B_21) = "" Then
             Else
-                If IsNumeric(Trim(.B_21)) And 0 <= CDec(Trim(.B_21)) Then
+                If IsNumeric(Trim(.B_21)) AndAlso 0 <= CDec(Trim(.B_21)) Then
                 Else
                     datacheck_se_errors.err_no_021 = "1"
                     kj_errmsg_item_info_se.Item(21, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B21".PadRight(8, ControlChars.NullChar))
@@ -344,7 +344,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_022 = "0"
             If Trim(.B_02) = "" Then
             Else
-                If IsNumeric(Trim(.B_02)) And 0 <= CDec(Trim(.B_02)) Then
+                If IsNumeric(Trim(.B_02)) AndAlso 0 <= CDec(Trim(.B_02)) Then
                 Else
                     datacheck_se_errors.err_no_022 = "1"
                     kj_errmsg_item_info_se.Item(22, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B02".PadRight(8, ControlChars.NullChar))
@@ -357,7 +357,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_023 = "0"
             If Trim(.B_22) = "" Then
             Else
-                If IsNumeric(Trim(.B_22)) And 0 <= CDec(Trim(.B_22)) Then
+                If IsNumeric(Trim(.B_22)) AndAlso 0 <= CDec(Trim(.B_22)) Then
                 Else
                     datacheck_se_errors.err_no_023 = "1"
                     kj_errmsg_item_info_se.Item(23, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B22".PadRight(8, ControlChars.NullChar))
@@ -370,7 +370,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_024 = "0"
             If Trim(.B_03) = "" Then
             Else
-                If IsNumeric(Trim(.B_03)) And 0 <= CDec(Trim(.B_03)) Then
+                If IsNumeric(Trim(.B_03)) AndAlso 0 <= CDec(Trim(.B_03)) Then
                 Else
                     datacheck_se_errors.err_no_024 = "1"
                     kj_errmsg_item_info_se.Item(24, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B03".PadRight(8, ControlChars.NullChar))
@@ -383,7 +383,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_025 = "0"
             If Trim(.B_23) = "" Then
             Else
-                If IsNumeric(Trim(.B_23)) And 0 <= CDec(Trim(.B_23)) Then
+                If IsNumeric(Trim(.B_23)) AndAlso 0 <= CDec(Trim(.B_23)) Then
                 Else
                     datacheck_se_errors.err_no_025 = "1"
                     kj_errmsg_item_info_se.Item(25, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B23".PadRight(8, ControlChars.NullChar))
@@ -396,7 +396,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_026 = "0"
             If Trim(.B_04) = "" Then
             Else
-                If IsNumeric(Trim(.B_04)) And 0 <= CDec(Trim(.B_04)) Then
+                If IsNumeric(Trim(.B_04)) AndAlso 0 <= CDec(Trim(.B_04)) Then
                 Else
                     datacheck_se_errors.err_no_026 = "1"
                     kj_errmsg_item_info_se.Item(26, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B04".PadRight(8, ControlChars.NullChar))
@@ -409,7 +409,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_027 = "0"
             If Trim(.B_24) = "" Then
             Else
-                If IsNumeric(Trim(.B_24)) And 0 <= CDec(Trim(.B_24)) Then
+                If IsNumeric(Trim(.B_24)) AndAlso 0 <= CDec(Trim(.B_24)) Then
                 Else
                     datacheck_se_errors.err_no_027 = "1"
                     kj_errmsg_item_info_se.Item(27, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B24".PadRight(8, ControlChars.NullChar))
@@ -422,7 +422,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_028 = "0"
             If Trim(.B_06) = "" Then
             Else
-                If IsNumeric(Trim(.B_06)) And 0 <= CDec(Trim(.B_06)) Then
+                If IsNumeric(Trim(.B_06)) AndAlso 0 <= CDec(Trim(.B_06)) Then
                 Else
                     datacheck_se_errors.err_no_028 = "1"
                     kj_errmsg_item_info_se.Item(28, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B06".PadRight(8, ControlChars.NullChar))
@@ -435,7 +435,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_029 = "0"
             If Trim(.B_26) = "" Then
             Else
-                If IsNumeric(Trim(.B_26)) And 0 <= CDec(Trim(.B_26)) Then
+                If IsNumeric(Trim(.B_26)) AndAlso 0 <= CDec(Trim(.B_26)) Then
                 Else
                     datacheck_se_errors.err_no_029 = "1"
                     kj_errmsg_item_info_se.Item(29, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B26".PadRight(8, ControlChars.NullChar))
@@ -448,7 +448,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_030 = "0"
             If Trim(.B_07) = "" Then
             Else
-                If IsNumeric(Trim(.B_07)) And 0 <= CDec(Trim(.B_07)) Then
+                If IsNumeric(Trim(.B_07)) AndAlso 0 <= CDec(Trim(.B_07)) Then
                 Else
                     datacheck_se_errors.err_no_030 = "1"
                     kj_errmsg_item_info_se.Item(30, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B07".PadRight(8, ControlChars.NullChar))
@@ -461,7 +461,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_031 = "0"
             If Trim(.B_27) = "" Then
             Else
-                If IsNumeric(Trim(.B_27)) And 0 <= CDec(Trim(.B_27)) Then
+                If IsNumeric(Trim(.B_27)) AndAlso 0 <= CDec(Trim(.B_27)) Then
                 Else
                     datacheck_se_errors.err_no_031 = "1"
                     kj_errmsg_item_info_se.Item(31, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B27".PadRight(8, ControlChars.NullChar))
@@ -474,7 +474,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_032 = "0"
             If Trim(.B_08) = "" Then
             Else
-                If IsNumeric(Trim(.B_08)) And 0 <= CDec(Trim(.B_08)) Then
+                If IsNumeric(Trim(.B_08)) AndAlso 0 <= CDec(Trim(.B_08)) Then
                 Else
                     datacheck_se_errors.err_no_032 = "1"
                     kj_errmsg_item_info_se.Item(32, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B08".PadRight(8, ControlChars.NullChar))
@@ -487,7 +487,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_033 = "0"
             If Trim(.B_28) = "" Then
             Else
-                If IsNumeric(Trim(.B_28)) And 0 <= CDec(Trim(.B_28)) Then
+                If IsNumeric(Trim(.B_28)) AndAlso 0 <= CDec(Trim(.B_28)) Then
                 Else
                     datacheck_se_errors.err_no_033 = "1"
                     kj_errmsg_item_info_se.Item(33, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B28".PadRight(8, ControlChars.NullChar))
@@ -500,7 +500,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_034 = "0"
             If Trim(.B_09) = "" Then
             Else
-                If IsNumeric(Trim(.B_09)) And 0 <= CDec(Trim(.B_09)) Then
+                If IsNumeric(Trim(.B_09)) AndAlso 0 <= CDec(Trim(.B_09)) Then
                 Else
                     datacheck_se_errors.err_no_034 = "1"
                     kj_errmsg_item_info_se.Item(34, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B09".PadRight(8, ControlChars.NullChar))
@@ -513,7 +513,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_035 = "0"
             If Trim(.B_29) = "" Then
             Else
-                If IsNumeric(Trim(.B_29)) And 0 <= CDec(Trim(.B_29)) Then
+                If IsNumeric(Trim(.B_29)) AndAlso 0 <= CDec(Trim(.B_29)) Then
                 Else
                     datacheck_se_errors.err_no_035 = "1"
                     kj_errmsg_item_info_se.Item(35, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B29".PadRight(8, ControlChars.NullChar))
@@ -526,7 +526,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_036 = "0"
             If Trim(.B_10) = "" Then
             Else
-                If IsNumeric(Trim(.B_10)) And 0 <= CDec(Trim(.B_10)) Then
+                If IsNumeric(Trim(.B_10)) AndAlso 0 <= CDec(Trim(.B_10)) Then
                 Else
                     datacheck_se_errors.err_no_036 = "1"
                     kj_errmsg_item_info_se.Item(36, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B10".PadRight(8, ControlChars.NullChar))
@@ -539,7 +539,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_037 = "0"
             If Trim(.B_30) = "" Then
             Else
-                If IsNumeric(Trim(.B_30)) And 0 <= CDec(Trim(.B_30)) Then
+                If IsNumeric(Trim(.B_30)) AndAlso 0 <= CDec(Trim(.B_30)) Then
                 Else
                     datacheck_se_errors.err_no_037 = "1"
                     kj_errmsg_item_info_se.Item(37, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("B30".PadRight(8, ControlChars.NullChar))
@@ -1072,7 +1072,7 @@ Partial Module kj_DataChkCommon
             ' E_09 and E_21 to E_29, excluding E_05 and E_25.
             If Trim(.E_01) = "" Then
             Else
-                If IsNumeric(Trim(.E_01)) And 0 <= CDec(Trim(.E_01)) Then
+                If IsNumeric(Trim(.E_01)) AndAlso 0 <= CDec(Trim(.E_01)) Then
                 Else
                     datacheck_se_errors.err_no_056 = "1"
                     kj_errmsg_item_info_se.Item(56, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E01".PadRight(8, ControlChars.NullChar))
@@ -1085,7 +1085,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_057 = "0"
             If Trim(.E_21) = "" Then
             Else
-                If IsNumeric(Trim(.E_21)) And 0 <= CDec(Trim(.E_21)) Then
+                If IsNumeric(Trim(.E_21)) AndAlso 0 <= CDec(Trim(.E_21)) Then
                 Else
                     datacheck_se_errors.err_no_057 = "1"
                     kj_errmsg_item_info_se.Item(57, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E21".PadRight(8, ControlChars.NullChar))
@@ -1098,7 +1098,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_058 = "0"
             If Trim(.E_02) = "" Then
             Else
-                If IsNumeric(Trim(.E_02)) And 0 <= CDec(Trim(.E_02)) Then
+                If IsNumeric(Trim(.E_02)) AndAlso 0 <= CDec(Trim(.E_02)) Then
                 Else
                     datacheck_se_errors.err_no_058 = "1"
                     kj_errmsg_item_info_se.Item(58, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E02".PadRight(8, ControlChars.NullChar))
@@ -1111,7 +1111,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_059 = "0"
             If Trim(.E_22) = "" Then
             Else
-                If IsNumeric(Trim(.E_22)) And 0 <= CDec(Trim(.E_22)) Then
+                If IsNumeric(Trim(.E_22)) AndAlso 0 <= CDec(Trim(.E_22)) Then
                 Else
                     datacheck_se_errors.err_no_059 = "1"
                     kj_errmsg_item_info_se.Item(59, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E22".PadRight(8, ControlChars.NullChar))
@@ -1124,7 +1124,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_060 = "0"
             If Trim(.E_03) = "" Then
             Else
-                If IsNumeric(Trim(.E_03)) And 0 <= CDec(Trim(.E_03)) Then
+                If IsNumeric(Trim(.E_03)) AndAlso 0 <= CDec(Trim(.E_03)) Then
                 Else
                     datacheck_se_errors.err_no_060 = "1"
                     kj_errmsg_item_info_se.Item(60, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E03".PadRight(8, ControlChars.NullChar))
@@ -1137,7 +1137,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_061 = "0"
             If Trim(.E_23) = "" Then
             Else
-                If IsNumeric(Trim(.E_23)) And 0 <= CDec(Trim(.E_23)) Then
+                If IsNumeric(Trim(.E_23)) AndAlso 0 <= CDec(Trim(.E_23)) Then
                 Else
                     datacheck_se_errors.err_no_061 = "1"
                     kj_errmsg_item_info_se.Item(61, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E23".PadRight(8, ControlChars.NullChar))
@@ -1150,7 +1150,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_062 = "0"
             If Trim(.E_04) = "" Then
             Else
-                If IsNumeric(Trim(.E_04)) And 0 <= CDec(Trim(.E_04)) Then
+                If IsNumeric(Trim(.E_04)) AndAlso 0 <= CDec(Trim(.E_04)) Then
                 Else
                     datacheck_se_errors.err_no_062 = "1"
                     kj_errmsg_item_info_se.Item(62, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E04".PadRight(8, ControlChars.NullChar))
@@ -1163,7 +1163,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_063 = "0"
             If Trim(.E_24) = "" Then
             Else
-                If IsNumeric(Trim(.E_24)) And 0 <= CDec(Trim(.E_24)) Then
+                If IsNumeric(Trim(.E_24)) AndAlso 0 <= CDec(Trim(.E_24)) Then
                 Else
                     datacheck_se_errors.err_no_063 = "1"
                     kj_errmsg_item_info_se.Item(63, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E24".PadRight(8, ControlChars.NullChar))
@@ -1176,7 +1176,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_064 = "0"
             If Trim(.E_06) = "" Then
             Else
-                If IsNumeric(Trim(.E_06)) And 0 <= CDec(Trim(.E_06)) Then
+                If IsNumeric(Trim(.E_06)) AndAlso 0 <= CDec(Trim(.E_06)) Then
                 Else
                     datacheck_se_errors.err_no_064 = "1"
                     kj_errmsg_item_info_se.Item(64, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E06".PadRight(8, ControlChars.NullChar))
@@ -1189,7 +1189,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_065 = "0"
             If Trim(.E_26) = "" Then
             Else
-                If IsNumeric(Trim(.E_26)) And 0 <= CDec(Trim(.E_26)) Then
+                If IsNumeric(Trim(.E_26)) AndAlso 0 <= CDec(Trim(.E_26)) Then
                 Else
                     datacheck_se_errors.err_no_065 = "1"
                     kj_errmsg_item_info_se.Item(65, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E26".PadRight(8, ControlChars.NullChar))
@@ -1202,7 +1202,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_066 = "0"
             If Trim(.E_07) = "" Then
             Else
-                If IsNumeric(Trim(.E_07)) And 0 <= CDec(Trim(.E_07)) Then
+                If IsNumeric(Trim(.E_07)) AndAlso 0 <= CDec(Trim(.E_07)) Then
                 Else
                     datacheck_se_errors.err_no_066 = "1"
                     kj_errmsg_item_info_se.Item(66, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E07".PadRight(8, ControlChars.NullChar))
@@ -1215,7 +1215,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_067 = "0"
             If Trim(.E_27) = "" Then
             Else
-                If IsNumeric(Trim(.E_27)) And 0 <= CDec(Trim(.E_27)) Then
+                If IsNumeric(Trim(.E_27)) AndAlso 0 <= CDec(Trim(.E_27)) Then
                 Else
                     datacheck_se_errors.err_no_067 = "1"
                     kj_errmsg_item_info_se.Item(67, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E27".PadRight(8, ControlChars.NullChar))
@@ -1228,7 +1228,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_068 = "0"
             If Trim(.E_08) = "" Then
             Else
-                If IsNumeric(Trim(.E_08)) And 0 <= CDec(Trim(.E_08)) Then
+                If IsNumeric(Trim(.E_08)) AndAlso 0 <= CDec(Trim(.E_08)) Then
                 Else
                     datacheck_se_errors.err_no_068 = "1"
                     kj_errmsg_item_info_se.Item(68, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E08".PadRight(8, ControlChars.NullChar))
@@ -1241,7 +1241,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_069 = "0"
             If Trim(.E_28) = "" Then
             Else
-                If IsNumeric(Trim(.E_28)) And 0 <= CDec(Trim(.E_28)) Then
+                If IsNumeric(Trim(.E_28)) AndAlso 0 <= CDec(Trim(.E_28)) Then
                 Else
                     datacheck_se_errors.err_no_069 = "1"
                     kj_errmsg_item_info_se.Item(69, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E28".PadRight(8, ControlChars.NullChar))
@@ -1254,7 +1254,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_070 = "0"
             If Trim(.E_09) = "" Then
             Else
-                If IsNumeric(Trim(.E_09)) And 0 <= CDec(Trim(.E_09)) Then
+                If IsNumeric(Trim(.E_09)) AndAlso 0 <= CDec(Trim(.E_09)) Then
                 Else
                     datacheck_se_errors.err_no_070 = "1"
                     kj_errmsg_item_info_se.Item(70, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E09".PadRight(8, ControlChars.NullChar))
@@ -1267,7 +1267,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_071 = "0"
             If Trim(.E_29) = "" Then
             Else
-                If IsNumeric(Trim(.E_29)) And 0 <= CDec(Trim(.E_29)) Then
+                If IsNumeric(Trim(.E_29)) AndAlso 0 <= CDec(Trim(.E_29)) Then
                 Else
                     datacheck_se_errors.err_no_071 = "1"
                     kj_errmsg_item_info_se.Item(71, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes("E29".PadRight(8, ControlChars.NullChar))
