@@ -933,7 +933,7 @@ Partial Module kj_DataChkCommon
 
             dblKkolSetaiCnt = 0
 
-            If IsNumeric(Trim(SeRec.E_26)) = True Or (dblKojinCnt >= 0 And IsNumeric(Trim(SeRec.E_26)) = False) Then
+            If IsNumeric(Trim(SeRec.E_26)) = True Or (dblKojinSnkKaisuCnt >= 0 And IsNumeric(Trim(SeRec.E_26)) = False) Then
                 If IsNumeric(Trim(SeRec.E_26)) = True Then
                     dblKkolSetaiCnt = CDec(Trim(SeRec.E_26))
                 End If
@@ -949,7 +949,7 @@ Partial Module kj_DataChkCommon
 
             dblKkolSetaiCnt = 0
 
-            If IsNumeric(Trim(SeRec.E_46)) = True Or (dblKojinCnt >= 0 And IsNumeric(Trim(SeRec.E_46)) = False) Then
+            If IsNumeric(Trim(SeRec.E_46)) = True Or (dblSetaiCnt >= 0 And IsNumeric(Trim(SeRec.E_46)) = False) Then
                 If IsNumeric(Trim(SeRec.E_46)) = True Then
                     dblKkolSetaiCnt = CDec(Trim(SeRec.E_46))
                 End If
@@ -1031,7 +1031,7 @@ Partial Module kj_DataChkCommon
 
             dblKkolSetaiCnt = 0
 
-            If IsNumeric(Trim(SeRec.C_26)) = True Or (dblKojinCnt >= 0 And IsNumeric(Trim(SeRec.C_26)) = False) Then
+            If IsNumeric(Trim(SeRec.C_26)) = True Or (dblKojinSnkKaisuCnt >= 0 And IsNumeric(Trim(SeRec.C_26)) = False) Then
                 If IsNumeric(Trim(SeRec.C_26)) = True Then
                     dblKkolSetaiCnt = CDec(Trim(SeRec.C_26))
                 End If
@@ -1047,7 +1047,7 @@ Partial Module kj_DataChkCommon
 
             dblKkolSetaiCnt = 0
 
-            If IsNumeric(Trim(SeRec.C_46)) = True Or (dblKojinCnt >= 0 And IsNumeric(Trim(SeRec.C_46)) = False) Then
+            If IsNumeric(Trim(SeRec.C_46)) = True Or (dblSetaiCnt >= 0 And IsNumeric(Trim(SeRec.C_46)) = False) Then
                 If IsNumeric(Trim(SeRec.C_46)) = True Then
                     dblKkolSetaiCnt = CDec(Trim(SeRec.C_46))
                 End If
