@@ -95,6 +95,9 @@ kj_KJLH_HokenInfoGet_Err:
                                        Err.Number, Err.Description)
         End If
 
+        If gch2.IsAllocated Then gch2.Free()
+        If gch.IsAllocated Then gch.Free()
+
         ' On any failure the table reads as empty to callers.
         o_udtTbl.hoken_num = 0
 
@@ -313,6 +316,9 @@ kj_KJLH_KnrTblGet_Err:
                                        Err.Number, Err.Description)
         End If
 
+        If gch.IsAllocated Then gch.Free()
+        If gch2.IsAllocated Then gch2.Free()
+
         kj_hokensya_kanri_tbl_rec.hoken_num = 0
 
         '   該当レコードなし
@@ -401,6 +407,8 @@ kj_KJLH_TenpusyoGet1_Err:
                                                                   "", _
                                        Err.Number, Err.Description)
         End If
+
+        If gch.IsAllocated Then gch.Free()
 
         '   該当レコードなし
         kj_KJLH_TenpusyoGet1 = False
@@ -569,6 +577,11 @@ kj_KJLH_CyosaDatSearch_Err:
                                        "調査票ﾃﾞｰﾀ取得", "調査票ﾃﾞｰﾀの条件により検索", _
                                        Err.Number, Err.Description)
         End If
+
+        If gch1.IsAllocated Then gch1.Free()
+        If gch2.IsAllocated Then gch2.Free()
+        If gch3.IsAllocated Then gch3.Free()
+        If gch4.IsAllocated Then gch4.Free()
 
         '   該当レコードなし
         kj_KJLH_CyosaDatSearch = False
