@@ -51,10 +51,11 @@ Partial Module kj_HFCommon_v08
 		kj_strMsgY = strMode & " " & strLogCode
 		kj_strMsgZ = ""
 		Call kj_SystemLog(gl_LOG_START)
+		kj_strMsgCd = "B0060"
 		kj_strMsgX = strCom & "出力処理"
 		kj_strMsgY = strMode & " " & strLogCode
 		kj_strMsgZ = ""
-		Call kj_SystemLog(lngLogMode)
+		Call kj_SystemLog(gl_LOG_NORMAL)
 		'<---
 
 		'ログﾌｧｲﾙ出力
@@ -349,10 +350,11 @@ ErrorHandle:
 				End If
 				objCell.Items = buf
 
+				objCell.AllowEditorVerticalAlign = True
 				If i_blnTypeVAlign = False Then
-					objCell.AllowEditorVerticalAlign = True
+					.ActiveSheet.Cells(.ActiveSheet.Models.Selection.AnchorRow, .ActiveSheet.Models.Selection.AnchorColumn, .ActiveSheet.Models.Selection.LeadRow, .ActiveSheet.Models.Selection.LeadColumn).VerticalAlignment = CellVerticalAlignment.Center
 				Else
-					objCell.AllowEditorVerticalAlign = True
+					.ActiveSheet.Cells(.ActiveSheet.Models.Selection.AnchorRow, .ActiveSheet.Models.Selection.AnchorColumn, .ActiveSheet.Models.Selection.LeadRow, .ActiveSheet.Models.Selection.LeadColumn).VerticalAlignment = CellVerticalAlignment.Bottom
 				End If
 
 				objCell.ListWidth = 0
@@ -609,6 +611,7 @@ ErrorHandle:
 					Call System.Windows.Forms.Application.DoEvents()
 				End If
 			Loop
+			Call kj_HFVariable_v08.CloseHandle(PI.hProcess)
 		End If
 		System.Windows.Forms.Application.DoEvents()
 

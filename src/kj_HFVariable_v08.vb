@@ -857,6 +857,10 @@ Module kj_HFVariable_v08
         Return kernel32.GetExitCodeProcess(hProcess, lpExitCode)
     End Function
 
+    Public Function CloseHandle(ByVal hObject As Integer) As Integer
+        Return kernel32.CloseHandle(hObject)
+    End Function
+
     Public Sub Sleep(ByVal dwMilliseconds As Integer)
         kernel32.Sleep(dwMilliseconds)
     End Sub

@@ -1,5 +1,5 @@
-' Stand-in for the kernel32 functions the program calls through kj_HFVariable_v08: OpenProcess and
-' GetExitCodeProcess (kj_StartExe waits for a program started with Shell), Sleep and GetVersionEx.
+' Stand-in for the kernel32 functions the program calls through kj_HFVariable_v08: OpenProcess,
+' GetExitCodeProcess and CloseHandle (kj_StartExe waits for a program started with Shell), Sleep and GetVersionEx.
 Public Module kernel32
     Public Const STILL_ACTIVE As Integer = &H103
     Private ReadOnly procs As New Dictionary(Of Integer, Process)
@@ -29,6 +29,11 @@ Public Module kernel32
         Catch
         End Try
         If lpExitCode <> STILL_ACTIVE Then procs.Remove(hProcess)
+        Return 1
+    End Function
+
+    Public Function CloseHandle(ByVal hObject As Integer) As Integer
+        procs.Remove(hObject)
         Return 1
     End Function
 
