@@ -421,10 +421,10 @@ ERR_OPEN:
         strFile = Dir(kj_strIniBinDir & "\*")
         Do While strFile <> ""
             If (GetAttr(kj_strIniBinDir & "\" & strFile) And FileAttribute.Normal) = 0 Then
-                ' A False return ends the function with False. No message or log is written here,
-                ' and the fields keep this step's values.
+                ' A False return goes to the handler, which shows the message and writes the log
+                ' with this step's values.
                 If gl_SLL.FileVersionInfo(2, kj_strIniLogDir & "\" & "OSVersion.log", kj_strIniBinDir & "\" & strFile, kj_lngDllRtn) = False Then
-                    Exit Function
+                    GoTo ERR_OPEN
                 End If
             End If
             strFile = Dir()
@@ -441,7 +441,7 @@ ERR_OPEN:
         Do While strFile <> ""
             If (GetAttr(kj_strIniTxtDbDir & "\" & strFile) And FileAttribute.Normal) = 0 Then
                 If gl_SLL.FileVersionInfo(2, kj_strIniLogDir & "\" & "OSVersion.log", kj_strIniTxtDbDir & "\" & strFile, kj_lngDllRtn) = False Then
-                    Exit Function
+                    GoTo ERR_OPEN
                 End If
             End If
             strFile = Dir()
@@ -458,7 +458,7 @@ ERR_OPEN:
         Do While strFile <> ""
             If (GetAttr(kj_strIniWRDir & "\" & strFile) And FileAttribute.Normal) = 0 Then
                 If gl_SLL.FileVersionInfo(2, kj_strIniLogDir & "\" & "OSVersion.log", kj_strIniWRDir & "\" & strFile, kj_lngDllRtn) = False Then
-                    Exit Function
+                    GoTo ERR_OPEN
                 End If
             End If
             strFile = Dir()
