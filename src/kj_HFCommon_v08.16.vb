@@ -46,11 +46,11 @@ Partial Module kj_HFCommon_v08
 
         '「和暦->西暦」変換
         For i As Integer = 0 To i_lngCalNum - 1
-            strChgYear = Trim(Left(gl_mas_calender_info.era(i).output_cd, InStr(gl_mas_calender_info.era(i).output_cd, Chr(0)) - 1)) '出力用元号 -> 内部使用元号キー
+            strChgYear = Trim(Left(i_udtCalTbl.era(i).output_cd, InStr(i_udtCalTbl.era(i).output_cd, Chr(0)) - 1)) '出力用元号 -> 内部使用元号キー
             If strWarekiYear = strChgYear Then
-                strWagengou = Trim(Left(gl_mas_calender_info.era(i).chg_year, InStr(gl_mas_calender_info.era(i).chg_year, Chr(0)) - 1)) '元号キー -> 西暦対応元号年
-                strSegun = Trim(Left(gl_mas_calender_info.era(i).start_date, InStr(gl_mas_calender_info.era(i).start_date, Chr(0)) - 1))
-                strSegunEnd = Trim(Left(gl_mas_calender_info.era(i).end_date, InStr(gl_mas_calender_info.era(i).end_date, Chr(0)) - 1))
+                strWagengou = Trim(Left(i_udtCalTbl.era(i).chg_year, InStr(i_udtCalTbl.era(i).chg_year, Chr(0)) - 1)) '元号キー -> 西暦対応元号年
+                strSegun = Trim(Left(i_udtCalTbl.era(i).start_date, InStr(i_udtCalTbl.era(i).start_date, Chr(0)) - 1))
+                strSegunEnd = Trim(Left(i_udtCalTbl.era(i).end_date, InStr(i_udtCalTbl.era(i).end_date, Chr(0)) - 1))
 
                 ' Era year plus the entry's chg_year, padded to four digits. For example, Val("5")
                 ' + Val("2018") gives "2023".
