@@ -127,7 +127,7 @@ Partial Module kj_HFCommon_v08
                                     io_objSSList(intSheet).ActiveSheet.Cells(y - 1, x - 1).BackColor = System.Drawing.ColorTranslator.FromOle(&H80FFFF)
                                 End If
                                 '今回処理する中で初めて色を変更した場合は、該当するSSのIdxと列、行をﾀｰｹﾞｯﾄとする
-                                If kj_lngTargetSs = 0 Then
+                                If kj_lngTargetRow = 0 Then
                                     kj_lngTargetSs = intSheet
                                     kj_lngTargetCol = x
                                     kj_lngTargetRow = y
@@ -533,6 +533,10 @@ kj_PrintErrLst:
             kj_strMsgZ = "RTN = " & CStr(o_lngRtnCd) & " REC_NO = " & kj_strRec_No
             kj_DispMsgBox()
         End If
+
+        'ﾒﾓﾘ解放
+        If hGCH.IsAllocated Then hGCH.Free()
+        If hGCH2.IsAllocated Then hGCH2.Free()
 
         kj_PrintErrLst = False
 
