@@ -325,6 +325,8 @@ ErrorHandler:
         'エラー内容表示
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "kj_SetSsObject", "ｵﾌﾞｼﾞｪｸﾄ設定", "ｺｰﾄﾞ情報を取得、ｵﾌﾞｼﾞｪｸﾄに出力", Err.Number, Err.Description)
 
+        io_objSS.ResumeLayout()
+
         ' The handler also sets the selection policy to Single, so a failed call leaves the same
         ' policy as a successful one.
         io_objSS.ActiveSheet.SelectionPolicy = Spread.Model.SelectionPolicy.Single
