@@ -14,6 +14,17 @@ Partial Module kj_HFCommon_v08
     '************************************************************************************************
 
 
+    ' Pinned handles for the buffers whose addresses are handed to native code. Each one is
+    ' kept until the next call replaces that buffer.
+    Private kj_ghEraKeep As GCHandle
+    Private kj_ghItemKeep As GCHandle
+    Private kj_ghCdKeep As GCHandle
+    Private kj_ghClsKeep As GCHandle
+    Private kj_ghCdtKeep As GCHandle
+    Private kj_ghCalenKeep As GCHandle
+    Private kj_ghSysMKeep As GCHandle
+    Private kj_ghErrMKeep As GCHandle
+
     ''' <summary>
     ''' KjMasterTblInfo構造体設定
     ''' </summary>
@@ -67,9 +78,11 @@ Partial Module kj_HFCommon_v08
 
         ''----- 元号データ ----->
         lngSize = 48
+        If kj_ghEraKeep.IsAllocated Then kj_ghEraKeep.Free()
         'ByText変換用
         kj_HFVariable_v08.kj_strEraBuf = New String(vbNullChar, lngSize)
         gh_log = GCHandle.Alloc(kj_HFVariable_v08.kj_strEraBuf, GCHandleType.Pinned)
+        kj_ghEraKeep = gh_log
         'ポインタ取得
         pnt_lng = gh_log.AddrOfPinnedObject()
         kj_HFVariable_v08.kj_lngEraPnt = pnt_lng
@@ -90,11 +103,13 @@ Partial Module kj_HFCommon_v08
         ''----- 元号データ -----<
 
         '----- 品名マスタ ----->
+        If kj_ghItemKeep.IsAllocated Then kj_ghItemKeep.Free()
         If kj_HFVariable_v08.gl_mas_item_tbl.Item_no > 0 Then
             'メモリ確保
-            lngSize = (kj_HFVariable_v08.gl_mas_item_tbl.Item_no - 1) * 328
+            lngSize = kj_HFVariable_v08.gl_mas_item_tbl.Item_no * 328
             kj_HFVariable_v08.kj_strItemBuf = New String(vbNullChar, lngSize)
             gh_item = GCHandle.Alloc(kj_HFVariable_v08.kj_strItemBuf, GCHandleType.Pinned)
+            kj_ghItemKeep = gh_item
             'ポインタ取得
             pnt_lng = gh_item.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngItemPnt = pnt_lng
@@ -105,7 +120,6 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_mas_item_tbl.Item(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(gl_SLCommon32.ClsVariable.TBL_ITEM_TBL)), IntPtr)
             Next lp_Index
-            gh_item.Free()
         Else
             ' With no items, a zero pointer is recorded. The master table still receives the raw
             ' Item_no count.
@@ -114,12 +128,14 @@ Partial Module kj_HFCommon_v08
         '----- 品名マスタ -----<
 
         ''----- コード名マスタ ----->
+        If kj_ghCdKeep.IsAllocated Then kj_ghCdKeep.Free()
         If kj_DataChkCommon.gl_mas_code_tbl.code_num > 0 Then
             'メモリ確保
-            lngSize = (kj_DataChkCommon.gl_mas_code_tbl.code_num - 1) * 264
+            lngSize = kj_DataChkCommon.gl_mas_code_tbl.code_num * 264
             kj_HFVariable_v08.kj_strCdBuf = New String(vbNullChar, lngSize)
             'ポインタ取得
-            pnt_lng = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdBuf, GCHandleType.Pinned).AddrOfPinnedObject
+            kj_ghCdKeep = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdBuf, GCHandleType.Pinned)
+            pnt_lng = kj_ghCdKeep.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngCdPnt = pnt_lng
             'コード数
             kj_HFVariable_v08.gl_mas_code_tbl_byte.code_num = kj_DataChkCommon.gl_mas_code_tbl.code_num
@@ -151,9 +167,10 @@ Partial Module kj_HFCommon_v08
         '----- コード名マスタ -----<
 
         '----- 収録分類マスタ ----->
+        If kj_ghClsKeep.IsAllocated Then kj_ghClsKeep.Free()
         If kj_HFVariable_v08.gl_mas_class_tbl.cls_num > 0 Then
             'メモリ確保
-            lngSize = (kj_HFVariable_v08.gl_mas_class_tbl.cls_num - 1) * 288
+            lngSize = kj_HFVariable_v08.gl_mas_class_tbl.cls_num * 288
             kj_HFVariable_v08.kj_strClsBuf = New String(vbNullChar, lngSize)
             gh_cls = GCHandle.Alloc(kj_HFVariable_v08.kj_strClsBuf, GCHandleType.Pinned)
             'ポインタ取得
@@ -166,16 +183,17 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_mas_class_tbl.Cls(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(gl_SLCommon32.ClsVariable.TBL_CLASS_INFO)), IntPtr)
             Next lp_Index
-            gh_cls.Free()
+            kj_ghClsKeep = gh_cls
         Else
             kj_HFVariable_v08.kj_lngClsPnt = 0
         End If
         '----- 収録分類マスタ -----<
 
         '----- 個人コード範囲マスタ ----->
+        If kj_ghCdtKeep.IsAllocated Then kj_ghCdtKeep.Free()
         If kj_HFVariable_v08.gl_mas_cd_range_tbl.code_num > 0 Then
             'メモリ確保
-            lngSize = (kj_HFVariable_v08.gl_mas_cd_range_tbl.code_num - 1) * 384
+            lngSize = kj_HFVariable_v08.gl_mas_cd_range_tbl.code_num * 384
             kj_HFVariable_v08.kj_strCdtBuf = New String(vbNullChar, lngSize)
             gh_cdt = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdtBuf, GCHandleType.Pinned)
             'ポインタ取得
@@ -188,16 +206,17 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_mas_cd_range_tbl.Code(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(gl_SLCommon32.ClsVariable.TBL_CODE_RANGE)), IntPtr)
             Next lp_Index
-            gh_cdt.Free()
+            kj_ghCdtKeep = gh_cdt
         Else
             kj_HFVariable_v08.kj_lngCdtPnt = 0
         End If
         '----- 個人コード範囲マスタ -----<
 
         ''----- 暦情報 ----->
+        If kj_ghCalenKeep.IsAllocated Then kj_ghCalenKeep.Free()
         If kj_DataChkCommon.gl_mas_calender_info.era_num > 0 Then
             'メモリ確保
-            lngSize = (kj_DataChkCommon.gl_mas_calender_info.era_num - 1) * 56
+            lngSize = kj_DataChkCommon.gl_mas_calender_info.era_num * 56
             kj_HFVariable_v08.kj_strCalenBuf = New String(vbNullChar, lngSize)
             gh_calen = GCHandle.Alloc(kj_HFVariable_v08.kj_strCalenBuf, GCHandleType.Pinned)
             'ポインタ取得
@@ -225,7 +244,7 @@ Partial Module kj_HFCommon_v08
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.TBL_CLS_ERA_byte)), IntPtr)
             Next lp_Index
 
-            gh_calen.Free()
+            kj_ghCalenKeep = gh_calen
 
         Else
             kj_HFVariable_v08.kj_lngCalenPnt = 0
@@ -233,9 +252,10 @@ Partial Module kj_HFCommon_v08
         ''----- 暦情報 -----<
 
         ''----- システムメッセージマスタ ----->
+        If kj_ghSysMKeep.IsAllocated Then kj_ghSysMKeep.Free()
         If gl_sysmsg_info_tbl.msg_num > 0 Then
             'メモリ確保
-            lngSize = (gl_sysmsg_info_tbl.msg_num - 1) * 400
+            lngSize = gl_sysmsg_info_tbl.msg_num * 400
             kj_HFVariable_v08.kj_strSysMBuf = New String(vbNullChar, lngSize)
             gh_sysm = GCHandle.Alloc(kj_HFVariable_v08.kj_strSysMBuf, GCHandleType.Pinned)
             'ポインタ取得
@@ -257,13 +277,14 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_sysmsg_info_tbl_byte.Msg(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.TBL_SYSTEM_MSG_byte)), IntPtr)
             Next lp_Index
-            gh_sysm.Free()
+            kj_ghSysMKeep = gh_sysm
         Else
             kj_HFVariable_v08.kj_lngSysMPnt = 0
         End If
         ''----- システムメッセージマスタ -----<
 
         ''----- ｱﾗｲﾒｯｾｰｼﾞ項目情報(返戻区分不正) ----->
+        If kj_ghErrMKeep.IsAllocated Then kj_ghErrMKeep.Free()
         Select Case kj_HFVariable_v08.kj_strCyousa_Cd
             Case "1"
                 If kj_HFVariable_v08.kj_errmsg_info_hs.Err_num > 0 Then
@@ -278,7 +299,7 @@ Partial Module kj_HFCommon_v08
                         Next lp_Index
                     End If
                     'メモリ確保
-                    lngSize = (kj_HFVariable_v08.kj_errmsg_info_hs.Err_num - 1) * 1004
+                    lngSize = kj_HFVariable_v08.kj_errmsg_info_hs.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
@@ -300,7 +321,7 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    gh_errm.Free()
+                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
@@ -315,7 +336,7 @@ Partial Module kj_HFCommon_v08
                         Next lp_Index
                     End If
                     'メモリ確保
-                    lngSize = (kj_HFVariable_v08.kj_errmsg_info_ki.Err_num - 1) * 1004
+                    lngSize = kj_HFVariable_v08.kj_errmsg_info_ki.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
@@ -330,7 +351,7 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    gh_errm.Free()
+                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
@@ -344,7 +365,7 @@ Partial Module kj_HFCommon_v08
                         Next lp_Index
                     End If
                     'メモリ確保
-                    lngSize = (kj_HFVariable_v08.kj_errmsg_info_se.Err_num - 1) * 1004
+                    lngSize = kj_HFVariable_v08.kj_errmsg_info_se.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
                     'ポインタ取得
@@ -359,7 +380,7 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    gh_errm.Free()
+                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
@@ -403,8 +424,6 @@ Partial Module kj_HFCommon_v08
 
         End With
         ''----- マスターテーブル -----<
-
-        gh_log.Free()
 
         Return True
 ' The log path is built as the log directory, a backslash, then the log file name. The function
