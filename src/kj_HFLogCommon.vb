@@ -713,7 +713,7 @@ ERR_RTN:
         'ログファイルが無かったら新規作成
         If obj_FSO.FileExists(i_strLogFileName) = False Then
             ' GetFile raises on a missing file, so the file must exist before it is opened.
-            obj_FSO.CreateTextFile(i_strLogFileName)
+            obj_FSO.CreateTextFile(i_strLogFileName).Close()
         End If
 
         '追記モードでオープン
