@@ -54,6 +54,8 @@ Partial Module kj_PRCommon
 
             '印字
             e.Graphics.DrawString(Title.Value, Font, Brushes.Black, Pos.X, Pos.Y, StrFmt)
+            Font.Dispose()
+            StrFmt.Dispose()
         Next Title
 
         'ボディー項目の印字
@@ -79,6 +81,8 @@ Partial Module kj_PRCommon
 
             '印字項目
             e.Graphics.DrawString(Body.Value, Font, Brushes.Black, Pos.X, Pos.Y, StrFmt)
+            Font.Dispose()
+            StrFmt.Dispose()
 
             'ボディー項目の罫線設定(上)
             Dim x1 As Single = 0
@@ -98,6 +102,7 @@ Partial Module kj_PRCommon
             Line = New System.Drawing.Pen(System.Drawing.Color.Black, CSng(Body.LineThickness("Top")))
             Line.DashStyle = Body.LineStyle_Top
             e.Graphics.DrawLine(Line, x1, y1, x2, y2)
+            Line.Dispose()
 
             'ボディー項目の罫線設定(左)
             x1 = CSng(PageInfo("MarginLeft")) + Body.StartPoint_Hor + Body.Width * CSng(Body.LineExpVal_Left("XStart"))
@@ -108,6 +113,7 @@ Partial Module kj_PRCommon
             Line = New System.Drawing.Pen(System.Drawing.Color.Black, CSng(Body.LineThickness("Left")))
             Line.DashStyle = Body.LineStyle_Left
             e.Graphics.DrawLine(Line, x1, y1, x2, y2)
+            Line.Dispose()
 
             'ボディー項目の罫線設定(右)
             x1 = CSng(PageInfo("MarginLeft")) + Body.StartPoint_Hor + Body.Width * CSng(Body.LineExpVal_Right("XStart"))
@@ -118,6 +124,7 @@ Partial Module kj_PRCommon
             Line = New System.Drawing.Pen(System.Drawing.Color.Black, CSng(Body.LineThickness("Right")))
             Line.DashStyle = Body.LineStyle_Right
             e.Graphics.DrawLine(Line, x1, y1, x2, y2)
+            Line.Dispose()
 
             'ボディー項目の罫線設定(下)
             x1 = CSng(PageInfo("MarginLeft")) + Body.StartPoint_Hor + Body.Width * CSng(Body.LineExpVal_Bottom("XStart"))
@@ -128,6 +135,7 @@ Partial Module kj_PRCommon
             Line = New System.Drawing.Pen(System.Drawing.Color.Black, CSng(Body.LineThickness("Bottom")))
             Line.DashStyle = Body.LineStyle_Bottom
             e.Graphics.DrawLine(Line, x1, y1, x2, y2)
+            Line.Dispose()
 
         Next
 
