@@ -96,6 +96,7 @@ Partial Module kj_PRCommon
             ' LF stays joined to the next record.
             arrStrData_In = Split(objCsvFile.ReadToEnd(), vbCrLf)
         Catch ex As Exception
+            If Not objCsvFile Is Nothing Then objCsvFile.Close()
             GoTo ErrExitKj_PrintMain
         End Try
         If Not objCsvFile Is Nothing Then
