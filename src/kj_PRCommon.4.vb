@@ -57,11 +57,11 @@ Partial Module kj_PRCommon
         '一時改修
         If kj_HFVariable_v08.kj_strIniValNendoS = "2019" Then
             ' When kj_strIniValNendoS is "2019", the year is fixed at 30 instead of being derived
-            ' from wNENDO. Both branches set the same era name.
+            ' from wNENDO. The other branch takes the era name from wNengoYY.
             wGengou = "平成"
             wYear = "30"
         Else
-            wGengou = "平成"
+            wGengou = wNengoYY
             ' This is the year before wNENDO, as two digits. Example: wNENDO "12" gives "11", and
             ' "5" gives "04". A wNENDO that is not a number makes CInt fail, and the page ends in
             ' the error label.
