@@ -499,6 +499,8 @@ ErrorHandle:
             sr.Close()
         End If
 
+        If strLine Is Nothing Then Exit Function
+
         ' Offsets are Shift-JIS byte positions, so the record must be at least 298 bytes:
         ' thirty-seven 8-byte fields and then FUKEN at 288 with a length of 10.
         strbuf = enc.GetBytes(strLine.ToString)
