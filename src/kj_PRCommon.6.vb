@@ -485,6 +485,7 @@ PrintTenpu_KEN_SE_Exit:
         ' Offsets below count Shift-JIS bytes, not characters, so a double-byte character takes
         ' two positions. A record is 60 bytes (1+8+8+10+3+30), and a shorter line makes GetString
         ' throw before anything is printed.
+        Try
         baWk = objEncode.GetBytes(W_StrLine)
 
         udtGetData.GUNBETU = objEncode.GetString(baWk, 0, 1)                                    '群別
@@ -497,6 +498,9 @@ PrintTenpu_KEN_SE_Exit:
         udtGetData.FUKEN = objEncode.GetString(baWk, 17, 10)                                    '府県
         udtGetData.HOKENSYA_NO = objEncode.GetString(baWk, 27, 3)                               '保険者番号
         udtGetData.HOKENSYA_NAME = objEncode.GetString(baWk, 30, 30)                            '保険者名
+        Catch ex As Exception
+            GoTo PrintTenpu_SE_Exit
+        End Try
 
         ' Kept in module state because kj_PrintTenpu_SE_Create reads the record from here, not
         ' from a parameter.
