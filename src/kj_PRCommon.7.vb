@@ -197,8 +197,9 @@ Err_Renamed:
         For i As Integer = 0 To _itemList.Length - 1 - 1
             Dim _byteArr() As Byte
             ' Offsets count Shift-JIS bytes, not characters, because a full-width character takes
-            ' two bytes. A line shorter than 75 bytes makes GetString throw, and that exception is
-            ' not caught in this function.
+            ' two bytes. A line shorter than 75 bytes makes GetString throw, and that ends the run
+            ' with the current status.
+            Try
             _byteArr = _ShiftJis.GetBytes(_itemList(i).ToString)
 
             _temp_entry_ki.A02 = _ShiftJis.GetString(_byteArr, 0, 10)
@@ -213,6 +214,9 @@ Err_Renamed:
             _temp_entry_ki.HOKEN_NO = _ShiftJis.GetString(_byteArr, 42, 3)
             _temp_entry_ki.HOKEN_NAME = _ShiftJis.GetString(_byteArr, 45, 30)
             _GetData_Entry_Ki.Add(_temp_entry_ki)
+            Catch ex As Exception
+                GoTo Err_Renamed
+            End Try
         Next
 
         g_GetData_Entry_Ki = _GetData_Entry_Ki
@@ -470,6 +474,8 @@ Err_Renamed:
                         e.Graphics.DrawString(value, _Font, Drawing.Brushes.Black, _Rect)
                     End If
             End Select
+            _Format.Dispose()
+            _Font.Dispose()
 
         ElseIf defini.DrawwingFormat = "Circle" Then
             _CirclePoint.X = CSng(_PageInfo("MarginLeft")) + defini.StartPoint_Hor
