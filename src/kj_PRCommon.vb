@@ -134,8 +134,9 @@ Partial Module kj_PRCommon
         Dim filePathSp() As String = filePath.Split("\"c)
 
         ' Only the first backslash-separated segment is checked as a directory, for example "C:"
-        ' in "C:\forms\a.xml", before the file itself is checked.
-        If System.IO.Directory.Exists(filePathSp(0)) = False Then
+        ' in "C:\forms\a.xml", before the file itself is checked. A bare file name or a path whose
+        ' first segment is empty skips this directory check.
+        If filePathSp.Length > 1 AndAlso filePathSp(0) <> "" AndAlso System.IO.Directory.Exists(filePathSp(0)) = False Then
             Return False
         End If
 
