@@ -205,6 +205,7 @@ Partial Friend Class frmAppendKmIdSe
         Else
             GoTo cmdPrint_Click_Exit
         End If
+        lngFileNo = 0
 
         '出力されたリストファイルの存在チェック
         If Not kj_ChkLstFile("添付書（国民健康保険実態調査）リスト", kj_strIniOutDatDir & "\" & kj_strIniLstTenpuKenHf) Then
@@ -238,6 +239,7 @@ cmdPrint_Click_Err:
                              kj_strIniLogDir & "\" & kj_strIniSysLog, _
                              "frmAppendKmIdSe.cmdPrint_Click", "添付書（国民健康保険実態調査）リスト", _
                              "cmdPrint_Click", Err.Number, Err.Description)
+        If lngFileNo <> 0 Then FileClose(lngFileNo)
 
         '印刷中フラグ解除
         blnPrint = False
