@@ -61,7 +61,7 @@ Partial Friend Class frmKumiHyo
                 '国保データキーの更新(得)
                 If kj_KJLH_CyosaDataRenewal(kj_strCyousa_Cd, kj_lngDllRtn) = False Then
                     ' A failed update is reported only when a return code is set. Either way the
-                    ' form then closes.
+                    ' form then stays open.
                     If kj_lngDllRtn <> 0 Then
                         kj_strMsgCd = "B0010"
                         kj_strMsgX = "登録"
@@ -69,6 +69,7 @@ Partial Friend Class frmKumiHyo
                         kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn)
                         kj_DispMsgBox()
                     End If
+                    Exit Sub
                 Else
                     '訪問結果・異動入力の遷移前データ再読み込み判断のために納品データファイル削除  2011/01/20
                     If kj_strTargetNohinDate <> "―" Then
