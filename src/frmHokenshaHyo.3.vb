@@ -200,6 +200,7 @@ ExitDispErrList:
 
 ErrorHandler:
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmHokenshaHyo.DispErrList", SUBTITLE, "DispErrList", Err.Number, Err.Description)
+        Call ssErrLst.ResumeLayout()
 
     End Function
 

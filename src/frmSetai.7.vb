@@ -561,6 +561,7 @@ DspErr:
         ' After logging, the function returns False, because DispErrList was set to False at entry
         ' and the handler does not change it.
         Call gl_Com.VbErrorVB6(kj_strIniPgName, kj_strIniLogDir & "\" & kj_strIniSysLog, "frmSetai.DispErrList", "エラーリスト表示", "DispErrList", Err.Number, Err.Description)
+        ssErrLst.ResumeLayout()
 
     End Function
 
