@@ -549,6 +549,7 @@ EventExitSub:
 			If kj_lngMaxSeq = 99 Then
 				
 				kj_lngMaxSeq = 0
+				kj_lngNowIdx = 0
 				
 				' Outside kj_lngSagyouKbn 1, the first check also takes the current values as the
 				' initial snapshot.
