@@ -317,6 +317,7 @@ ErrorHandler:
 				kj_strMsgZ = strErrMsgFile
 				Call kj_DispMsgBox()
 				ss1.ResumeLayout()
+				e.Cancel = True
 				Exit Sub
 			Else
 				strErrMsg = kj_ReplaceMessage(strErrMsg)
