@@ -49,25 +49,25 @@ Partial Module kj_DataChkCommon
         End Select
 
         If i_strGengo = "1" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = 45) Then
-            If IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 7) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 7) Then
             Else
                 Exit Function
             End If
 
         ElseIf i_strGengo = "3" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = 1) Then
-            If IsNumeric(Trim(i_strMM)) And (CShort(Trim(i_strMM)) = 12) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (CShort(Trim(i_strMM)) = 12) Then
             Else
                 Exit Function
             End If
 
         ElseIf i_strGengo = "3" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = 64) Then
-            If IsNumeric(Trim(i_strMM)) And (CShort(Trim(i_strMM)) = 1) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (CShort(Trim(i_strMM)) = 1) Then
             Else
                 Exit Function
             End If
 
         ElseIf i_strGengo = "4" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW)) And (i_strGengo = kj_strIniValNengo) Then
-            If IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 9) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 9) Then
                 ' For example, with kj_strIniValNendoW = 31 the month range narrows from 1..9 to
                 ' 1..4.
                 If CShort(kj_strIniValNendoW) = 31 Then
@@ -81,13 +81,13 @@ Partial Module kj_DataChkCommon
             End If
 
         ElseIf i_strGengo = "4" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = 31) Then
-            If IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 4) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 4) Then
             Else
                 Exit Function
             End If
 
         ElseIf i_strGengo = "5" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = 1) Then
-            If IsNumeric(Trim(i_strMM)) And (5 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 12) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (5 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 12) Then
                 If CShort(kj_strIniValNendoW) = 1 Then
                     If CShort(Trim(i_strMM)) <= 9 Then
                     Else
@@ -99,7 +99,7 @@ Partial Module kj_DataChkCommon
             End If
 
         ElseIf i_strGengo = "5" And IsNumeric(Trim(i_strYY)) And (CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW)) Then
-            If IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 9) Then
+            If IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 9) Then
             Else
                 Exit Function
             End If
