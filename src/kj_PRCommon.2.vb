@@ -461,8 +461,7 @@ kj_PrintCyosahyo_HS_Err:
             strNendoWrVal = "30"
             '20131004
         Else
-            ' 年号設定(全て平成）
-            strNengo = "平成"
+            strNengo = strNendo
             ' The income year printed is the year before the survey year. For example,
             ' strNendoValue "29" gives "28". A non-numeric value makes CInt throw, which ends the
             ' page through the error label.
