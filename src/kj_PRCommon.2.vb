@@ -233,6 +233,7 @@ XmlDefineFormatCreate_Err:
 
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             ' Any read error, including a missing file, ends with status -2 in the log.
             GoTo kj_PrintCyosahyo_HS_Err   'データファイルの該当IDが見つからない場合はエラー終了
         End Try

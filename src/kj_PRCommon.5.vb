@@ -64,6 +64,7 @@ Partial Module kj_PRCommon
             '全てのデータ読込
             rowbuf = Split(sr.ReadToEnd, vbCrLf)
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             ' A failed read returns False with status -2.
             Exit Function
         End Try
@@ -492,6 +493,7 @@ ErrorHandle:
 
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             Exit Function
         End Try
         'データファイルクローズ

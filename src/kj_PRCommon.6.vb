@@ -470,6 +470,7 @@ PrintTenpu_KEN_SE_Exit:
                 W_StrLine = objFileReader.ReadLine
             Loop
         Catch ex As Exception
+            If objFileReader IsNot Nothing Then objFileReader.Close()
             GoTo PrintTenpu_SE_Exit
         End Try
 
@@ -734,6 +735,7 @@ PrintTenpu_SE_Exit:
                 W_StrLine = objFileReader.ReadLine
             Loop
         Catch ex As Exception
+            If objFileReader IsNot Nothing Then objFileReader.Close()
             GoTo PrintTenpu_KI_Exit
         End Try
 
@@ -987,6 +989,7 @@ PrintTenpu_KI_Exit:
             W_StrLine = Split(objFileReader.ReadToEnd(), vbCrLf)
 
         Catch ex As Exception
+            If objFileReader IsNot Nothing Then objFileReader.Close()
             GoTo PrintEntryList_SE_Exit
         End Try
 

@@ -184,6 +184,7 @@ Err_Renamed:
             ' separator, which is the empty string a trailing CRLF leaves.
             _itemList = Split(_CsvFile.ReadToEnd, vbCrLf)
         Catch ex As Exception
+            If _CsvFile IsNot Nothing Then _CsvFile.Close()
             GoTo Err_Renamed
         End Try
         If _CsvFile IsNot Nothing Then
