@@ -748,6 +748,7 @@ PrintTenpu_SE_Exit:
         '   データ取得
         '------------------------------------
         udtGetData = New kj_PRVariable_v08.print_format_tenpu_ki
+        Try
         baWk = objEncode.GetBytes(W_StrLine)
 
         ' Same 60-byte layout and parsing as the household file.
@@ -757,6 +758,9 @@ PrintTenpu_SE_Exit:
         udtGetData.FUKEN = objEncode.GetString(baWk, 17, 10)                                    '府県
         udtGetData.HOKENSYA_NO = objEncode.GetString(baWk, 27, 3)                               '保険者番号
         udtGetData.HOKENSYA_NAME = objEncode.GetString(baWk, 30, 30)                            '保険者名
+        Catch ex As Exception
+            GoTo PrintTenpu_KI_Exit
+        End Try
 
         ' Kept in module state for kj_PrintTenpu_KI_Create, which draws from it.
         g_GetData_Tenpu_Ki = udtGetData
@@ -1004,6 +1008,7 @@ PrintTenpu_KI_Exit:
         For i = 0 To W_StrLine.Length - 2
             ' Each record is 76 Shift-JIS bytes (10+6+1+14+2+10+3+30), with offsets counted in
             ' bytes.
+            Try
             baWk = objEncode.GetBytes(W_StrLine(i).ToString)
 
             ' Text fields are taken as they stand, padding included. None are trimmed.
@@ -1017,6 +1022,9 @@ PrintTenpu_KI_Exit:
             udtGetData.HOKEN_NAME = objEncode.GetString(baWk, 46, 30) 'COL:HOKEN_NAME 保険者名
 
             blGetData.Add(udtGetData)
+            Catch ex As Exception
+                GoTo PrintEntryList_SE_Exit
+            End Try
         Next
 
         ' The record count sets g_TotalPage below.
