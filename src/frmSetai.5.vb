@@ -161,8 +161,7 @@ Partial Friend Class frmSetai
                     ' kj_strIniValNendoW of 5 gives "05".
                     wStr2 = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(vWork, "00") & "30"
 
-                    ' On failure "?" goes to column 8. The Else branch writes "0" instead, so the
-                    ' two modes leave different markers.
+                    ' On failure "?" goes to column 8, as in the Else branch.
                     If kj_HFCommon_v08.kj_GetAge(wStr, wStr2, strNen) = False Then
                         strNen = "?"
                     End If
@@ -296,10 +295,10 @@ Partial Friend Class frmSetai
                                 wStr = Microsoft.VisualBasic.Left(vSaData, 1) & kj_HFCommon_v08.kj_GetNoKanma(vTukiData, 2) & kj_HFCommon_v08.kj_GetNoKanma(vNTukiData, 2) & "01"
                                 wStr2 = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(vWorkX, "00") & "30"
 
-                                ' On failure this branch writes "0" to column 8, while the
-                                ' kj_lngSagyouKbn = 1 branch writes "?" for the same inputs.
+                                ' On failure this branch writes "?" to column 8, as the
+                                ' kj_lngSagyouKbn = 1 branch does.
                                 If kj_HFCommon_v08.kj_GetAge(wStr, wStr2, strNen) = False Then
-                                    strNen = "0"
+                                    strNen = "?"
                                 End If
                                 ssSetai_5.ActiveSheet.SetText(e.Row, 8, strNen)
                             End If
