@@ -135,6 +135,9 @@ Public Class PrintTests
             Assert.All({"年齢階級別被保険者等数", "一般被保険者数", "退職被保険者等数", "（別掲）後期高齢被保険者で", "所得（旧ただし書き方式による課税標準額）の状況", "退職被保険者等分", "（再掲）介護保険"}, Sub(v) Assert.Contains(v, pages(0)))
             Assert.Matches("０歳 ～\s+４歳 +1,021 +1,021", pages(0))
         End If
+        ' The income year before 令和 08 is 令和 07, on both forms that print it.
+        If type = 1 Then Assert.Matches("令 +和 +07 +年", pages(0))
+        If type = 2 Then Assert.Matches("課税所得の状況（ *令和 +07 *年", pages(0))
         Assert.Contains("印刷枚数 : 1枚", PrintLog())
         f.Close()
     End Sub
