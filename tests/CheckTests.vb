@@ -105,6 +105,11 @@ Public Class CheckTests
                      f.ssHokensha_1.ActiveSheet.GetText(15, 1), f.ssHokensha_1.ActiveSheet.GetText(15, 2), f.ssHokensha_2.ActiveSheet.GetText(0, 2)})
         f.cmdChk.PerformClick() : Pump()
         Assert.Empty(Listed(f.ssErrLst))
+        ' After history 99 the next check starts the history again at 0, with no error
+        Dim shown = Dialogs.Shown.Count
+        For i = 1 To 98 : f.cmdChk.PerformClick() : Next
+        Assert.Equal("0", f.lblHistory.Text)
+        Assert.Equal(shown, Dialogs.Shown.Count)
     End Sub
 
     <Fact>
@@ -148,6 +153,15 @@ Public Class CheckTests
         f.cmdChk.PerformClick() : Pump()
         Assert.Empty(Listed(f.ssErrLst))
         Assert.Equal({"0", "正常", Color.White}, {f.lblErrCnt(0).Text, f.lblErrKbn.Text, Back(f.ssSetai_1, 0, 3)})
+
+        ' A08 2 with E43 empty: E46 is compared with E44 alone (not with B43+B44 too); the spouse's year left empty is
+        ' S133, not a system error that ends the check
+        Fill(f.ssSetai_1, 0, "5=2 2割軽減")
+        Fill(f.ssSetai_3, 0, "0=10000;2=;3=15000;5=3000;8=22000")
+        Fill(f.ssSetai_5, 1, "6=")
+        f.cmdChk.PerformClick() : Pump()
+        Assert.Contains("!S133-1 D05-1 生年月が正しくありません", Listed(f.ssErrLst))
+        Assert.DoesNotContain("S244 B46・E46・C46が(43＋44)×A08の割合と合いません（差100以上）", Listed(f.ssErrLst))
     End Sub
 
     <Fact>
