@@ -72,6 +72,8 @@ Public Class CheckTests
                       "!H043 H06 はH07以上で入力してください", "H047 H06÷K16が200未満です"}, Listed(f.ssErrLst))
         Assert.Equal({"4", "8", "エラー"}, {f.lblErrCnt(0).Text, f.lblErrCnt(1).Text, f.lblErrKbn.Text})
         Assert.Equal({Red, Twice, Twice, Red, Color.White}, {Back(f.ssHokensha_0, 0, 2), Back(f.ssHokensha_1, 16, 0), Back(f.ssHokensha_2, 0, 2), Back(f.ssHokensha_2, 0, 3), Back(f.ssHokensha_1, 0, 1)})
+        ClickCell(f.ssErrLst, 1, 2) : Pump()
+        Assert.Equal({True, 0, 2}, {f.ssHokensha_0.ContainsFocus, f.ssHokensha_0.ActiveSheet.ActiveRowIndex, f.ssHokensha_0.ActiveSheet.ActiveColumnIndex})
         ClickCell(f.ssErrLst, 2, 2) : Pump()
         Assert.Equal({"H06 はH07以上で入力してください", ReadCP932("ERR_MSG\H043.txt"), "2"}, {f.lblErrMsg1.Text, f.lblErrMsg2.Text, f.lblErrCnt(1).Text})
         Assert.Equal({Red, Color.White}, {Back(f.ssHokensha_2, 0, 3), Back(f.ssHokensha_0, 0, 2)})
