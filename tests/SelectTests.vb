@@ -143,15 +143,19 @@ Public Class SelectTests
     <Fact>
     Public Sub BulkDeleteRemovesMismatchedForms()
         TwoMismatchedOfThree()
-        Dim listed = 0
+        Dim listed = 0, noData As List(Of String) = Nothing
         Dialogs.Drive(Of frmSelect)(Sub(f)
                                         Dialogs.Answer(DialogResult.Yes)
                                         f.cmdDel.PerformClick()                          ' 不一致分一括削除
                                         listed = f.ssList.ActiveSheet.NonEmptyRowCount
+                                        Dim shown = Dialogs.Shown.Count
+                                        f.cmbErrKbn.SelectedIndex = 1                    ' 正常: none left, and the user is told
+                                        noData = Dialogs.Shown.Skip(shown).ToList()
                                         f.cmdCancel.PerformClick()
                                     End Sub)
         Run(1, 2)
         Assert.Equal(1, listed)
+        Assert.StartsWith("データが存在しません。", Assert.Single(noData))
         Assert.Equal({"1", "1", " "}, {0, 1, 2}.Select(Function(i) SavedRecord("SE", i).Substring(35, 1)))
         Assert.Equal(1, Run(1, -1).Count)
     End Sub
