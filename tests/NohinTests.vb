@@ -96,6 +96,11 @@ Public Class NohinTests
         Assert.True(f.lblWarning.Visible)
         Assert.Equal("※青文字 = 都道府県又は保険者又は群別が基本情報と一致していません", f.lblWarning.Text)
         Assert.False(f.cmdNohin.Enabled)
+        ' A file that is no survey file is refused; the listed file's warning stays.
+        File.WriteAllText(Path.Combine(Root, "IN_DATA", "NOTE.txt"), "x")
+        Survey.PickNext(Path.Combine(Root, "IN_DATA", "NOTE.txt"))
+        f.cmdInsert.PerformClick() : Pump()
+        Assert.True(f.lblWarning.Visible)
         ClickCell(f.ssFile, 1, 0) : Pump()
         f.cmdDel.PerformClick() : Pump()
         Assert.True(f.cmdNohin.Enabled)
