@@ -61,7 +61,7 @@ Partial Friend Class frmKumiHyo
                 '国保データキーの更新(得)
                 If kj_KJLH_CyosaDataRenewal(kj_strCyousa_Cd, kj_lngDllRtn) = False Then
                     ' A failed update is reported only when a return code is set. Either way the
-                    ' form then closes.
+                    ' form then stays open.
                     If kj_lngDllRtn <> 0 Then
                         kj_strMsgCd = "B0010"
                         kj_strMsgX = "登録"
@@ -69,6 +69,7 @@ Partial Friend Class frmKumiHyo
                         kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn)
                         kj_DispMsgBox()
                     End If
+                    Exit Sub
                 Else
                     '訪問結果・異動入力の遷移前データ再読み込み判断のために納品データファイル削除  2011/01/20
                     If kj_strTargetNohinDate <> "―" Then
@@ -120,6 +121,7 @@ Partial Friend Class frmKumiHyo
         '最大を超えたら先頭に戻る
         If kj_lngMaxSeq = 99 Then
             kj_lngMaxSeq = 0
+            kj_lngNowIdx = 0
             ' Outside work mode 1, the state at the restart also becomes the new initial snapshot.
             If kj_lngSagyouKbn <> 1 Then
                 kj_header_ini_rec = kj_header_rec
@@ -492,6 +494,7 @@ cmdHistory_Click_exit:
         Marshal.StructureToPtr(kj_ki_private_rec2(lngIdx), pnt, False)
         pnt = pnt + Marshal.SizeOf(kj_ki_private_rec2(lngIdx))
       Next lngIdx
+      kj_header_pnt.Free()
 
       ' The UTF-16 bytes of the buffer are taken raw and read back as UTF-8 text, then cut to 287
       ' characters. The conversion comes before the cut, so the cut counts decoded characters, not

@@ -477,6 +477,7 @@ EventExitSub:
                     kj_strMsgY = "KJLH_CyosaDataRenewal"
                     kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn)
                     kj_DispMsgBox()
+                    Exit Sub
 
                 End If
 
@@ -497,7 +498,7 @@ EventExitSub:
 
 EventExitSub:
 
-        ' blnCancel is set on every path that closes the form here, including a failed save.
+        ' blnCancel is set on every path that closes the form here.
         blnCancel = True
 
         Me.Close()
@@ -548,6 +549,7 @@ EventExitSub:
 			If kj_lngMaxSeq = 99 Then
 				
 				kj_lngMaxSeq = 0
+				kj_lngNowIdx = 0
 				
 				' Outside kj_lngSagyouKbn 1, the first check also takes the current values as the
 				' initial snapshot.

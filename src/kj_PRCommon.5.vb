@@ -64,6 +64,7 @@ Partial Module kj_PRCommon
             '全てのデータ読込
             rowbuf = Split(sr.ReadToEnd, vbCrLf)
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             ' A failed read returns False with status -2.
             Exit Function
         End Try
@@ -492,12 +493,15 @@ ErrorHandle:
 
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             Exit Function
         End Try
         'データファイルクローズ
         If sr IsNot Nothing Then
             sr.Close()
         End If
+
+        If strLine Is Nothing Then Exit Function
 
         ' Offsets are Shift-JIS byte positions, so the record must be at least 298 bytes:
         ' thirty-seven 8-byte fields and then FUKEN at 288 with a length of 10.
