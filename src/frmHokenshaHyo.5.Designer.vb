@@ -507,7 +507,7 @@ Partial Friend Class frmHokenshaHyo
         Me.lblItem.Name = "lblItem"
         Me.lblItem.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lblItem.Size = New System.Drawing.Size(193, 15)
-        Me.lblItem.TabIndex = ERR_LIST_ROW_CNT
+        Me.lblItem.TabIndex = 22
         Me.lblItem.Text = "平成20年度　北海道　札幌市"
         '
         'lblHistory
