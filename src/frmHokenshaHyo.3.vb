@@ -164,7 +164,7 @@ Partial Friend Class frmHokenshaHyo
                 lblErrKbn.BackColor = System.Drawing.Color.Red
                 ' H_Err_Flg matches the err_kbn code looked up here: "1" error, "2" warning, "0"
                 ' none.
-                kj_header_rec.H_Err_Flg = CStr("1")
+                kj_header_rec.H_Err_Flg = "1"
             Else
                 ' Any listed row without an error, including kind "0", gives the warning state.
                 If ssErrLst.ActiveSheet.NonEmptyRowCount > 0 Then
@@ -178,7 +178,7 @@ Partial Friend Class frmHokenshaHyo
                     End If
                     lblErrKbn.ForeColor = System.Drawing.Color.Black
                     lblErrKbn.BackColor = System.Drawing.Color.Yellow
-                    kj_header_rec.H_Err_Flg = CStr("2")
+                    kj_header_rec.H_Err_Flg = "2"
                 Else
                     'OK表示
                     lblErrCnt(0).BackColor = System.Drawing.Color.White
@@ -190,7 +190,7 @@ Partial Friend Class frmHokenshaHyo
                     End If
                     lblErrKbn.ForeColor = System.Drawing.Color.Black
                     lblErrKbn.BackColor = System.Drawing.SystemColors.Control
-                    kj_header_rec.H_Err_Flg = CStr("0")
+                    kj_header_rec.H_Err_Flg = "0"
                 End If
             End If
         End If

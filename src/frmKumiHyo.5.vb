@@ -45,7 +45,7 @@ Partial Friend Class frmKumiHyo
 							'8桁にする。
 							strAfter = CType(typThisCell, String)
 							intRetCD = 5
-							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 							ssKumi_0.ActiveSheet.SetText(eventArgs.Row, eventArgs.Column, typThisCell)
 						End If
 					End If
@@ -67,8 +67,8 @@ Partial Friend Class frmKumiHyo
 
 						'算定年月日をセット
 						strEnd = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(CStr(intYear), "00") & "30"
-						If kj_HFCommon_v08.kj_GetAge(CType(strStart, String), CType(strEnd, String), strTemp) = False Then
-							strTemp = CStr("?")
+						If kj_HFCommon_v08.kj_GetAge(strStart, strEnd, strTemp) = False Then
+							strTemp = "?"
 						End If
 
 						'算定年齢の設定
@@ -104,22 +104,22 @@ Partial Friend Class frmKumiHyo
 						Case 1
 							strAfter = CType(typThisCell, String)
 							intRetCD = 0
-							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 							ssKumi_1.ActiveSheet.SetText(eventArgs.NewRow, eventArgs.NewColumn, typThisCell)
 						Case 2
 							strAfter = CType(typThisCell, String)
 							intRetCD = 0
-							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 							ssKumi_2.ActiveSheet.SetText(eventArgs.NewRow, eventArgs.NewColumn, typThisCell)
 						Case 3
 							strAfter = CType(typThisCell, String)
 							intRetCD = 0
-							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 							ssKumi_3.ActiveSheet.SetText(eventArgs.NewRow, eventArgs.NewColumn, typThisCell)
 						Case 4
 							strAfter = CType(typThisCell, String)
 							intRetCD = 0
-							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+							typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 							ssKumi_4.ActiveSheet.SetText(eventArgs.NewRow, eventArgs.NewColumn, typThisCell)
 						Case 5
 						' Grid 0 checks the cell left here, not the one entered, and only row 0,
@@ -135,7 +135,7 @@ Partial Friend Class frmKumiHyo
 									'8桁にする。
 									strAfter = CType(typThisCell, String)
 									intRetCD = 5
-									typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+									typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 									ssKumi_0.ActiveSheet.SetText(eventArgs.Row, eventArgs.Column, typThisCell)
 								End If
 							End If
@@ -166,7 +166,7 @@ Partial Friend Class frmKumiHyo
 				typThisCell = Trim(CStr(typThisCell))
 				strAfter = CType(typThisCell, String)
 				intRetCD = 0
-				typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+				typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 
 				If eventArgs.Column > -1 And eventArgs.Row > -1 Then
 					Select Case intThisWorkSheet
@@ -178,7 +178,7 @@ Partial Friend Class frmKumiHyo
 									'8桁にする。
 									strAfter = CType(typThisCell, String)
 									intRetCD = 5
-									typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+									typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 								End If
 							End If
 						Case 1, 2, 3, 4
@@ -186,11 +186,11 @@ Partial Friend Class frmKumiHyo
 								Case 0, 1
 									'番号、生年月日
 									strAfter = Strings.Left(CStr(typThisCell), 12)
-									typThisCell = kj_HFCommon_v08.kj_SetFormat(CType(strAfter, String))
+									typThisCell = kj_HFCommon_v08.kj_SetFormat(strAfter)
 								Case 2
 									'機関コード
 									strAfter = Strings.Left(CStr(typThisCell), 9)
-									typThisCell = kj_HFCommon_v08.kj_SetFormat(CType(strAfter, String))
+									typThisCell = kj_HFCommon_v08.kj_SetFormat(strAfter)
 							End Select
 						Case 5
 							'生年月日、処置年月日
@@ -214,8 +214,8 @@ Partial Friend Class frmKumiHyo
 									strEnd = kj_HFVariable_v08.kj_strIniValNengo & VB6.Format(kj_HFVariable_v08.kj_strIniValNendoW, "00") & VB6.Format(CStr(intYear), "00") & "30"
 									' A failed age calculation writes "?" here, as mode 1
 									' does.
-									If kj_HFCommon_v08.kj_GetAge(CType(strStart, String), CType(strEnd, String), strTemp) = False Then
-										strTemp = CStr("?")
+									If kj_HFCommon_v08.kj_GetAge(strStart, strEnd, strTemp) = False Then
+										strTemp = "?"
 									End If
 
 									'算定年齢の設定
@@ -230,7 +230,7 @@ Partial Friend Class frmKumiHyo
 									Else
 										strAfter = CType(typThisCell, String)
 										intRetCD = 2
-										typThisCell = kj_HFCommon_v08.kj_GetNoKanma(CType(strAfter, String), CType(intRetCD, Short))
+										typThisCell = kj_HFCommon_v08.kj_GetNoKanma(strAfter, intRetCD)
 									End If
 								Case Else
 							End Select

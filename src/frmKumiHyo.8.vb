@@ -48,7 +48,7 @@ Partial Friend Class frmKumiHyo
                     With ssKumi_5
                         ' Columns 0 and 1 of ssKumi_5 are not cleared, so only columns 2 onward
                         ' lose the previous record's values.
-                        .ActiveSheet.ClearRange(0, CInt(2), .ActiveSheet.RowCount, .ActiveSheet.ColumnCount, True)
+                        .ActiveSheet.ClearRange(0, 2, .ActiveSheet.RowCount, .ActiveSheet.ColumnCount, True)
                     End With
             End Select
         Next i

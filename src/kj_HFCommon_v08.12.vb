@@ -324,8 +324,8 @@ kj_KJLH_NohinFilMake_Err:
         If gl_Com.ChkExistFileVB6(i_strLstFIle, strLstFileCheck) = True Then
             If strLstFileCheck = "0" Then
                 kj_strMsgCd = "B0030"
-                kj_strMsgX = CStr(i_strLstName)            '帳票名
-                kj_strMsgY = CStr(i_strLstFIle)            'ファイル名
+                kj_strMsgX = i_strLstName            '帳票名
+                kj_strMsgY = i_strLstFIle            'ファイル名
                 ' Cleared so text from an earlier message is not shown with B0030.
                 kj_strMsgZ = ""
 
