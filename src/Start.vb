@@ -7,7 +7,6 @@ Module Start
 
         Const strThisSub As String = "Start.Main"
 
-        Dim strMsg As String = ""
         Dim strOpeMsg As String = ""
 
         '初期設定  2013/01/04

@@ -521,7 +521,6 @@ L0:
 		'追加
         Dim strCD As String = ""
         Dim strNAME As String = ""
-        Dim strMemo As String = ""
 		Dim lngRecodeNum As Integer
 		
 		On Error GoTo L1

@@ -11,9 +11,7 @@ Partial Friend Class frmKumiHyo
     ''' </summary>
     Public Function CreateSpread(ByRef i_blnSSAllClear As Boolean) As Boolean
 
-        Dim strSQL As String = ""
         Dim j As Integer
-        Dim strMaxSeq As String = ""
         Dim lngYear As Integer
         Dim cCurrencyCellType As FarPoint.Win.Spread.CellType.CurrencyCellType
 

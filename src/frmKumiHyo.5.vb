@@ -12,7 +12,6 @@ Partial Friend Class frmKumiHyo
 		' The grid number is the one character after "ssKumi_" in the control name. A renamed grid
 		' breaks this, and CShort throws on a non-digit.
 		Dim intThisWorkSheet As Short = CShort(CType(eventSender, FpSpread).Name.Substring(7, 1))
-		Dim Dummy As Object
 		Dim Value2 As Object
 		Dim Value3 As Object
 		Dim Value4 As Object

@@ -20,7 +20,6 @@ Partial Class frmKumiHyo
 
         Dim nextY As Integer
         Dim DataLen As Integer
-        Dim NoText As Integer
         Dim wkX As Integer
         Dim i As Integer
         Dim j As Integer

@@ -83,7 +83,6 @@ Friend Class frmMakeHokensyaList
         Dim i_strMsg As String = ""
         Dim i_lngMsgRtn As Integer
         Dim i As Integer
-        Dim w_strBuf As String = ""
         Dim file_no As Short
         Dim i_strFileName As String = ""
         Dim i_blnHokenRecSet As Boolean

@@ -205,7 +205,6 @@ L1:
 	Private Function InitDisp() As Boolean
 		
 		Dim i As Integer
-		Dim strWk As String = ""
 		
 		On Error GoTo L1
 		

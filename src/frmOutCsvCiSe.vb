@@ -450,8 +450,6 @@ PROC_ERR:
     Private Sub cmdCsv_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCsv.Click
 
         Dim lngCnt As Integer
-        Dim wk_sProcPID_S As String = ""
-        Dim wk_ErrNo_S As String = ""
         ' These file numbers are passed ByRef to every OutCsv call of the loop and hold the open
         ' files between calls.
         Dim intFileNo1 As Short, intFileNo2 As Short
@@ -682,7 +680,7 @@ PROC_ERR:
     Private Function InitDisp() As Boolean
 
         Dim WORK As String = ""
-        Dim result_bln As Boolean, lst As Integer
+        Dim lst As Integer
 
         ' Starts as False, so any jump to PROC_ERR reports failure to the Load handler.
         InitDisp = False
@@ -970,7 +968,6 @@ PROC_ERR:
         Dim strWorks As String = ""
         Dim wk_dir As String = ""
         Dim intRet As Integer
-        Dim strOutFile As String = ""
 
         'エラー時の処理定義　2007/12/28
         On Error GoTo PROC_ERR

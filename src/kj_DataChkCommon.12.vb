@@ -49,7 +49,6 @@ Partial Module kj_DataChkCommon
     Public Function KI_getKumiaiErrKind() As String
 
         Dim i As Short
-        Dim errCnt As Integer
         Dim errKind As String
         Dim ret As String = "0"
 
@@ -105,7 +104,6 @@ Partial Module kj_DataChkCommon
     Public Function SE_getSetaiErrKind() As String
 
         Dim i As Short
-        Dim errCnt As Integer
         Dim errKind As String
         Dim ret As String = "0"
 

@@ -18,8 +18,6 @@ Partial Module kj_HFCommon_v08
 
         Dim datbuf As String
 
-        Dim udtTmp As kj_hoken_no_tbl
-
         Dim lngTmpAddr As System.IntPtr
         Dim lngCurAddr As System.IntPtr
 
@@ -29,8 +27,6 @@ Partial Module kj_HFCommon_v08
         Dim intCnt As Integer
         Dim intLen As Integer
         Dim i As Integer
-
-        Dim ret As Integer
 
 
         On Error GoTo kj_KJLH_HokenInfoGet_Err
@@ -128,7 +124,6 @@ kj_KJLH_HokenInfoGet_Err:
         Dim gch As System.Runtime.InteropServices.GCHandle
         Dim lngTmpAddr As System.IntPtr
 
-        Dim intCnt As Integer
         Dim i As Integer
         Dim length As Integer
 
@@ -432,7 +427,6 @@ kj_KJLH_TenpusyoGet1_Err:
         Dim lngAllocAddr As System.IntPtr
         Dim lngAllocAddr2 As System.IntPtr
         Dim intLen As Integer
-        Dim intCnt As Integer
         Dim i As Integer
 
         Dim gch1 As System.Runtime.InteropServices.GCHandle

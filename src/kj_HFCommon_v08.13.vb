@@ -13,7 +13,6 @@ Partial Module kj_HFCommon_v08
 		Dim strCom As String
 		Dim chkFile As String
 		Dim strMode As String
-		Dim lngLogMode As Integer
 
 		On Error GoTo ErrorHandle
 

@@ -20,10 +20,6 @@ Partial Module kj_HFCommon_v08
                                                ByRef o_udtYearDataTbl As gl_SLCommon32.ClsVariable.YEAR_DATA_INFO,
                                                ByRef o_lngRtnCd As Integer) As Boolean
 
-        Dim udtCnvDataTbl As gl_SLCommon32.ClsVariable.YEAR_DATA_INFO
-        Dim udtEraDataTbl As gl_SLCommon32.ClsVariable.ERA_DATA_INFO
-        Dim udtfnCheckBuff As gl_SLCommon32.ClsVariable.ERA_DATA_INFO
-
         Dim strWagengou As String = "" 'Wareki
         Dim strSegun As String = ""    'Seireki
         Dim strSegunEnd As String = ""
@@ -94,11 +90,6 @@ Partial Module kj_HFCommon_v08
     Public Function kj_ConvertDateForm(ByRef i_strYear As String, ByRef o_strYear As String) As Boolean
 
         On Error GoTo ErrorHandler
-
-        Dim lngRtnCd As Integer
-        Dim udtCnvDataTbl As gl_SLCommon32.ClsVariable.YEAR_DATA_INFO
-        Dim udtEraDataTbl As gl_SLCommon32.ClsVariable.ERA_DATA_INFO
-        Dim udtfnCheckBuff As gl_SLCommon32.ClsVariable.ERA_DATA_INFO
 
         kj_strMsgY = "" : kj_strMsgZ = ""
 

@@ -12,7 +12,6 @@ Partial Module kj_HFCommon_v08
 
         Dim i As Short
         Dim j As Short
-        Dim strRtnData As String
         Dim strBaseFormat As String
         Dim strFormat As String
 
@@ -264,7 +263,6 @@ Partial Module kj_HFCommon_v08
         Dim lngSize As Integer
         Dim lngAdr As IntPtr
         Dim strBufWork As String
-        Dim intLbound As Short
 
         Dim i As Short
         Dim j As Short
@@ -278,8 +276,6 @@ Partial Module kj_HFCommon_v08
         Dim lngKisoKoujyoSTD As Integer
         Dim lngKoreiNenrei As Integer
         Dim lngNenkinP As Integer
-
-        Dim strKijyunDate As String
 
         Dim strTemp As String
         On Error GoTo kj_DataCheck_Err

@@ -256,7 +256,6 @@ Module kj_HFLogCommon
         Dim intFunctionReturnValue As Boolean   'インラインコールのリターン値受け取り用
         Dim strLog As String        'ログ出力
         Dim strHead As String       '任意バーコード名
-        Dim intLogBufSize As Short  '領域変換用バッファ数
 
         ''タイトル部
         intLogSpace = 0
@@ -302,7 +301,6 @@ Module kj_HFLogCommon
         Dim intFunctionReturnValue As Boolean   'インラインコールのリターン値受け取り用
         Dim strLog As String        'ログ出力
         Dim strHead As String       '任意バーコード名
-        Dim intLogBufSize As Short  '領域変換用バッファ数
         ' Holds the zero-based index into gl_mas_calender_info.era: an era setting of 1 selects
         ' era(0). A non-numeric setting makes CShort throw. The era name is cut at its first null
         ' character. If era_name has no null character, InStr returns 0, and Left with -1 raises
