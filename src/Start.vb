@@ -39,7 +39,7 @@ Module Start
         ' is now known.
         blnSysLogFlg = True
 
-        If gl_Com.WriteSystemLogVB6(kj_strIniLogDir & "\" & kj_strIniSysLog, 4, "0", kj_strPgName & " 起動") = False Then GoTo ErrorExit
+        If gl_Com.WriteSystemLogVB6(kj_strIniLogDir & "\" & kj_strIniSysLog, gl_LOG_START, "0", kj_strPgName & " 起動") = False Then GoTo ErrorExit
 
         'OSの種類とバージョンを取得する
         If kj_GetOSVerInfo() = False Then GoTo ErrorExit

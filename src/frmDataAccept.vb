@@ -274,7 +274,7 @@ Err_cmdDataAccept_Click:
         kj_strMsgX = "データ受付処理"
         kj_strMsgY = kj_strIniDatReadHfExe & " 1 " & kj_strIniDatDir & "\" & kj_strTargetCyosaDat
         kj_strMsgZ = ""
-        intSystemLogKbn = 4
+        intSystemLogKbn = gl_LOG_START
         Call kj_SystemLog(intSystemLogKbn)
 
         '---要素設定 -------------------------------------------------------------
@@ -304,7 +304,7 @@ Err_cmdDataAccept_Click:
         'データ受け取りexeがない場合のエラーメッセージを設定
         If kj_StartExe(strExePath, strExePara, AppWinStyle.Hide) = False Then
             kj_strMsgCd = "B0080"
-            intKbnMsg = 2
+            intKbnMsg = gl_LOG_ERROR
         Else
             kj_strMsgCd = "B0060"
             intKbnMsg = 5
@@ -514,7 +514,7 @@ Err_AcceptData:
         kj_strMsgX = "データ受付処理"
         kj_strMsgY = kj_strIniDatReadHfExe & " 1 " & kj_strIniDatDir & "\" & kj_strTargetCyosaDat
         kj_strMsgZ = ""
-        Call kj_SystemLog(2)
+        Call kj_SystemLog(gl_LOG_ERROR)
 
 ' Every path ends here, so all controls are re-enabled, including the accept button.
 End_AcceptData:

@@ -610,7 +610,7 @@ ErrHandle:
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
         kj_HFVariable_v08.kj_strMsgZ = ""
-        kj_HFCommon_v08.kj_SystemLog(4)
+        kj_HFCommon_v08.kj_SystemLog(gl_LOG_START)
 		
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
@@ -635,7 +635,7 @@ ErrHandle:
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
         kj_HFVariable_v08.kj_strMsgZ = ""
-        kj_HFCommon_v08.kj_SystemLog(2)
+        kj_HFCommon_v08.kj_SystemLog(gl_LOG_ERROR)
 		
 		Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		

@@ -883,7 +883,7 @@ DispData_Error:
                     kj_strMsgX = "調査票ファイル"
                     kj_strMsgY = ""
                     kj_strMsgZ = w_strFileName
-                    Call kj_SystemLog(2)
+                    Call kj_SystemLog(gl_LOG_ERROR)
 
                     kj_strMsgCd = "B0030"
                     kj_strMsgX = "調査票ファイル"
@@ -895,7 +895,7 @@ DispData_Error:
                 kj_strMsgX = "調査票ファイル"
                 kj_strMsgY = ""
                 kj_strMsgZ = w_strFileName
-                Call kj_SystemLog(2)
+                Call kj_SystemLog(gl_LOG_ERROR)
                 kj_strMsgCd = "B0030"
                 kj_strMsgX = "調査票ファイル"
                 kj_strMsgZ = w_strFileName
@@ -928,7 +928,7 @@ DispData_Error:
             kj_strMsgX = "提出用調査票ファイル作成"
             kj_strMsgY = "KJLH_NohinFilMake"
             kj_strMsgZ = "KBN = " & kj_strCyousa_Cd & " FILE = " & w_strFileName
-            Call kj_SystemLog(4)
+            Call kj_SystemLog(gl_LOG_START)
 
             '提出用ファイルの作成
             If kj_KJLH_NohinFilMake(CInt(kj_strCyousa_Cd), w_intFirstSct, w_strFileName, kj_lngDllRtn) Then '戻り(True:正常 False:失敗)
@@ -936,7 +936,7 @@ DispData_Error:
                 kj_strMsgX = "提出用調査票ファイル作成"
                 kj_strMsgY = "KJLH_NohinFilMake"
                 kj_strMsgZ = "RTN = " & kj_lngDllRtn
-                Call kj_SystemLog(1)
+                Call kj_SystemLog(gl_LOG_NORMAL)
             Else
                 ' -3 means prefectures or insurers differ from the settings, and -1 means no
                 ' survey files were found. Any other non-zero code is a general failure.
@@ -952,7 +952,7 @@ DispData_Error:
                     kj_strMsgX = "調査票ファイル"
                     kj_strMsgY = ""
                     kj_strMsgZ = w_strFileName
-                    Call kj_SystemLog(2)
+                    Call kj_SystemLog(gl_LOG_ERROR)
                     kj_strMsgCd = "B0030"
                     kj_strMsgX = "調査票ファイル"
                     kj_strMsgZ = w_strFileName

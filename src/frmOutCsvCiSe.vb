@@ -288,7 +288,7 @@ Friend Class frmOutCsvCiSe
                             kj_strMsgX = "検索処理"
                             kj_strMsgY = "kjLH_CyosaDataSearch"
                             kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn) & " ﾌｧｲﾙｻｲｽﾞｴﾗｰ / FILE = " & kj_strTargetCyosaDat
-                            Call kj_SystemLog(2)
+                            Call kj_SystemLog(gl_LOG_ERROR)
 
                             lblCnt.Text = 0
                             kj_strMsgCd = "B0140"

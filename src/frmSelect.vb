@@ -375,7 +375,7 @@ Friend Class frmSelect
                 kj_HFVariable_v08.kj_strMsgX = "検索処理"
                 kj_HFVariable_v08.kj_strMsgY = "kjLH_CyosaDataSearch"
                 kj_HFVariable_v08.kj_strMsgZ = "RTN = " & Str(kj_HFVariable_v08.kj_lngDllRtn) & " ﾌｧｲﾙｻｲｽﾞｴﾗｰ / FILE = " & kj_HFVariable_v08.kj_strTargetCyosaDat
-                kj_SystemLog(2)
+                kj_SystemLog(gl_LOG_ERROR)
 
                 lblCnt.Text = "0"
                 kj_HFVariable_v08.kj_strMsgCd = "B0140"
@@ -602,7 +602,7 @@ cmdPrint_Click_Exit:
         kj_HFVariable_v08.kj_strMsgX = cmdDel.Text
         kj_HFVariable_v08.kj_strMsgY = "KJLH_CyosaDataRenewal"
         kj_HFVariable_v08.kj_strMsgZ = ""
-        kj_SystemLog(4)
+        kj_SystemLog(gl_LOG_START)
 
         ' Only records with cmp_flg = 1 (the blue rows) are processed, taken from the most recent
         ' search.
@@ -625,7 +625,7 @@ cmdPrint_Click_Exit:
                             kj_HFVariable_v08.kj_strMsgX = cmdDel.Text
                             kj_HFVariable_v08.kj_strMsgY = "KJLH_CyosaDataGet"
                             kj_HFVariable_v08.kj_strMsgZ = "RTN = " & Str(kj_HFVariable_v08.kj_lngDllRtn) & " CYOUSA_CD = " & kj_HFVariable_v08.kj_strCyousa_Cd & " REC_NO = " & strHokensyaNo
-                            kj_SystemLog(2)
+                            kj_SystemLog(gl_LOG_ERROR)
 
                             kj_HFVariable_v08.kj_strMsgCd = "B0010"
                             kj_HFVariable_v08.kj_strMsgX = "調査票検索"
@@ -685,7 +685,7 @@ cmdPrint_Click_Exit:
                             kj_HFVariable_v08.kj_strMsgX = cmdDel.Text
                             kj_HFVariable_v08.kj_strMsgY = "KJLH_CyosaDataRenewal"
                             kj_HFVariable_v08.kj_strMsgZ = "RTN = " & Str(kj_HFVariable_v08.kj_lngDllRtn) & " CYOUSA_CD = " & kj_HFVariable_v08.kj_strCyousa_Cd & " REC_NO = " & strHokensyaNo
-                            kj_SystemLog(2)
+                            kj_SystemLog(gl_LOG_ERROR)
 
                             kj_HFVariable_v08.kj_strMsgCd = "B0010"
                             kj_HFVariable_v08.kj_strMsgX = cmdDel.Text

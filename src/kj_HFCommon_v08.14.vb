@@ -73,7 +73,7 @@ Partial Module kj_HFCommon_v08
                 kj_strMsgX = "ファイル"
                 kj_strMsgY = ""
                 kj_strMsgZ = i_strInFile
-                Call kj_SystemLog(2)
+                Call kj_SystemLog(gl_LOG_ERROR)
                 kj_strMsgCd = "B0030"
                 kj_strMsgX = """" & i_strInFile & """ "
                 kj_strMsgZ = i_strInFile
@@ -86,7 +86,7 @@ Partial Module kj_HFCommon_v08
             kj_strMsgX = "ファイル"
             kj_strMsgY = ""
             kj_strMsgZ = i_strInFile
-            Call kj_SystemLog(2)
+            Call kj_SystemLog(gl_LOG_ERROR)
             kj_strMsgCd = "B0030"
             kj_strMsgX = """" & i_strInFile & """ "
             kj_strMsgZ = i_strInFile
@@ -149,7 +149,7 @@ ERR_OPEN:
         kj_strMsgX = i_strSyori
         kj_strMsgY = "FileCopy"
         kj_strMsgZ = "FILE = " & i_strInFile & " -> " & i_strOutFile
-        Call kj_SystemLog(4)
+        Call kj_SystemLog(gl_LOG_START)
         '*** システムログ出力 END
 
         'ファイルコピー
@@ -163,7 +163,7 @@ ERR_OPEN:
                 kj_strMsgX = i_strSyori
                 kj_strMsgY = "FileCopy"
                 kj_strMsgZ = "NO FILE = " & i_strOutFile
-                Call kj_SystemLog(2)
+                Call kj_SystemLog(gl_LOG_ERROR)
                 '                       ファイル存在せず
             ElseIf strRtn = "1" Then
                 ' This is the only path that returns True.
@@ -172,7 +172,7 @@ ERR_OPEN:
                 kj_strMsgX = i_strSyori
                 kj_strMsgY = "FileCopy"
                 '*** システムログ出力 START
-                Call kj_SystemLog(1)
+                Call kj_SystemLog(gl_LOG_NORMAL)
                 '*** システムログ出力 END
                 kj_CopyFile = True
                 Exit Function
@@ -185,7 +185,7 @@ ERR_OPEN:
             kj_strMsgY = "gl_ChkExistFile"
             kj_strMsgZ = "FILE = " & i_strOutFile
             ' システムログ出力
-            Call kj_SystemLog(2)
+            Call kj_SystemLog(gl_LOG_ERROR)
         End If
 
         '処理終了
@@ -209,7 +209,7 @@ ERR_OPEN:
                 kj_strMsgY = "FileCopy"
                 kj_strMsgZ = i_strInFile
                 '*** システムログ出力 START
-                Call kj_SystemLog(2)
+                Call kj_SystemLog(gl_LOG_ERROR)
                 '*** システムログ出力 END
                 kj_strMsgY = "FileCopy"
                 ' The handler shows no box itself. The fields stay set when the function returns
