@@ -124,7 +124,7 @@ Partial Friend Class frmAppendKmIdSe
         End If
 
         'リストファイルオープン
-        If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstTenpuKenHf, lngFileNo, "1") = False Then
+        If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstTenpuKenHf, lngFileNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
 
             'メッセージセット
             kj_strMsgCd = "B0080"

@@ -129,7 +129,7 @@ Partial Friend Class frmAppendKmIdSe
             ' The file is read only when the existence check returns True and strFilBuff equals
             ' "1".
             If strFilBuff = "1" Then
-                If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstTenpuKenHf, intFileNo, "0") = True Then
+                If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstTenpuKenHf, intFileNo, GL_B_FileOpen_MODE_INPUT) = True Then
                     '---- Modify START  '-----
                     strBuff = LineInput(intFileNo)
                     ' Only the first line of the file is read, and it is parsed only after the

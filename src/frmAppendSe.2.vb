@@ -86,7 +86,7 @@ Partial Friend Class frmAppendSe
         End Select
 
         'チェックリストファイルOPEN
-        If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & strOutFileName, fnum, "1") = False Then
+        If gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & strOutFileName, fnum, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_strMsgCd = "B0080"
             kj_strMsgX = "添付書（" & strTitle & "調査用）リストOPEN"
             kj_strMsgY = "FileOpenVB6"

@@ -230,7 +230,7 @@ EXT_CLS:
         cmdChk_Click(cmdChk, New System.EventArgs())
 
         '調査票（保険者票）印刷ファイル open()
-        If FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstCyosahyoHsHf, intFileNo, "1") = False Then
+        If FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstCyosahyoHsHf, intFileNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_strMsgCd = "B0080"
             kj_strMsgX = "調査票（保険者票）リストOPEN"
             kj_strMsgY = "FileOpenVB6"

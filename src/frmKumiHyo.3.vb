@@ -446,7 +446,6 @@ cmdHistory_Click_exit:
     '   ********************************************************************************
     Dim intFileNo As Short
 
-    Dim sngLineSpace As Single = 1 '行間
     Dim strFileName As String
     Dim strPrintString As String = ""
     Dim lngIdx As Integer
@@ -468,7 +467,7 @@ cmdHistory_Click_exit:
 
     strFileName = kj_strIniOutDatDir & "\" & kj_strIniLstCyosahyoKiHf
 
-    If gl_ComParts.FileOpenVB6(strFileName, intFileNo, sngLineSpace) = False Then
+    If gl_ComParts.FileOpenVB6(strFileName, intFileNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
       kj_strMsgCd = "B0080"
       kj_strMsgX = "調査票リスト（組合員票）OPEN"
       kj_strMsgY = "FileOpenVB6"

@@ -108,7 +108,7 @@ Friend Class frmList
 				strEntry = kj_HFVariable_v08.kj_strIniOutDatDir & "\" & kj_HFVariable_v08.kj_strIniLstEntryAllKiHf
 		End Select
 		
-		If FileOpenVB6(strEntry, SeqNo, "1") = False Then
+		If FileOpenVB6(strEntry, SeqNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_HFVariable_v08.kj_strMsgCd = "B0080"
             kj_HFVariable_v08.kj_strMsgX = "調査票登録一覧リストOPEN"
             kj_HFVariable_v08.kj_strMsgY = "FileOpenVB6"

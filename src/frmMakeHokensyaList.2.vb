@@ -104,7 +104,7 @@ Friend Class frmMakeHokensyaList
 
         ' If the open fails, a message is shown and ProcEndTrn runs, which re-enables the buttons.
         ' No data is written.
-        If FileOpenVB6(i_strFileName, file_no, "1") = False Then
+        If FileOpenVB6(i_strFileName, file_no, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_strMsgCd = "B0081"
             kj_strMsgX = "保険者一覧リスト作成"
             kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"

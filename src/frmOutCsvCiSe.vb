@@ -984,7 +984,7 @@ PROC_ERR:
             ' the number kept by the caller. The number is set to 0 before the open call, and
             ' whatever it holds afterwards is used for PrintLine and for the close.
             io_intFilNo = 0
-            If gl_ComParts.FileOpenVB6(wk_dir, io_intFilNo, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir, io_intFilNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "保険者票ＣＳＶファイル作成"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"
@@ -1188,7 +1188,7 @@ PROC_ERR:
         If i_lngSagyoKbn = 0 Or i_lngSagyoKbn = 1 Then
             '   ファイルオープン
             io_intFilNo1 = 0
-            If gl_ComParts.FileOpenVB6(wk_dir1, io_intFilNo1, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir1, io_intFilNo1, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "世帯票ＣＳＶファイル作成（世帯）"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"
@@ -1197,7 +1197,7 @@ PROC_ERR:
             End If
             '   ファイルオープン
             io_intFilNo2 = 0
-            If gl_ComParts.FileOpenVB6(wk_dir2, io_intFilNo2, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir2, io_intFilNo2, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "世帯票ＣＳＶファイル作成（世帯員）"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"

@@ -184,7 +184,7 @@ Partial Friend Class frmSetai
 		'調査票作成処理
 		
 		'出力ファイル名生成
-		If Not gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstCyosahyoSeHf, intFileNo, "1") Then
+		If Not gl_ComParts.FileOpenVB6(kj_strIniOutDatDir & "\" & kj_strIniLstCyosahyoSeHf, intFileNo, GL_B_FileOpen_MODE_OUTPUT) Then
 			'メッセージボックス表示(kj_DispMsgBox)　※ファイルOPENエラー
 			kj_strMsgCd = "B0080"
 			kj_strMsgX = "調査票（世帯票）リストOPEN"

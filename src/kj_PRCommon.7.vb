@@ -661,7 +661,7 @@ Err_Renamed:
         kj_PRVariable_v08.kj_udtPrtLog.PrintCount = "0"
         kj_PRVariable_v08.kj_intPrtLogFileNo = -1
 
-        If gl_ComParts.FileOpenVB6(kj_HFVariable_v08.kj_strIniLogDir & "\" & kj_HFVariable_v08.kj_strIniLstPrintLog, kj_PRVariable_v08.kj_intPrtLogFileNo, "2") = False Then
+        If gl_ComParts.FileOpenVB6(kj_HFVariable_v08.kj_strIniLogDir & "\" & kj_HFVariable_v08.kj_strIniLstPrintLog, kj_PRVariable_v08.kj_intPrtLogFileNo, GL_B_FileOpen_MODE_APPEND) = False Then
             ' On failure the log path is kept so the error names that file.
             kj_PRVariable_v08.kj_udtPrtLog.FileName = kj_HFVariable_v08.kj_strIniLogDir & "\" & kj_HFVariable_v08.kj_strIniLstPrintLog
             o_lngStatus = -2
