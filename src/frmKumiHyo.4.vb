@@ -211,7 +211,7 @@ Partial Friend Class frmKumiHyo
 
         With ssErrLst
 
-            'MOD START 2017/10/05 修正No.861 必須項目チェックを行っていない場合にエラーが発生した場合、制度ポインタが例外発生箇所となる
+            'MOD START 2017/10/05 必須項目チェックを行っていない場合にエラーが発生した場合、制度ポインタが例外発生箇所となる
             '           エラー発生時に必須項目チェックを行っているか否かはエラー行の列番号(e.ActiveColumnIndex)で判断するため、整合性チェックボタンの場合は
             '           最終行・1行目という制約（e.ActiveRowIndex < FarPoint.Win.Spread.Model.CustomSelectionPolicy.Last And e.ActiveRowIndex > 0から）を
             '           取り除きエラー行の制限なし。ただしエラーがないもしくはエラー一覧のスプレッドシートが存在しない場合には処理を抜ける必要がある。
@@ -261,15 +261,11 @@ Partial Friend Class frmKumiHyo
                     .TipText = e & "：" & vbCr & Trim(.TipText)
                     .ShowTip = True
                 Else
-                    'No.29別件 20130724 start
                     .TipText = "エラーを選択します"
-                    'No.29別件 20130724 end
                     .ShowTip = True
                 End If
             Else
-                'No.29別件 20130724 start
                 .TipText = "エラーを選択します"
-                'No.29別件 20130724 end
                 .ShowTip = True
             End If
 

@@ -132,7 +132,7 @@ Partial Friend Class frmSagyoKbn
 
                     ' For the union and household forms, new always stays enabled, and the others
                     ' need at least one record.
-                    cmdSagyo(0).Enabled = True 'KUMITODOKELEVEL　組合程度（保険者票は無くてはじまらない。JIRAで確認済）
+                    cmdSagyo(0).Enabled = True 'KUMITODOKELEVEL　組合程度（保険者票は無くてはじまらない）
 
                     If kj_hokensya_kanri_tbl_rec.dat(0).ki_cnt > 0 Then
                         cmdSagyo(1).Enabled = True

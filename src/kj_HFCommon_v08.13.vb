@@ -43,7 +43,6 @@ Partial Module kj_HFCommon_v08
 			End If
 		End If
 
-		'0778 訂正依頼No.129 ５）(2)訂正
 		'システムログ  開始
 		kj_strMsgCd = "B0050"
 		kj_strMsgX = strCom & "出力処理"
@@ -87,7 +86,7 @@ ErrorHandle:
 
 
 	'----- add start ----- 2006/06/08
-	'ﾘｽﾄ出力（No#0771）
+	'ﾘｽﾄ出力
 	'UPGRADE_NOTE: Argument has an attribute that is not supported in Visual Basic.NET. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="7B93701B-B28A-47A3-8317-4EB3A9A1AFC3"'
 	Function kj_PrintReport(ByRef i_lngReportKnd As Integer, ByRef i_lngHWnd As Integer) As Boolean
 		Dim chkFile As String
