@@ -230,7 +230,7 @@ Err_cmdDataAccept_Click:
         Dim strSyubetu As String = "" '' 1, 2 , 3
         Dim strExePara As String = ""
         Dim sTorokuDate As String = "" '' 登録日
-        Dim strStackOverflow As String
+        Dim strErrKind As String
         Dim shoriNum As Short '' 処理件数
         Dim intSystemLogKbn As Integer
 
@@ -310,7 +310,7 @@ Err_cmdDataAccept_Click:
             intKbnMsg = 5
         End If
         '-----------------------------------------------------------------------
-        strStackOverflow = ""
+        strErrKind = ""
 
         ' The work-kind flag is 2 only while records are being read and checked, and is set back
         ' to 0 after the loop.
@@ -330,11 +330,11 @@ Err_cmdDataAccept_Click:
                     If HS_chkHokensyaCU() = True Then
                     End If
 
-                    strStackOverflow = HS_getHokensyaErrKind()
+                    strErrKind = HS_getHokensyaErrKind()
 
                     ' The error kind must be in the header before the renewal call, because that
                     ' call writes the check result back to the survey file.
-                    kj_header_rec.H_Err_Flg = strStackOverflow
+                    kj_header_rec.H_Err_Flg = strErrKind
 
                     ''チェック結果を調査票ファイルに反映する
                     If kj_KJLH_CyosaDataRenewal(kj_strCyousa_Cd, _
@@ -344,7 +344,7 @@ Err_cmdDataAccept_Click:
                     ' Only "1" counts as an error and "2" as normal. Any other kind is counted in
                     ' neither, so the error and normal counts can add up to less than the record
                     ' count.
-                    Select Case strStackOverflow
+                    Select Case strErrKind
                         Case "1"
                             shtErrStr = shtErrStr + 1
                         Case "2"
@@ -399,15 +399,15 @@ Err_cmdDataAccept_Click:
                         If SE_chkSetaiCU() = True Then
                         End If
 
-                        strStackOverflow = SE_getSetaiErrKind()
+                        strErrKind = SE_getSetaiErrKind()
 
-                        kj_header_rec.H_Err_Flg = strStackOverflow
+                        kj_header_rec.H_Err_Flg = strErrKind
                         ''チェック結果を調査票ファイルに反映する
                         If kj_KJLH_CyosaDataRenewal(kj_strCyousa_Cd, _
                                                         kj_lngDllRtn) = True Then
                         End If
 
-                        Select Case strStackOverflow
+                        Select Case strErrKind
                             Case "1"
                                 shtErrStr = shtErrStr + 1
                             Case "2"
@@ -460,15 +460,15 @@ Err_cmdDataAccept_Click:
                                         kj_lngDllRtn) = False Then
                         End If
 
-                        strStackOverflow = KI_getKumiaiErrKind()
-                        kj_header_rec.H_Err_Flg = strStackOverflow
+                        strErrKind = KI_getKumiaiErrKind()
+                        kj_header_rec.H_Err_Flg = strErrKind
 
                         ''チェック結果を調査票ファイルに反映する
                         If kj_KJLH_CyosaDataRenewal(kj_strCyousa_Cd, _
                                                    kj_lngDllRtn) = True Then
                         End If
 
-                        Select Case strStackOverflow
+                        Select Case strErrKind
                             Case "1"
                                 shtErrStr = shtErrStr + 1
                             Case "2"

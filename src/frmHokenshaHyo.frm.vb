@@ -213,7 +213,7 @@ EXT_CLS:
         Dim intPrnLen As Integer
 
         Dim strPrnTmp As String = ""
-        Dim w_cO As Object
+        Dim w_gch As Object
         Dim w_hRtn As Integer
         Dim w_sC As System.Text.Encoding
         Dim w_Byte() As Byte
@@ -244,8 +244,8 @@ EXT_CLS:
         strPrn = Space(intPrnLen)              '変数　クリア
         ' Pins the 462-space string so the two records below are written straight into its
         ' character buffer by address: header_rec first, then hs_details_format right after it.
-        w_cO = System.Runtime.InteropServices.GCHandle.Alloc(strPrn, System.Runtime.InteropServices.GCHandleType.Pinned)
-        intPtr = w_cO.AddrOfPinnedObject()
+        w_gch = System.Runtime.InteropServices.GCHandle.Alloc(strPrn, System.Runtime.InteropServices.GCHandleType.Pinned)
+        intPtr = w_gch.AddrOfPinnedObject()
 
         'ヘッダー部のセット
         System.Runtime.InteropServices.Marshal.StructureToPtr(kj_header_rec, intPtr, False)
@@ -254,7 +254,7 @@ EXT_CLS:
         '保険者台帳更新データのセット
         System.Runtime.InteropServices.Marshal.StructureToPtr(kj_hs_details_rec, intPtr, False)
         intPtr = intPtr + System.Runtime.InteropServices.Marshal.SizeOf(GetType(kj_HFVariable_v08.hs_details_format))
-        w_cO.Free()
+        w_gch.Free()
 
         '都道府県名項目があった場合に表示
         strPrn = VB.Left(System.Text.Encoding.UTF8.GetString(System.Text.Encoding.GetEncoding("UNICODE").GetBytes(strPrn)), 462)

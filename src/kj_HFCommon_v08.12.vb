@@ -27,7 +27,7 @@ Partial Module kj_HFCommon_v08
 
         Dim bufPointer As IntPtr
         Dim intDatalen As Integer
-        Dim intDatalen1 As IntPtr
+        Dim recPointer As IntPtr
 
         ' Defaults so every early exit returns False with a zero return code. Callers must read
         ' o_lngRtnCd to tell a native failure from a skipped record.
@@ -64,7 +64,7 @@ Partial Module kj_HFCommon_v08
             ' freed.
             Dim gch As GCHandle = GCHandle.Alloc(i_hFile_str, GCHandleType.Pinned)
             bufPointer = gch.AddrOfPinnedObject()
-            intDatalen1 = bufPointer
+            recPointer = bufPointer
 
             'HEADER REC
             kj_header_rec_byte.H_Year = Encoding.GetEncoding(932).GetBytes(kj_header_rec.H_Year)          '固定値"20"
@@ -156,12 +156,12 @@ Partial Module kj_HFCommon_v08
 
             ' Second buffer of 124 characters, read back below as one kj_hokensya_cnt_tbl entry.
             intDatalen = 124
-            Dim intDatalen2 As IntPtr
+            Dim cntPointer As IntPtr
 
             Dim i_hFile_str2 As String = Space(intDatalen)
             Dim gch2 As GCHandle = GCHandle.Alloc(i_hFile_str2, GCHandleType.Pinned)
             bufPointer = gch2.AddrOfPinnedObject()
-            intDatalen2 = bufPointer
+            cntPointer = bufPointer
 
             ' カレントディレクトリを入れ込む
             ChDir(kj_strIniBinDir)
@@ -171,7 +171,7 @@ Partial Module kj_HFCommon_v08
             o_lngRtnCd = kj_HFVariable_v08.KJLH_CyosaDataRenewal(CType(i_strCyosaKbn, Integer),
                                                                 kj_lngSagyouKbn,
                                                                 CType(CType(kj_header_rec.H_Err_Flg, String), Integer),
-                                                                intDatalen1, intDatalen2)
+                                                                recPointer, cntPointer)
 
 
             ' The native return code stays in o_lngRtnCd for the caller.
