@@ -108,7 +108,7 @@ Friend Class frmList
 				strEntry = kj_HFVariable_v08.kj_strIniOutDatDir & "\" & kj_HFVariable_v08.kj_strIniLstEntryAllKiHf
 		End Select
 		
-		If FileOpenVB6(strEntry, SeqNo, "1") = False Then
+		If FileOpenVB6(strEntry, SeqNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_HFVariable_v08.kj_strMsgCd = "B0080"
             kj_HFVariable_v08.kj_strMsgX = "調査票登録一覧リストOPEN"
             kj_HFVariable_v08.kj_strMsgY = "FileOpenVB6"
@@ -610,7 +610,7 @@ ErrHandle:
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
         kj_HFVariable_v08.kj_strMsgZ = ""
-        kj_HFCommon_v08.kj_SystemLog(4)
+        kj_HFCommon_v08.kj_SystemLog(gl_LOG_START)
 		
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
@@ -635,7 +635,7 @@ ErrHandle:
         kj_HFVariable_v08.kj_strMsgX = strName & "出力処理"
         kj_HFVariable_v08.kj_strMsgY = strPgID & " " & strOutMsg
         kj_HFVariable_v08.kj_strMsgZ = ""
-        kj_HFCommon_v08.kj_SystemLog(2)
+        kj_HFCommon_v08.kj_SystemLog(gl_LOG_ERROR)
 		
 		Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		

@@ -83,7 +83,6 @@ Friend Class frmMakeHokensyaList
         Dim i_strMsg As String = ""
         Dim i_lngMsgRtn As Integer
         Dim i As Integer
-        Dim w_strBuf As String = ""
         Dim file_no As Short
         Dim i_strFileName As String = ""
         Dim i_blnHokenRecSet As Boolean
@@ -105,7 +104,7 @@ Friend Class frmMakeHokensyaList
 
         ' If the open fails, a message is shown and ProcEndTrn runs, which re-enables the buttons.
         ' No data is written.
-        If FileOpenVB6(i_strFileName, file_no, "1") = False Then
+        If FileOpenVB6(i_strFileName, file_no, GL_B_FileOpen_MODE_OUTPUT) = False Then
             kj_strMsgCd = "B0081"
             kj_strMsgX = "保険者一覧リスト作成"
             kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"

@@ -288,7 +288,7 @@ Friend Class frmOutCsvCiSe
                             kj_strMsgX = "検索処理"
                             kj_strMsgY = "kjLH_CyosaDataSearch"
                             kj_strMsgZ = "RTN = " & Str(kj_lngDllRtn) & " ﾌｧｲﾙｻｲｽﾞｴﾗｰ / FILE = " & kj_strTargetCyosaDat
-                            Call kj_SystemLog(2)
+                            Call kj_SystemLog(gl_LOG_ERROR)
 
                             lblCnt.Text = 0
                             kj_strMsgCd = "B0140"
@@ -450,8 +450,6 @@ PROC_ERR:
     Private Sub cmdCsv_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCsv.Click
 
         Dim lngCnt As Integer
-        Dim wk_sProcPID_S As String = ""
-        Dim wk_ErrNo_S As String = ""
         ' These file numbers are passed ByRef to every OutCsv call of the loop and hold the open
         ' files between calls.
         Dim intFileNo1 As Short, intFileNo2 As Short
@@ -682,7 +680,7 @@ PROC_ERR:
     Private Function InitDisp() As Boolean
 
         Dim WORK As String = ""
-        Dim result_bln As Boolean, lst As Integer
+        Dim lst As Integer
 
         ' Starts as False, so any jump to PROC_ERR reports failure to the Load handler.
         InitDisp = False
@@ -970,7 +968,6 @@ PROC_ERR:
         Dim strWorks As String = ""
         Dim wk_dir As String = ""
         Dim intRet As Integer
-        Dim strOutFile As String = ""
 
         'エラー時の処理定義　2007/12/28
         On Error GoTo PROC_ERR
@@ -987,7 +984,7 @@ PROC_ERR:
             ' the number kept by the caller. The number is set to 0 before the open call, and
             ' whatever it holds afterwards is used for PrintLine and for the close.
             io_intFilNo = 0
-            If gl_ComParts.FileOpenVB6(wk_dir, io_intFilNo, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir, io_intFilNo, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "保険者票ＣＳＶファイル作成"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"
@@ -1191,7 +1188,7 @@ PROC_ERR:
         If i_lngSagyoKbn = 0 Or i_lngSagyoKbn = 1 Then
             '   ファイルオープン
             io_intFilNo1 = 0
-            If gl_ComParts.FileOpenVB6(wk_dir1, io_intFilNo1, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir1, io_intFilNo1, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "世帯票ＣＳＶファイル作成（世帯）"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"
@@ -1200,7 +1197,7 @@ PROC_ERR:
             End If
             '   ファイルオープン
             io_intFilNo2 = 0
-            If gl_ComParts.FileOpenVB6(wk_dir2, io_intFilNo2, "1") = False Then
+            If gl_ComParts.FileOpenVB6(wk_dir2, io_intFilNo2, GL_B_FileOpen_MODE_OUTPUT) = False Then
                 kj_strMsgCd = "B0081"
                 kj_strMsgX = "世帯票ＣＳＶファイル作成（世帯員）"
                 kj_strMsgY = "出力先に問題（書込み禁止、ﾌｧｲﾙOPEN中、容量不足、媒体未ｾｯﾄ等）が発生してます。"
