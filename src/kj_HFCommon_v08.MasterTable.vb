@@ -173,6 +173,7 @@ Partial Module kj_HFCommon_v08
             lngSize = kj_HFVariable_v08.gl_mas_class_tbl.cls_num * 288
             kj_HFVariable_v08.kj_strClsBuf = New String(vbNullChar, lngSize)
             gh_cls = GCHandle.Alloc(kj_HFVariable_v08.kj_strClsBuf, GCHandleType.Pinned)
+            kj_ghClsKeep = gh_cls
             'ポインタ取得
             pnt_lng = gh_cls.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngClsPnt = pnt_lng
@@ -183,7 +184,6 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_mas_class_tbl.Cls(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(gl_SLCommon32.ClsVariable.TBL_CLASS_INFO)), IntPtr)
             Next lp_Index
-            kj_ghClsKeep = gh_cls
         Else
             kj_HFVariable_v08.kj_lngClsPnt = 0
         End If
@@ -196,6 +196,7 @@ Partial Module kj_HFCommon_v08
             lngSize = kj_HFVariable_v08.gl_mas_cd_range_tbl.code_num * 384
             kj_HFVariable_v08.kj_strCdtBuf = New String(vbNullChar, lngSize)
             gh_cdt = GCHandle.Alloc(kj_HFVariable_v08.kj_strCdtBuf, GCHandleType.Pinned)
+            kj_ghCdtKeep = gh_cdt
             'ポインタ取得
             pnt_lng = gh_cdt.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngCdtPnt = pnt_lng
@@ -206,7 +207,6 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_mas_cd_range_tbl.Code(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(gl_SLCommon32.ClsVariable.TBL_CODE_RANGE)), IntPtr)
             Next lp_Index
-            kj_ghCdtKeep = gh_cdt
         Else
             kj_HFVariable_v08.kj_lngCdtPnt = 0
         End If
@@ -219,6 +219,7 @@ Partial Module kj_HFCommon_v08
             lngSize = kj_DataChkCommon.gl_mas_calender_info.era_num * 56
             kj_HFVariable_v08.kj_strCalenBuf = New String(vbNullChar, lngSize)
             gh_calen = GCHandle.Alloc(kj_HFVariable_v08.kj_strCalenBuf, GCHandleType.Pinned)
+            kj_ghCalenKeep = gh_calen
             'ポインタ取得
             pnt_lng = gh_calen.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngCalenPnt = pnt_lng
@@ -244,8 +245,6 @@ Partial Module kj_HFCommon_v08
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.TBL_CLS_ERA_byte)), IntPtr)
             Next lp_Index
 
-            kj_ghCalenKeep = gh_calen
-
         Else
             kj_HFVariable_v08.kj_lngCalenPnt = 0
         End If
@@ -258,6 +257,7 @@ Partial Module kj_HFCommon_v08
             lngSize = gl_sysmsg_info_tbl.msg_num * 400
             kj_HFVariable_v08.kj_strSysMBuf = New String(vbNullChar, lngSize)
             gh_sysm = GCHandle.Alloc(kj_HFVariable_v08.kj_strSysMBuf, GCHandleType.Pinned)
+            kj_ghSysMKeep = gh_sysm
             'ポインタ取得
             pnt_lng = gh_sysm.AddrOfPinnedObject
             kj_HFVariable_v08.kj_lngSysMPnt = pnt_lng
@@ -277,7 +277,6 @@ Partial Module kj_HFCommon_v08
                 Runtime.InteropServices.Marshal.StructureToPtr(kj_HFVariable_v08.gl_sysmsg_info_tbl_byte.Msg(lp_Index), pnt_lng, False)
                 pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.TBL_SYSTEM_MSG_byte)), IntPtr)
             Next lp_Index
-            kj_ghSysMKeep = gh_sysm
         Else
             kj_HFVariable_v08.kj_lngSysMPnt = 0
         End If
@@ -302,6 +301,7 @@ Partial Module kj_HFCommon_v08
                     lngSize = kj_HFVariable_v08.kj_errmsg_info_hs.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
+                    kj_ghErrMKeep = gh_errm
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
                     kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
@@ -321,7 +321,6 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
@@ -339,6 +338,7 @@ Partial Module kj_HFCommon_v08
                     lngSize = kj_HFVariable_v08.kj_errmsg_info_ki.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
+                    kj_ghErrMKeep = gh_errm
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
                     kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
@@ -351,7 +351,6 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
@@ -368,6 +367,7 @@ Partial Module kj_HFCommon_v08
                     lngSize = kj_HFVariable_v08.kj_errmsg_info_se.Err_num * 1004
                     kj_HFVariable_v08.kj_strErrMBuf = New String(vbNullChar, lngSize)
                     gh_errm = GCHandle.Alloc(kj_HFVariable_v08.kj_strErrMBuf, GCHandleType.Pinned)
+                    kj_ghErrMKeep = gh_errm
                     'ポインタ取得
                     pnt_lng = gh_errm.AddrOfPinnedObject
                     kj_HFVariable_v08.kj_lngErrMPnt = pnt_lng
@@ -380,7 +380,6 @@ Partial Module kj_HFCommon_v08
                             pnt_lng = CType(pnt_lng.ToInt64 + Marshal.SizeOf(GetType(kj_HFVariable_v08.CHK_ERR_ITEM)), IntPtr)
                         Next lp_Index1
                     Next lp_Index
-                    kj_ghErrMKeep = gh_errm
                 Else
                     kj_HFVariable_v08.kj_lngErrMPnt = 0
                 End If
