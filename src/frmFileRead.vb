@@ -210,6 +210,8 @@ Friend Class frmFileRead
 
 								a_intinfc = FreeFile()
 								FileOpen(a_intinfc, a_strdatfile, OpenMode.Input)
+								a_intFC2 = FreeFile()
+								FileOpen(a_intFC2, a_strdatfile & ".tmpl", OpenMode.Output)
 								Do Until EOF(a_intinfc)
 									a_strData = LineInput(a_intinfc)
 									'* レコードサイズ
@@ -220,23 +222,14 @@ Friend Class frmFileRead
 
 										' A household record of exactly 1654 characters is old
 										' format. Three blocks headed "10", "11" and "12" are
-										' appended to bring it to the new length. Only records of
-										' that length are written to the .tmpl file.
+										' appended to bring it to the new length.
 										a_strData = a_strData & "10                                                                 "
 										a_strData = a_strData & "11                                                                 "
 										a_strData = a_strData & "12                                                                 "
 
-										' The .tmpl file is opened on the first record that needs
-										' padding, and a_intFLG says it is open. A file with no
-										' old-format records gets no temp file and is left as
-										' copied.
-										If a_intFLG = 0 Then
-											a_intFLG = 1
-											a_intFC2 = FreeFile()
-											FileOpen(a_intFC2, a_strdatfile & ".tmpl", OpenMode.Output)
-										End If
-
-										PrintLine(a_intFC2, a_strData)
+										' a_intFLG says a record was padded. A file with no
+										' old-format records is left as copied.
+										a_intFLG = 1
 
 									End If
 
@@ -244,31 +237,27 @@ Friend Class frmFileRead
 									If InStrRev(a_strdatfile, "_KI.txt") > 0 And a_iSizeRec = 266 Then
 										' A member record of exactly 266 characters is old format
 										' and gets three 7-space blocks, so 266 + 21 = 287
-										' characters. Only records of that length are written to
-										' the .tmpl file.
+										' characters.
 										a_strData = a_strData & "       "
 										a_strData = a_strData & "       "
 										a_strData = a_strData & "       "
 
-										If a_intFLG = 0 Then
-											a_intFLG = 1
-											a_intFC2 = FreeFile()
-											FileOpen(a_intFC2, a_strdatfile & ".tmpl", OpenMode.Output)
-										End If
-
-										PrintLine(a_intFC2, a_strData)
+										a_intFLG = 1
 									End If
+
+									' Every record goes to the .tmpl file, padded or not.
+									PrintLine(a_intFC2, a_strData)
 								Loop 
 								FileClose(a_intinfc)
 								' The temp file must be closed before it is copied over the file
 								' in the input folder, and only then deleted.
+								FileClose(a_intFC2)
 								If a_intFLG = 1 Then
-									FileClose(a_intFC2)
 									'* コピー
 									Call kj_HFCommon_v08.kj_CopyFile(a_strdatfile & ".tmpl", a_strdatfile, VB.Trim(cmdFileRead.Text))
-									'* ファイル削除
-									Call kj_HFCommon_v08.kj_DeleteFile(a_strdatfile & ".tmpl")
 								End If
+								'* ファイル削除
+								Call kj_HFCommon_v08.kj_DeleteFile(a_strdatfile & ".tmpl")
 							End If
 						End If
 						

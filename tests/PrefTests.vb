@@ -85,13 +85,13 @@ Public Class PrefTests
     Public Sub FileReadCopiesTheDeliveryFilesPadsOldWidthsAndRefusesAWrongSize()
         MakeSubmissions()
         File.WriteAllText(Path.Combine(Submit, "KJ_R08_01002_SE.txt"), New String("2"c, 100) & vbCrLf)
-        File.WriteAllLines(Path.Combine(Submit, "KJ_R08_01301_SE.txt"), File.ReadAllLines(Path.Combine(Submit, "KJ_R08_01001_SE.txt")).Select(Function(l) l.Substring(0, 1654)))
+        File.WriteAllLines(Path.Combine(Submit, "KJ_R08_01301_SE.txt"), File.ReadAllLines(Path.Combine(Submit, "KJ_R08_01001_SE.txt")).Select(Function(l, i) If(i = 0, l, l.Substring(0, 1654))))
         ReadIn()
         For Each k In {"HS", "SE", "KI"}
             Assert.Equal(File.ReadAllBytes(Path.Combine(Submit, "KJ_R08_01001_" & k & ".txt")), File.ReadAllBytes(Path.Combine(Root, "IN_DATA", "KJ_R08_01001_" & k & ".txt")))
         Next
         Dim padded = File.ReadAllLines(Path.Combine(Root, "IN_DATA", "KJ_R08_01301_SE.txt"))
-        Assert.Equal(File.ReadAllLines(Path.Combine(Submit, "KJ_R08_01001_SE.txt")).Select(Function(l) l.Substring(0, 1654) & "10" & Space(65) & "11" & Space(65) & "12" & Space(65)), padded)
+        Assert.Equal(File.ReadAllLines(Path.Combine(Submit, "KJ_R08_01001_SE.txt")).Select(Function(l, i) If(i = 0, l, l.Substring(0, 1654) & "10" & Space(65) & "11" & Space(65) & "12" & Space(65))), padded)
         Assert.False(File.Exists(Path.Combine(Root, "IN_DATA", "KJ_R08_01002_SE.txt")))
         Assert.Contains(Dialogs.Shown, Function(s) s.Contains("正常読込 = 4ファイル") AndAlso s.Contains("読込不可 = 1ファイル"))
         Assert.Contains(Lines("LOG\FILE_READ_ERR.log"), Function(l) l.Contains("KJ_R08_01002_SE.txt"))
