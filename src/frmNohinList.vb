@@ -355,12 +355,6 @@ Friend Class frmNohinList
 			Else
 				Call kj_DispMsgBox()
 			End If
-
-        Else
-            kj_strMsgCd = "B0061"
-            kj_strMsgX = "提出用調査票ファイル作成"
-            kj_strMsgZ = "保存調査票枚数 = 0枚"
-            Call kj_DispMsgBox()
         End If
         ' Survey code "1" never allows adding files, as set in InitDisp, so the add button stays
         ' off for it.

@@ -112,7 +112,7 @@ Public Class NohinTests
         f.cmdFileSelect.PerformClick() : Pump()
         Dialogs.Answer(DialogResult.Yes)
         f.cmdNohin.PerformClick() : Pump()
-        Assert.StartsWith("基本設定と異なる都道府県･保険者が含まれる為、", Dialogs.Shown(Dialogs.Shown.Count - 2))
+        Assert.StartsWith("基本設定と異なる都道府県･保険者が含まれる為、", Dialogs.Shown.Last())
         Assert.False(File.Exists(Path.Combine(Root, "OUT_DATA", name)))
         Assert.Equal("―", GetIni("VAL", "VAL_NOHIN_DATE_HOSHLD"))
         f.Close() : Survey.Quit(menu)
