@@ -483,10 +483,10 @@ ExceptionHandler:
             Next
         Next
 
+        o_lngRtnCd = KJL_ErrMsgChg(i_strCd & vbNullChar, i_lngFileNum, lngStructAddr, o_lngOft)
+
         '-- ファイナライズ --
         gch.Free()
-
-        o_lngRtnCd = KJL_ErrMsgChg(i_strCd & vbNullChar, i_lngFileNum, lngStructAddr, o_lngOft)
 
         If o_lngRtnCd <> 0 Then
             GoTo ExceptionHandler
