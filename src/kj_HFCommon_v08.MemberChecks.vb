@@ -211,7 +211,7 @@ Partial Module kj_HFCommon_v08
                 'チェック1-⑦　のチェック
                 If strChkAge2 = "-1" Then
 
-                    If Mid(Trim(Left(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(74 + j).Err_Knd), InStr(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(74 + j).Err_Knd), vbNullChar) - 1)), kj_HFVariable_v08.kj_strIniUserType, 1) = "1" Then
+                    If Mid(Trim(Left(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(65 + j).Err_Knd), InStr(Encoding.GetEncoding(932).GetString(kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(65 + j).Err_Knd), vbNullChar) - 1)), kj_HFVariable_v08.kj_strIniUserType, 1) = "1" Then
                         kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(65 + j).Err_Flg = Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                     Else
                         kj_HFVariable_v08.kj_errmsg_info_ki.Err_Renamed(65 + j).Err_Flg = Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)

@@ -8,7 +8,7 @@ Public Class AcceptTests
     Public Sub IntakeChecksEachFormAndLogsTheCounts()
         Reset("VAL.VAL_NOHIN_DATE_INSUR=2026/06/01;VAL.VAL_NOHIN_DATE_HOSHLD=2026/06/01;VAL.VAL_NOHIN_DATE_ASSOC=2026/06/01")
         Dim menu = Survey.OpenMenu()
-        Dim want = {"", "1", "021", "021"}
+        Dim want = {"", "1", "021", "0211"}
         For Each k In {1, 2, 3}
             Dim name = "KJ_R08_01001_" & Survey.Kinds(k) & ".txt", input = Path.Combine(Root, "IN_DATA", name)
             If k = 1 Then Survey.Add(1, 1, "H_03=")
@@ -16,6 +16,8 @@ Public Class AcceptTests
             If k = 3 Then
                 Survey.Add(3, 1, "") : Survey.Add(3, 2, "K_50=02", ppl:={"K_51=0 K_52=1 K_53=35001 K_54=1", "K_51=2 K_52=1 K_53=34001"})
                 Survey.Add(3, 3, "", True) : Survey.Add(3, 4, "", ppl:={"K_51=0 K_53=35001 K_54=1"})
+                ' the fourth family member born in 平成40: an age that can't be worked out is an error
+                Survey.Add(3, 5, "K_50=05", ppl:={"K_51=0 K_52=1 K_53=35001 K_54=1", "K_51=2 K_52=1 K_53=42004", "K_51=2 K_52=1 K_53=42004", "K_51=2 K_52=1 K_53=42004", "K_51=2 K_52=2 K_53=44006"})
             End If
             File.Move(Path.Combine(Root, "DATA", name), input)
             File.Copy(input, Path.Combine(Root, "OUT_DATA", name))
@@ -38,7 +40,7 @@ Public Class AcceptTests
         Next
         menu.Close()
         menu = Survey.OpenMenu()
-        Assert.Equal({"1", "0", "2", "1", "2", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(menu.lblCnt(i).Text)))
+        Assert.Equal({"1", "0", "2", "1", "3", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(menu.lblCnt(i).Text)))
         Survey.Quit(menu)
     End Sub
 
