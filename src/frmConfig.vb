@@ -760,6 +760,11 @@ L0:
 				Else
 					kj_HFVariable_v08.kj_strIniValNengoName = strCD
 				End If
+				If Not kj_HFVariable_v08.gl_Com.WriteIniVB6(kj_HFVariable_v08.KJ_strIniFile, "VAL", "VAL_NENGO_NAME", kj_HFVariable_v08.kj_strIniValNengoName) Then
+					kj_HFVariable_v08.kj_strMsgY = "gl_Com.WriteIniVB6"
+					kj_HFVariable_v08.kj_strMsgZ = "[VAL]VAL_NENGO_NAME"
+					GoTo L1
+				End If
 				' k marks an era or year change, which the block below needs in order to refresh
 				' the derived keys.
 				k = True

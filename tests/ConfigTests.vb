@@ -40,18 +40,19 @@ Public Class ConfigTests
         Reset()
         Using f As New frmConfig
             f.Show() : Pump()
-            f.txtNendo.Text = "09"
+            f.cmbNengo.SelectedIndex = f.cmbNengo.FindString("4")
+            f.txtNendo.Text = "30"
             f.cmbHokensyaKbn.SelectedIndex = f.cmbHokensyaKbn.FindString("02")
             f.cmdUpdate.PerformClick() : Pump()
             Assert.True(f.cmdMenu.Enabled)
         End Using
-        Assert.Equal({"09", "2027", "02", "KJ_R09_01001_HS.txt", "KJ_R09_01001_SE.txt", "KJ_R09_01001_KI.txt"},
-                     {GetIni("VAL", "VAL_NENDO"), GetIni("VAL", "VAL_YEAR"), GetIni("VAL", "VAL_HOKENSYA_KBN"), GetIni("NAME", "CYOSA_DATA_HS"), GetIni("NAME", "CYOSA_DATA_SE"), GetIni("NAME", "CYOSA_DATA_KI")})
+        Assert.Equal({"H", "30", "2018", "02", "KJ_H30_01001_HS.txt", "KJ_H30_01001_SE.txt", "KJ_H30_01001_KI.txt"},
+                     {GetIni("VAL", "VAL_NENGO_NAME"), GetIni("VAL", "VAL_NENDO"), GetIni("VAL", "VAL_YEAR"), GetIni("VAL", "VAL_HOKENSYA_KBN"), GetIni("NAME", "CYOSA_DATA_HS"), GetIni("NAME", "CYOSA_DATA_SE"), GetIni("NAME", "CYOSA_DATA_KI")})
         Restart()
-        Assert.Equal("KJ_R09_01001_SE.txt", kj_HFVariable_v08.kj_strIniCyosaDatSE)
+        Assert.Equal({"KJ_H30_01001_SE.txt", "H"}, {kj_HFVariable_v08.kj_strIniCyosaDatSE, kj_HFVariable_v08.kj_strIniValNengoName})
         Using f As New frmConfig
             f.Show() : Pump()
-            Assert.Equal({"09", "02 中核市"}, {f.txtNendo.Text, f.cmbHokensyaKbn.Text})
+            Assert.Equal({"30", "02 中核市"}, {f.txtNendo.Text, f.cmbHokensyaKbn.Text})
             Assert.False(f.cmdUpdate.Enabled)
         End Using
     End Sub
