@@ -36,9 +36,7 @@ Partial Module kj_HFCommon_v08
                         kj_SetFormat = Trim(i_strData)
                         Exit Function
                     Else
-                        ' i_strData is ByRef, so the caller's variable receives the truncated
-                        ' value.
-                        i_strData = Int(CDec(i_strData))
+                        ' The text is not a number, so Format returns it trimmed and unchanged.
                         kj_SetFormat = VB6.Format(Mid(Trim(i_strData), j), "###,###,##0")
                     End If
                 End If

@@ -205,6 +205,9 @@ Public Class CheckTests
                      f.ssSetai_2.ActiveSheet.GetText(2, 8), f.ssSetai_5.ActiveSheet.GetText(0, 15), f.ssSetai_5.ActiveSheet.GetText(13, 11)})
         f.cmdChk.PerformClick() : Pump()
         Assert.Empty(Listed(f.ssErrLst))
+        ' Text after a minus sign that is no number stays as typed
+        Fill(f.ssSetai_2, 0, "1=-1a")
+        Assert.Equal("-1a", f.ssSetai_2.ActiveSheet.GetText(0, 1))
     End Sub
 
     <Fact>
